@@ -1,0 +1,369 @@
+using System;
+using System.Data;
+using System.IO;
+using System.Management;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+using Microsoft.VisualBasic.CompilerServices;
+using Microsoft.Win32;
+
+namespace PhotoStamper {
+    public partial class OptionsWindow : System.Windows.Forms.Form {
+
+        #region "Additional Methods"
+
+        private void RegisterShellMenu() {
+            try {
+                RegistryKey key2;
+                // CreateSubKey opens the key when it already exists, so registering twice
+                // overwrites the same values.
+                key2 = Registry.ClassesRoot.CreateSubKey(ClassIdLookup.afu(-1595333247));
+                key2.SetValue(string.Empty, ClassIdLookup.afu(-1595333211));
+                key2 = key2.CreateSubKey(ClassIdLookup.afu(-1595333179));
+                key2.SetValue(string.Empty, ClassIdLookup.afu(-1595334722) + Application.ExecutablePath + ClassIdLookup.afu(-1595340719));
+            } catch (Exception exception1) {
+                ProjectData.SetProjectError(exception1);
+                Exception exception = exception1;
+                // Registration errors are shown to the user, while unregister errors are
+                // swallowed.
+                MessageBox.Show(this, exception.ToString(), ClassIdLookup.afu(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                ProjectData.ClearProjectError();
+            }
+        }
+
+        private void UnregisterShellMenu() {
+            try {
+                // Deletes the whole menu tree in one call; a key that is already gone throws,
+                // which is ignored.
+                Registry.ClassesRoot.DeleteSubKeyTree(ClassIdLookup.afu(-1595333247));
+            } catch (Exception exception1) {
+                ProjectData.SetProjectError(exception1);
+                ProjectData.ClearProjectError();
+            }
+        }
+
+        /// <summary>
+        /// A missing key makes GetValue throw on null; the catch turns that into false instead of
+        /// an error.
+        /// </summary>
+        private bool IsShellMenuRegistered() {
+            try {
+                RegistryKey key = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.afu(-1595333247));
+                if (key.GetValue(string.Empty).Equals(ClassIdLookup.afu(-1595333211))) {
+                    key = key.OpenSubKey(ClassIdLookup.afu(-1595333179));
+                    // The command must match the current executable path exactly, so a moved
+                    // install reads as not registered.
+                    if (key.GetValue(string.Empty).Equals(ClassIdLookup.afu(-1595334722) + Application.ExecutablePath + ClassIdLookup.afu(-1595340719))) {
+                        return true;
+                    }
+                }
+            } catch(Exception ex) {
+                ProjectData.SetProjectError(ex);
+                ProjectData.ClearProjectError();
+            }
+            return false;
+        }
+
+        private void RegisterFileMenus() {
+            RegisterExtensionKey(ClassIdLookup.afu(-1595341192));
+            RegisterExtensionKey(ClassIdLookup.afu(-1595341197));
+        }
+
+        /// <summary>
+        /// Adds a context-menu command for one registry class. If the class's default value names
+        /// another class, the command goes under that class instead. An empty or missing default
+        /// keeps the parent key.
+        /// </summary>
+        private void RegisterExtensionKey(string parent) {
+            try {
+                RegistryKey key2;
+                // Opened writable because subkeys are created under it; a missing key is skipped
+                // without error.
+                RegistryKey key = Registry.ClassesRoot.OpenSubKey(parent, true);
+                if (key != null) {
+                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
+                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
+                    }
+                }
+                if (key != null) {
+                    key2 = key.CreateSubKey(ClassIdLookup.afu(-1595333137));
+                    key2.SetValue(string.Empty, ClassIdLookup.afu(-1595333620));
+                    key2 = key2.CreateSubKey(ClassIdLookup.afu(-1595333179));
+                    key2.SetValue(string.Empty, ClassIdLookup.afu(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.afu(-1595340746)) + ClassIdLookup.afu(-1595340719));
+                }
+            } catch (Exception exception1) {
+                ProjectData.SetProjectError(exception1);
+                Exception exception = exception1;
+                MessageBox.Show(this, exception.ToString(), ClassIdLookup.afu(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                ProjectData.ClearProjectError();
+            }
+        }
+
+        private void UnregisterFileMenus() {
+            UnregisterExtensionKey(ClassIdLookup.afu(-1595341192));
+            UnregisterExtensionKey(ClassIdLookup.afu(-1595341197));
+        }
+
+        /// <summary>
+        /// Removes the command written by RegisterExtensionKey, resolving the target class the same
+        /// way so both touch the same key.
+        /// </summary>
+        private void UnregisterExtensionKey(string parent) {
+            try {
+                RegistryKey key;
+                key = Registry.ClassesRoot.OpenSubKey(parent, true);
+                if (key != null) {
+                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
+                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
+                    }
+                }
+                if (key != null) {
+                    key.DeleteSubKeyTree(ClassIdLookup.afu(-1595333137));
+                }
+            } catch (Exception exception1) {
+                ProjectData.SetProjectError(exception1);
+                ProjectData.ClearProjectError();
+            }
+        }
+
+        private bool AreFileMenusRegistered() {
+            // The non-short-circuit & always checks both parent keys; true needs both to be
+            // registered.
+            return (IsExtensionKeyRegistered(ClassIdLookup.afu(-1595341192)) & IsExtensionKeyRegistered(ClassIdLookup.afu(-1595341197)));
+        }
+
+        /// <summary>
+        /// Returns true only when the command's default value matches the exact string registration
+        /// writes, including the current startup path. Moving the executable therefore reads as not
+        /// registered.
+        /// </summary>
+        private bool IsExtensionKeyRegistered(string parent) {
+            try {
+                RegistryKey key;
+                key = Registry.ClassesRoot.OpenSubKey(parent);
+                if (key != null) {
+                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
+                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue));
+                    }
+                }
+                if (key != null) {
+                    key = key.OpenSubKey(ClassIdLookup.afu(-1595333590));
+                    if (key != null) {
+                        object obj3 = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
+                        if ((obj3 != null) && obj3.Equals(ClassIdLookup.afu(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.afu(-1595340746)) + ClassIdLookup.afu(-1595340719))) {
+                            return true;
+                        }
+                    }
+                }
+            }
+            catch(Exception ex)
+            {
+                ProjectData.SetProjectError(ex);
+                ProjectData.ClearProjectError();
+            }
+            return false;
+        }
+
+        /// <summary>
+        /// Writes the entry for one image format under both parent keys, each on its own. A failure
+        /// in one shows a message and the other is still attempted.
+        /// </summary>
+        private static void RegisterImageEntries(ImageType format) {
+            RegisterImageEntry(ClassIdLookup.afu(-1595341192), format);
+            RegisterImageEntry(ClassIdLookup.afu(-1595341197), format);
+        }
+
+        /// <summary>
+        /// Replaces the open command of one image format with this tool's menu text, backing up any
+        /// other program's command first so removal can restore it.
+        /// </summary>
+        private static void RegisterImageEntry(string parent, ImageType format) {
+            try {
+                RegistryKey key;
+                String str;
+                key = Registry.ClassesRoot.OpenSubKey(parent, true);
+                if (key != null) {
+                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
+                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
+                    }
+                }
+                if (key != null) {
+                    RegistryKey key2 = key;
+                    RegistryKey key3;
+                    // format is cast to an index, so every ImageType value needs a matching slot
+                    // in extensionKeys and menuTexts.
+                    str = ClassIdLookup.afu(-1595333553) + extensionKeys[(int) format];
+                    key = key.CreateSubKey(str);
+                    key3 = key.OpenSubKey(ClassIdLookup.afu(-1595333179));
+                    if (key3 != null) {
+                        string str2 = Conversions.ToString(key3.GetValue(string.Empty));
+                        // The existing open command is backed up only when its lowercased text
+                        // lacks this marker, so a command already written by this tool is never
+                        // saved as the backup to restore.
+                        if ((str2 != null) && (str2.ToLower().IndexOf(ClassIdLookup.afu(-1595333508), 0) == -1)) {
+                            // The backup key name comes from the entry path with one substring
+                            // replaced, so it sits next to the entry under the same parent key;
+                            // UnregisterImageEntry derives the same name the same way.
+                            string str3 = str.Replace(ClassIdLookup.afu(-1595333523), ClassIdLookup.afu(-1595333531));
+                            // The backup is taken before the delete and overwrite below; reversing
+                            // the order would save this tool's command instead of the previous
+                            // one.
+                            CopyRegistryKey(key, key2.CreateSubKey(str3));
+                        }
+                    }
+                    // The subkey may not exist, so a failed delete is ignored and the new command
+                    // is still written.
+                    try {
+                        key.DeleteSubKeyTree(ClassIdLookup.afu(-1595333489));
+                    }
+                    catch (Exception exception1){
+                        ProjectData.SetProjectError(exception1);
+                        ProjectData.ClearProjectError();
+                    }
+                    key = key.CreateSubKey(ClassIdLookup.afu(-1595333179));
+                    key.SetValue(string.Empty, menuTexts[(int) format]);
+                }
+            } catch (Exception exception3) {
+                ProjectData.SetProjectError(exception3);
+                Exception exception2 = exception3;
+                MessageBox.Show(exception2.ToString(), ClassIdLookup.afu(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                ProjectData.ClearProjectError();
+            }
+        }
+
+        private static void UnregisterImageEntries(ImageType format) {
+            UnregisterImageEntry(ClassIdLookup.afu(-1595341192), format);
+            UnregisterImageEntry(ClassIdLookup.afu(-1595341197), format);
+        }
+
+        /// <summary>
+        /// Undoes RegisterImageEntry: puts back the backed-up command, or a fallback, or deletes
+        /// the entry. All errors are silently ignored.
+        /// </summary>
+        private static void UnregisterImageEntry(string parent, ImageType format) {
+            try {
+                RegistryKey key;
+                String str;
+                RegistryKey key2;
+                String str2;
+                string str3;
+                key = Registry.ClassesRoot.OpenSubKey(parent, true);
+                if (key != null) {
+                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
+                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
+                    }
+                }
+                if (key != null){
+                    // str2 stays null when a backup exists or the fallback lookup fails; null
+                    // decides below whether the entry is overwritten or deleted.
+                    str2 = null;
+                    str = ClassIdLookup.afu(-1595333553) + extensionKeys[(int) format];
+                    str3 = str.Replace(ClassIdLookup.afu(-1595333523), ClassIdLookup.afu(-1595333531));
+                    key2 = key.OpenSubKey(str3);
+                    // With no backup, a default value from another class key is used as the
+                    // command to put back.
+                    if (key2 == null) {
+                        try {
+                            RegistryKey key3 = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.afu(-1595333443));
+                            str2 = Conversions.ToString(key3.GetValue(string.Empty));
+                        }
+                        catch (Exception exception1) {
+                            ProjectData.SetProjectError(exception1);
+                            ProjectData.ClearProjectError();
+                        }
+                    }
+                    // A fallback value rewrites the command in place; with neither backup nor
+                    // fallback, the whole entry tree is removed.
+                    if (str2 != null) {
+                        key = key.CreateSubKey(str);
+                        try {
+                            key.DeleteSubKeyTree(ClassIdLookup.afu(-1595333489));
+                        }
+                        catch (Exception exception2) {
+                            ProjectData.SetProjectError(exception2);
+                            ProjectData.ClearProjectError();
+                        }
+                        key = key.CreateSubKey(ClassIdLookup.afu(-1595333179));
+                        key.SetValue(string.Empty, str2);
+                    }
+                    else {
+                        key.DeleteSubKeyTree(str);
+                    }
+                    // The backup is copied back over the entry last, so it overrides the fallback
+                    // command written above. The backup key itself is left in place.
+                    if (key2 != null) {
+                        CopyRegistryKey(key2, key.CreateSubKey(str));
+                    }
+                }
+            } catch (Exception exception4) {
+                ProjectData.SetProjectError(exception4);
+                ProjectData.ClearProjectError();
+            }
+        }
+
+        private static bool AreImageEntriesRegistered(ImageType format) {
+            // Both parent keys must carry the entry for the format to count as registered.
+            return (IsImageEntryRegistered(ClassIdLookup.afu(-1595341192), format) & IsImageEntryRegistered(ClassIdLookup.afu(-1595341197), format));
+        }
+
+        /// <summary>
+        /// Matches the entry's default value against the menu text for the format; any missing key
+        /// or error gives false.
+        /// </summary>
+        private static bool IsImageEntryRegistered(string parent, ImageType format) {
+            try {
+                RegistryKey key;
+                string str;
+                key = Registry.ClassesRoot.OpenSubKey(parent);
+                if (key != null) {
+                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
+                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue));
+                    }
+                }
+                if (key != null) {
+                    str = ClassIdLookup.afu(-1595333553) + extensionKeys[(int) format];
+                    key = key.OpenSubKey(str + ClassIdLookup.afu(-1595333440));
+                    if (key != null) {
+                        object obj3 = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
+                        if ((obj3 != null) && obj3.Equals(menuTexts[(int) format])) {
+                            return true;
+                        }
+                    }
+                }
+            }
+            catch(Exception ex) {
+                ProjectData.SetProjectError(ex);
+                ProjectData.ClearProjectError();
+            }
+            return false;
+        }
+
+        /// <summary>
+        /// Recursively copies all values and subkeys. Every value is turned into a string but
+        /// written with its original kind. A null source or destination copies nothing.
+        /// </summary>
+        private static void CopyRegistryKey(RegistryKey sourceKey, RegistryKey destinationKey) {
+            if (((sourceKey != null) && (destinationKey != null))) {
+                string[] valueNames = sourceKey.GetValueNames();
+                for (int i = 0; i < valueNames.Length; i++) {
+                    string name = valueNames[i];
+                    string value = Conversions.ToString(sourceKey.GetValue(name));
+                    destinationKey.SetValue(name, value, sourceKey.GetValueKind(name));
+                }
+                string[] subKeyNames = sourceKey.GetSubKeyNames();
+                for (int i = 0; i < subKeyNames.Length; i++) {
+                    string subKeyName = subKeyNames[i];
+                    CopyRegistryKey(sourceKey.OpenSubKey(subKeyName), destinationKey.CreateSubKey(subKeyName));
+                }
+            }
+        }
+
+        #endregion
+    }
+}
