@@ -45,7 +45,7 @@ Partial Public Class Viewer
 	End Sub
 
 	<STAThread()> Public Shared Sub Main()
-		Application.Run(AppBootstrap.Forms.Viewer)
+		Application.Run(My.Forms.Viewer)
 	End Sub
 
 	Private Sub Viewer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
