@@ -122,6 +122,11 @@ Public NotInheritable Class PhotoEditorForm
     Dim penblack As New Pen(Color.Black)
     Dim penwhite As New Pen(Color.White)
 #Region " forms control events "
+    Private Enum SelectionShape
+        Rectangle
+        Ellipse
+        Lasso
+    End Enum
     Private currentToolBarButton As SelectionShape = SelectionShape.Ellipse
     Dim leftMouseCropPreselect As Boolean = False
     ''' <summary>

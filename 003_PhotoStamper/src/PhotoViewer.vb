@@ -1,3 +1,4 @@
+Imports WinAPI.Shell32
 Imports ExifLib
 Imports Manina.Windows.Forms
 Imports System.ComponentModel

@@ -26,7 +26,7 @@ Partial Public Class PhotoStamper
     Private Sub ImportFiles(ByRef files() As String)
         Dim filesCopied As Boolean = False
         Dim doImageCopy As Boolean = False
-        Dim fastDownload As MessageBoxForm.MessageBoxDefaultButton = MessageBoxForm.MessageBoxDefaultButton.ckbNormal
+        Dim fastDownload As MessageBoxPro.Buttons = MessageBoxPro.Buttons.Yes
         Dim selectedIndicies As New ArrayList()
         ' This is a Short, so the list is taken to hold at most 32767 items.
         Dim newFileIndex As Short
@@ -61,24 +61,24 @@ Partial Public Class PhotoStamper
                 ' Once the user answers for all files, that answer holds for the rest of the
                 ' batch. Otherwise the state is reset so a one-file answer does not carry over to
                 ' the next file.
-                If fastDownload <> MessageBoxForm.MessageBoxDefaultButton.ckbAllNo AndAlso _
-                        fastDownload <> MessageBoxForm.MessageBoxDefaultButton.ckbAllYes Then
-                    fastDownload = MessageBoxForm.MessageBoxDefaultButton.ckbNormal
+                If fastDownload <> MessageBoxPro.Buttons.NoToAll AndAlso _
+                        fastDownload <> MessageBoxPro.Buttons.YesToAll Then
+                    fastDownload = MessageBoxPro.Buttons.Yes
 
                     If fileExists Then
-                        fastDownload = MessageBoxForm.Ask(MessageBoxForm.FormatCaption(fileName), _
-                                My.Resources.PhotoStamper_DownloadFileExists, _
-                                MessageBoxForm.MessageBoxIconKind.ShieldWarningYellowBar, _
+                        fastDownload = MessageBoxPro.Show(MessageBoxPro.BuildFileOverwriteMessage(fileName), _
+                                MessageBoxPro.ConfirmReplace, _
+                                MessageBoxPro.Icons.ReplaceFile, _
                                 CType(62, MessageBoxButtons), 3)
                     End If
                 End If
                 ' Normal (no conflict) and AllYes overwrite, and AllNo copies only files not yet
                 ' present. Any other answer leaves this file uncopied.
                 Select Case fastDownload
-                    Case MessageBoxForm.MessageBoxDefaultButton.ckbNormal, MessageBoxForm.MessageBoxDefaultButton.ckbAllYes
+                    Case MessageBoxPro.Buttons.Yes, MessageBoxPro.Buttons.YesToAll
                         doImageCopy = True
                     Case Else
-                        doImageCopy = (fastDownload = MessageBoxForm.MessageBoxDefaultButton.ckbAllNo AndAlso _
+                        doImageCopy = (fastDownload = MessageBoxPro.Buttons.NoToAll AndAlso _
                                 Not fileExists)
                 End Select
                 If doImageCopy Then
@@ -96,7 +96,7 @@ Partial Public Class PhotoStamper
                         ImageListView1.Items(newFileIndex).Update()
                     End If
                     selectedIndicies.Add(newFileIndex)
-                ElseIf fastDownload = MessageBoxForm.MessageBoxDefaultButton.ckbCancel Then
+                ElseIf fastDownload = MessageBoxPro.Buttons.Cancel Then
                     Exit For
                 End If
             Catch ex As IO.PathTooLongException
