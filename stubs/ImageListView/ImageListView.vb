@@ -34,7 +34,7 @@ Namespace Manina.Windows.Forms
 
         Public Sub New(ByVal fileName As String)
             Me.FileName = fileName
-            Entry = New ListViewItem(Path.GetFileName(fileName)) With {.ImageKey = fileName, .Tag = Me}
+            Entry = New ListViewItem(Path.GetFileName(fileName)) With {.Name = Path.GetFileName(fileName), .ImageKey = fileName, .Tag = Me}
         End Sub
 
         ''' <summary>
@@ -117,10 +117,23 @@ Namespace Manina.Windows.Forms
             End Get
         End Property
 
+        ''' <summary>
+        ''' The item of a file, found by the file's name without its folder.
+        ''' </summary>
+        Default Public ReadOnly Property Item(ByVal name As String) As ImageListViewItem
+            Get
+                Return DirectCast(owner.BaseItems(name).Tag, ImageListViewItem)
+            End Get
+        End Property
+
         Public Sub Add(ByVal fileName As String)
             Dim item As New ImageListViewItem(fileName) With {.Owner = owner}
             owner.MakeThumbnail(item)
             owner.BaseItems.Add(item.Entry)
+        End Sub
+
+        Public Sub RemoveAt(ByVal index As Integer)
+            Entries.RemoveAt(index)
         End Sub
 
         Public Sub Clear()

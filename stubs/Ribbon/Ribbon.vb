@@ -494,8 +494,8 @@ Namespace System.Windows.Forms
             Dim column As Control = MyBase.CreateView()
             DirectCast(column, FlowLayoutPanel).FlowDirection = FlowDirection.TopDown
             DirectCast(column, FlowLayoutPanel).WrapContents = True
-            column.MaximumSize = New Size(0, 92)
-            column.Dock = DockStyle.Fill
+            column.MaximumSize = New Size(0, 76)
+            column.Location = New Point(3, 16)
             box.Controls.Add(column)
             Return box
         End Function

@@ -43,6 +43,17 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ''' <summary>
+        ''' Where CheckForUpdates reads the version document; empty means the product's own address.
+        ''' </summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public ReadOnly Property UpdateAddress() As String
+            Get
+                Return CType(Me("UpdateAddress"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

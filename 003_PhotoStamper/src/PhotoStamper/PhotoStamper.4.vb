@@ -310,7 +310,9 @@ Partial Public Class PhotoStamper
             Dim updateRequest As HttpWebRequest
             Dim updateResponse As HttpWebResponse
             Dim verInfo As String = StringLookup.Lookup(698442982)
-            updateRequest = CType(HttpWebRequest.Create(AboutWindow.decode(verInfo)), HttpWebRequest)
+            ' The program's .config file may point the check at another address.
+            Dim updateAddress As String = If(My.Settings.UpdateAddress = String.Empty, AboutWindow.decode(verInfo), My.Settings.UpdateAddress)
+            updateRequest = CType(HttpWebRequest.Create(updateAddress), HttpWebRequest)
             updateResponse = CType(updateRequest.GetResponse(), HttpWebResponse)
             updateDoc = New XmlDocument()
             updateDoc.Load(updateResponse.GetResponseStream())
@@ -660,7 +662,8 @@ Partial Public Class PhotoStamper
         CheckForUpdates(updateStatus.UpdateExif, True)
     End Sub
     Private Sub ShowOptionsClick(ByVal sender As Object, ByVal e As EventArgs)
-        Dim optionsDlg As New OptionsWindow(False, False)
+        ' The Options window lives in its own assembly beside the program, which references this one.
+        Dim optionsDlg As Object = Activator.CreateInstance(Type.GetType("PhotoStamper.OptionsWindow, PhotoStamperOptions", True), False, False)
         optionsDlg.ShowDialog()
         optionsDlg.Dispose()
     End Sub

@@ -106,7 +106,7 @@ Partial Public Class PhotoStamper
     Shared useRecycleBin As Boolean = True
     Shared gpsInfoFormat As Integer = 0
     Shared stampFontSize As Integer = 100
-    Shared slideShowInterval As Integer = 10000
+    Friend Shared slideShowInterval As Integer = 10000
     ''' <summary>
     ''' These are untyped ArrayLists, so their items come back as Object and must be cast by the
     ''' reader.

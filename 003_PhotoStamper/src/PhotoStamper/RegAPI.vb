@@ -5,6 +5,10 @@ Imports system.text
 Namespace PhotoStamper
 Module RegAPI
    ''' <summary>
+   ''' The key under HKEY_LOCAL_MACHINE that holds the registered Name and Key.
+   ''' </summary>
+   Friend Const machineRegKey As String = "SOFTWARE\Photo Stamper"
+   ''' <summary>
    ''' Alphabet for the base-35 codes. getNumber and reverseNumber both index into it, so reordering
    ''' it invalidates every code already issued.
    ''' </summary>
@@ -210,4 +214,17 @@ Module RegAPI
       End Sub
    End Class
 End Module
+
+''' <summary>
+''' The volume that holds the program.
+''' </summary>
+Friend NotInheritable Class DriveInfo
+   ''' <summary>
+   ''' The volume's serial; this system names a volume by the device mounted where the program lies.
+   ''' </summary>
+   Friend Shared Function GetSerNum() As String
+      Return System.IO.File.ReadAllLines("/proc/mounts").Select(Function(line) line.Split(" "c)) _
+         .Where(Function(fields) Application.StartupPath.StartsWith(fields(1))).OrderByDescending(Function(fields) fields(1).Length).First()(0)
+   End Function
+End Class
 End Namespace

@@ -310,5 +310,15 @@ Public Class ResizeWindow
             showSize()
         End If
     End Sub
+    Private Shared Sub setGraphicsQuality(ByVal g As Graphics)
+        g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+        g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+        g.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
+        g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
+    End Sub
+
+    Private Shared Function getImageSizeText(ByVal width As Integer, ByVal height As Integer) As String
+        Return width & " x " & height & " pixels"
+    End Function
 End Class
 End Namespace

@@ -435,5 +435,185 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die : the path is too long. ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_DownloadPathTooLong() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_DownloadPathTooLong", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die File or Path Error ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_FileOrPathError() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_FileOrPathError", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die Access Error ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_DownloadAccessError() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_DownloadAccessError", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die The file ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_DownloadFileNotFound1() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_DownloadFileNotFound1", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die was not found. ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_DownloadFileNotFound2() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_DownloadFileNotFound2", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die The photos could not be copied. ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_DownloadIOException() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_DownloadIOException", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die Error ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_StampError() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_StampError", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die Download Photos From ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_RecentlyDownloaded() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_RecentlyDownloaded", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die ( ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_DownloadFromLeft() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_DownloadFromLeft", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die ) ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_DownloadFromRight() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_DownloadFromRight", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die Select Folder... ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_DownloadSelectFolderButton() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_DownloadSelectFolderButton", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die Current Folder ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_PreferencesButton() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_PreferencesButton", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die My Computer ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_PathMyComputer() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_PathMyComputer", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die The update server could not be reached. ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_UpdateNetworkError() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_UpdateNetworkError", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die Version ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_UpdateUpdateFound1() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_UpdateUpdateFound1", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die of Photo Stamper is available. Open its download page? ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_UpdateUpdateFound2() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_UpdateUpdateFound2", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die Photo Stamper Update ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_Updater() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_Updater", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die Photo Stamper is up to date. ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_UpdateNoUpdate() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_UpdateNoUpdate", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die The product page could not be found. ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_UpdateExifError() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_UpdateExifError", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Sucht eine lokalisierte Zeichenfolge, die custom text ähnelt.
+        '''</summary>
+        Friend ReadOnly Property PhotoStamper_TextSnapDisplay() As String
+            Get
+                Return ResourceManager.GetString("PhotoStamper_TextSnapDisplay", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

@@ -1,0 +1,102 @@
+Imports System.IO
+Imports System.Xml
+Imports Xunit
+
+''' <summary>
+''' 003 PhotoStamper's main window, created as the program starts it. Under the test runner the
+''' command line names the test assembly, so the window opens at the folder beside it.
+''' </summary>
+Public Class MainWindowTests
+    Implements IDisposable
+
+    Private ReadOnly folder As String = Path.GetDirectoryName(Path.GetFullPath(Environment.GetCommandLineArgs()(1)))
+    Private ReadOnly photos As String() = {"m1.jpg", "M2.JPG", "m3.png", "m4.jpeg"}
+    Private window As PhotoStamper.PhotoStamper
+
+    Public Sub New()
+        For Each name As String In photos
+            MakeJpeg(Path.Combine(folder, name), 64, 48)
+        Next
+        File.WriteAllText(Path.Combine(folder, "m5.txt"), "not a photo")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If window IsNot Nothing Then window.Dispose()
+        For Each name As String In photos.Concat({"m5.txt"})
+            File.Delete(Path.Combine(folder, name))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The main window as My.MyApplication creates it, shown so that it loads.
+    ''' </summary>
+    Private Function Start() As PhotoStamper.PhotoStamper
+        Dim application As Object = Activator.CreateInstance(GetType(PhotoStamper.PhotoStamper).Assembly.GetType("My.MyApplication"), True)
+        Member(application, "OnCreateMainForm")
+        window = DirectCast(Member(application, "get_MainForm"), PhotoStamper.PhotoStamper)
+        window.Show()
+        Return window
+    End Function
+
+    Private Function Listed(ByVal form As PhotoStamper.PhotoStamper) As String()
+        Return form.ImageListView1.Items.Cast(Of Manina.Windows.Forms.ImageListViewItem).Select(Function(i) Path.GetFileName(i.FileName)).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StartListsThePhotosOfTheFolderGiven()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+
+        Assert.Same(form, PhotoStamper.PhotoStamper.objPhotoStamper)
+        Assert.Equal(folder, form.ExpTree1.SelectedItem.Path)
+        ' .jpg and .png in any case; not .jpeg, not other files.
+        Assert.Equal({"M2.JPG", "m1.jpg", "m3.png"}, Listed(form))
+        Assert.Equal("3 images", form.StatusLabel.Text)
+        Assert.Equal(3, form.Ribbon1.Tabs.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LoadImagesCountsAndReselectsTheLastPhoto()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim photo As String = Path.Combine(folder, "m3.png")
+        Dim field As Reflection.FieldInfo = GetType(PhotoStamper.PhotoStamper).GetField("_lastSelectedFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        field.SetValue(form, photo)
+        form.LoadImages()
+
+        Assert.Equal({photo}, form.ImageListView1.SelectedItems.Cast(Of Manina.Windows.Forms.ImageListViewItem).Select(Function(i) i.FileName))
+        Assert.Equal(photo, form.pictureBox1fileName)
+        Assert.NotNull(form.PictureBox1.Image)
+
+        File.Delete(Path.Combine(folder, "m1.jpg"))
+        File.Delete(Path.Combine(folder, "M2.JPG"))
+        form.LoadImages()
+        Assert.Equal("1 image", form.StatusLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingSavesTheSettingsAndTheNextStartReadsThem()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        form.ImageListView1.ThumbnailSize = New Size(200, 200)
+        form.RibbonButton29.Checked = False
+        form.Close()
+        Dim saved As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PhotoStamper\settings.xml"
+        Assert.True(File.Exists(saved))
+
+        Dim again As PhotoStamper.PhotoStamper = Start()
+        Assert.Equal(New Size(200, 200), again.ImageListView1.ThumbnailSize)
+        Assert.False(again.ContextSaveMenuItem.Checked)
+        Assert.Equal(folder, again.ExpTree1.SelectedItem.Path)
+        Assert.Equal(form.ClientSize, again.ClientSize)
+    End Sub
+
+    <Fact>
+    Public Sub ReadXmlTagValueGivesTheDefaultOnlyForAMissingElement()
+        Dim doc As New XmlDocument()
+        doc.LoadXml("<Settings><Empty /><Name>Camera</Name></Settings>")
+        Dim settings As XmlNode = doc.DocumentElement
+
+        Assert.Equal("Camera", PhotoStamper.PhotoStamper.readXmlTagValue(settings, "Name", "x"))
+        Assert.Equal(String.Empty, PhotoStamper.PhotoStamper.readXmlTagValue(settings, "Empty", "x"))
+        Assert.Equal("x", PhotoStamper.PhotoStamper.readXmlTagValue(settings, "Missing", "x"))
+    End Sub
+
+End Class
