@@ -88,6 +88,65 @@ Public Class MainWindowTests
         Assert.Equal(form.ClientSize, again.ClientSize)
     End Sub
 
+    Private Function Select1(ByVal form As PhotoStamper.PhotoStamper, ByVal name As String) As String
+        Dim photo As String = Path.Combine(folder, name)
+        form.ImageListView1.ClearSelection()
+        form.ImageListView1.Items(name).Selected = True
+        Return photo
+    End Function
+
+    Private Shared Function Orientation(ByVal photo As String) As Short
+        Using image As New Bitmap(photo)
+            Return BitConverter.ToInt16(image.GetPropertyItem(&H112).Value, 0)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub RotateRightTurnsTheSelectedPhotoUprightThenRight()
+        MakeJpeg(Path.Combine(folder, "m1.jpg"), 64, 48, 6)
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim photo As String = Select1(form, "m1.jpg")
+
+        form.RibbonButton13.PerformClick()
+
+        ' Stored 64 x 48 to be shown turned right (6): upright it is 48 x 64, turned right again 64 x 48.
+        Using rotated As New Bitmap(photo)
+            Assert.Equal(New Size(64, 48), rotated.Size)
+            ' The red corner, top left as stored, ends bottom right.
+            Assert.True(rotated.GetPixel(60, 44).R > 200 AndAlso rotated.GetPixel(2, 2).R < 100)
+        End Using
+        Assert.Equal(1S, Orientation(photo))
+        Assert.Equal(photo, form.pictureBox1fileName)
+        Assert.Equal(New Size(64, 48), form.PictureBox1.Image.Size)
+    End Sub
+
+    <Fact>
+    Public Sub UndoTakesBackEachStepAndRedoMakesItAgain()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim photo As String = Select1(form, "m3.png")
+        Dim original As Byte() = File.ReadAllBytes(photo)
+        form.RibbonButton13.PerformClick()
+        Dim turned As Byte() = File.ReadAllBytes(photo)
+        form.RibbonButton27.PerformClick()
+        Dim turnedTwice As Byte() = File.ReadAllBytes(photo)
+
+        Member(form, "UndoClick", Nothing, EventArgs.Empty)
+        Assert.Equal(turned, File.ReadAllBytes(photo))
+        Member(form, "UndoClick", Nothing, EventArgs.Empty)
+        Assert.Equal(original, File.ReadAllBytes(photo))
+        Member(form, "UndoClick", Nothing, EventArgs.Empty)
+        Assert.Equal(original, File.ReadAllBytes(photo))
+
+        Member(form, "RedoClick", Nothing, EventArgs.Empty)
+        Assert.Equal(turned, File.ReadAllBytes(photo))
+        ' A new change ends what Redo could make again.
+        form.RibbonButton11.PerformClick()
+        Dim turnedBack As Byte() = File.ReadAllBytes(photo)
+        Member(form, "RedoClick", Nothing, EventArgs.Empty)
+        Assert.Equal(turnedBack, File.ReadAllBytes(photo))
+        Assert.NotEqual(turnedTwice, turnedBack)
+    End Sub
+
     <Fact>
     Public Sub ReadXmlTagValueGivesTheDefaultOnlyForAMissingElement()
         Dim doc As New XmlDocument()

@@ -67,7 +67,7 @@ Namespace Manina.Windows.Forms
         Public ReadOnly Property HasExif As Boolean
             Get
                 Try
-                    Using stream As New FileStream(FileName, FileMode.Open, FileAccess.Read), photo As Image = Image.FromStream(stream, False, False)
+                    Using photo As New Bitmap(FileName)
                         Return photo.PropertyIdList.Length > 0
                     End Using
                 Catch ex As Exception

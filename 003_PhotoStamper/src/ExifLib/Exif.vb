@@ -53,8 +53,33 @@ Namespace ExifLib
 
         Private ReadOnly photo As Bitmap
 
+        ''' <summary>
+        ''' A bitmap read from a stream carries no property items under Mono's GDI+, which reads them
+        ''' only from a file it opens itself. The main window's loadImageInMemory keeps the items of the
+        ''' photo it read, and the Exif made next on a bitmap of that size without items puts them back.
+        ''' </summary>
+        Private Shared loadedItems As PropertyItem()
+        Private Shared loadedSize As Size
+
+        Friend Shared Sub RememberItems(ByVal fileName As String)
+            loadedItems = Nothing
+            Try
+                Using photo As New Bitmap(fileName)
+                    loadedItems = photo.PropertyItems
+                    loadedSize = photo.Size
+                End Using
+            Catch ex As Exception
+            End Try
+        End Sub
+
         Public Sub New(ByVal photo As Bitmap)
             Me.photo = photo
+            If photo.PropertyIdList.Length = 0 AndAlso loadedItems IsNot Nothing AndAlso photo.Size = loadedSize Then
+                For Each item As PropertyItem In loadedItems
+                    photo.SetPropertyItem(item)
+                Next
+                loadedItems = Nothing
+            End If
         End Sub
 
         Private Function Find(ByVal id As Integer) As PropertyItem
@@ -215,7 +240,7 @@ Namespace ExifLib
             Dim dataOffset As Integer = start + 2 + 12 * items.Count + 4
             writer.Write(CShort(items.Count))
             For Each item As PropertyItem In items
-                writer.Write(CShort(item.Id))
+                writer.Write(CUShort(item.Id))
                 writer.Write(item.Type)
                 writer.Write(item.Value.Length \ typeSizes(Math.Min(CInt(item.Type), 12)))
                 If item.Value.Length > 4 Then

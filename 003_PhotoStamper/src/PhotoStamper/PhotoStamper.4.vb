@@ -577,22 +577,22 @@ Partial Public Class PhotoStamper
         UpdateStampRows(5)
     End Sub
 
-    Private Sub RotateClockwiseClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RotateClockwiseClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton13.Click
         rotateImage(RotateFlipType.Rotate90FlipNone)
     End Sub
-    Private Sub RotateClockwiseMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RotateClockwiseMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles ContextStampMenuItem.Click, PrintMenuItem.Click, ImportMenuItem.Click
         rotateImage(RotateFlipType.Rotate90FlipNone)
     End Sub
-    Private Sub RotateCounterClockwiseClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RotateCounterClockwiseClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton11.Click
         rotateImage(RotateFlipType.Rotate270FlipNone)
     End Sub
-    Private Sub RotateCounterClockwiseMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RotateCounterClockwiseMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles ContextDeleteAllMenuItem.Click, SettingsMenuItem.Click, ExportMenuItem.Click
         rotateImage(RotateFlipType.Rotate270FlipNone)
     End Sub
-    Private Sub Rotate180Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Rotate180Click(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton27.Click
         rotateImage(RotateFlipType.Rotate180FlipNone)
     End Sub
-    Private Sub Rotate180MenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Rotate180MenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles ContextOpenMenuItem.Click, HelpMenuItem.Click, ReportMenuItem.Click
         rotateImage(RotateFlipType.Rotate180FlipNone)
     End Sub
     ''' <summary>
@@ -652,7 +652,7 @@ Partial Public Class PhotoStamper
     Private Sub RefreshFoldersMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         RefreshAndLoadImages()
     End Sub
-    Private Sub RefreshFoldersButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RefreshFoldersButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonOrbMenuItem6.Click
         RefreshAndLoadImages()
     End Sub
     Private Sub CheckUpdatesButtonClick(ByVal sender As Object, ByVal e As EventArgs)

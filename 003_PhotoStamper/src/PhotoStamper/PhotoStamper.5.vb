@@ -33,14 +33,15 @@ Partial Public Class PhotoStamper
     Private ComboBoxPath, RibbonExplorerSidebar1 As ExpTreeLib.ExpTree
     Private SplitContainer1 As PictureBox
     Private RibbonButtonLockWorkspace As RibbonButton
+    Private RibbonButtonUseText As RibbonCheckBox
     Friend pictureBox1NoMetaData, ShowEngravedToolStripMenuItem As RibbonCheckBox
     Friend ListView_ThumbNails As ImageListView
+    Friend RibbonButton10, RibbonButton32, RibbonButton34, RibbonButton36, RibbonButton39, RibbonButton40, RibbonButton44, RibbonButton45,
+        RibbonButton46, RibbonButton49, RibbonButton50, RibbonButton51, RibbonButton53, RibbonButton54 As RibbonButton
 
     ' Controls the code uses that the designer does not hold.
-    Friend WithEvents RibbonButtonUseText, RibbonButtonInfoLeftTabMenu, GalleryDropDown1, ExifInfoButton, RibbonButton2, RibbonButton10,
-        RibbonButton31, RibbonButton32, RibbonButton33, RibbonButton34, RibbonButton36, RibbonButton39, RibbonButton40, RibbonButton41,
-        RibbonButton44, RibbonButton45, RibbonButton46, RibbonButton49, RibbonButton50, RibbonButton51, RibbonButton52, RibbonButton53,
-        RibbonButton54, RibbonButton55, RibbonButton69 As New RibbonButton
+    Friend WithEvents RibbonButtonInfoLeftTabMenu, GalleryDropDown1, ExifInfoButton, RibbonButton2, RibbonButton31, RibbonButton33,
+        RibbonButton41, RibbonButton52, RibbonButton55, RibbonButton69 As New RibbonButton
     Friend WithEvents RibbonTextBox2 As New RibbonTextBox
     Friend WithEvents DeleteMenuItem As New ToolStripMenuItem
 
@@ -56,7 +57,14 @@ Partial Public Class PhotoStamper
         RibbonExplorerSidebar1 = ExpTree1
         SplitContainer1 = PictureBox1
         RibbonButtonLockWorkspace = RibbonButton29
+        RibbonButtonUseText = RibbonCheckBox2
         pictureBox1NoMetaData = RibbonCheckBox1
+        ' Commands for all photos, then for the selected ones: views, select all, rotate, flip, stamp, effects.
+        RibbonButton40 = RibbonButton20 : RibbonButton46 = RibbonButton22 : RibbonButton45 = RibbonButton23 : RibbonButton10 = RibbonButton26
+        RibbonButton39 = RibbonButton6
+        RibbonButton50 = RibbonButton21 : RibbonButton51 = RibbonButton24
+        RibbonButton32 = RibbonButton13 : RibbonButton34 = RibbonButton11 : RibbonButton36 = RibbonButton27 : RibbonButton49 = RibbonButton15
+        RibbonButton44 = RibbonButton19 : RibbonButton53 = RibbonButton28 : RibbonButton54 = RibbonButton14
         ShowEngravedToolStripMenuItem = RibbonCheckBox1
         ListView_ThumbNails = ImageListView1
         StampRows = {cmbStampSpot, cmbImageSize, cmbOpenAction, RibbonComboBox1, RibbonComboBox3, RibbonComboBox5}
@@ -107,6 +115,7 @@ Partial Public Class PhotoStamper
     ''' The whole file read into memory, so the file is not kept open while the image lives.
     ''' </summary>
     Protected Friend Shared Function loadImageInMemory(ByVal fileName As String) As MemoryStream
+        Exif.RememberItems(fileName)
         Return New MemoryStream(File.ReadAllBytes(fileName))
     End Function
 
@@ -120,13 +129,12 @@ Partial Public Class PhotoStamper
         Using jpeg As New MemoryStream()
             bmp.Save(jpeg, encoder, parameters)
             Dim data As Byte() = jpeg.ToArray()
+            ' An encoder that keeps no property items leaves the EXIF segment to be written here.
+            Dim exifSegment As Byte() = New Byte() {}
+            If bmp.PropertyIdList.Length > 0 AndAlso Not (data(2) = &HFF AndAlso data(3) = &HE1) Then exifSegment = Exif.ToApp1Segment(bmp.PropertyItems)
             Using output As New FileStream(fileName, FileMode.Create)
                 output.Write(data, 0, 2)
-                ' An encoder that keeps no property items leaves the EXIF segment to be written here.
-                If bmp.PropertyIdList.Length > 0 AndAlso Not (data(2) = &HFF AndAlso data(3) = &HE1) Then
-                    Dim exifSegment As Byte() = Exif.ToApp1Segment(bmp.PropertyItems)
-                    output.Write(exifSegment, 0, exifSegment.Length)
-                End If
+                output.Write(exifSegment, 0, exifSegment.Length)
                 output.Write(data, 2, data.Length - 2)
             End Using
         End Using
@@ -228,21 +236,90 @@ Partial Public Class PhotoStamper
         If fileName.Equals(objPhotoStamper.pictureBox1fileName) Then objPhotoStamper.UpdatePictureBox1(fileName, True)
     End Sub
 
+    ''' <summary>
+    ''' Rotates every selected photo, as one step that Undo takes back.
+    ''' </summary>
     Private Sub rotateImage(ByVal fType As RotateFlipType)
-        Throw New NotImplementedException()
+        currentStep = New Dictionary(Of String, Byte())
+        For Each item As ImageListViewItem In imageInfoLoop(ImageListView1.SelectedItems.GetEnumerator, False)
+            If rotateSingleFile(item.FileName, fType) = 0 Then invalidateSingleThumbnail(item.FileName)
+        Next
+        endStep()
     End Sub
 
+    ''' <summary>
+    ''' Turns a photo upright by its EXIF orientation, then as asked, and writes it back with its
+    ''' EXIF data and quality. 0 on success, -1 when the file could not be read or written.
+    ''' </summary>
     Friend Function rotateSingleFile(ByVal fileName As String, ByVal fType As RotateFlipType) As Integer
-        Throw New NotImplementedException()
+        Try
+            Using stream As MemoryStream = loadImageInMemory(fileName), photo As New Bitmap(stream)
+                Dim original As Byte() = stream.ToArray()
+                Dim exifData As New Exif(photo)
+                fixOrientation(photo, exifData.Orientation)
+                exifData.ResetOrientation()
+                photo.RotateFlip(fType)
+                exifData.SetSizeAndThumbnail()
+                SaveJPEG(photo, fileName, exifData.GetPropertyItems().Q)
+                rememberChange(fileName, original)
+            End Using
+            Return 0
+        Catch ex As Exception
+            Return -1
+        End Try
     End Function
 
+#Region "Undo"
+    ''' <summary>
+    ''' Each step holds the content every file it rewrote had before; Undo writes those back and
+    ''' keeps what they replaced for Redo.
+    ''' </summary>
+    Private ReadOnly undoSteps As New Stack(Of Dictionary(Of String, Byte()))
+    Private ReadOnly redoSteps As New Stack(Of Dictionary(Of String, Byte()))
+    ''' <summary>
+    ''' The step that a command over several photos collects; Nothing makes each change a step.
+    ''' </summary>
+    Private currentStep As Dictionary(Of String, Byte())
+
+    Private Sub rememberChange(ByVal fileName As String, ByVal original As Byte())
+        If currentStep Is Nothing Then
+            currentStep = New Dictionary(Of String, Byte())
+            currentStep(fileName) = original
+            endStep()
+        ElseIf Not currentStep.ContainsKey(fileName) Then
+            currentStep(fileName) = original
+        End If
+    End Sub
+
+    Private Sub endStep()
+        If currentStep.Count > 0 Then
+            undoSteps.Push(currentStep)
+            redoSteps.Clear()
+        End If
+        currentStep = Nothing
+    End Sub
+
     Private Sub PerformUndo()
-        Throw New NotImplementedException()
+        If undoSteps.Count > 0 Then redoSteps.Push(restoreStep(undoSteps.Pop()))
     End Sub
 
     Private Sub PerformRedo()
-        Throw New NotImplementedException()
+        If redoSteps.Count > 0 Then undoSteps.Push(restoreStep(redoSteps.Pop()))
     End Sub
+
+    ''' <summary>
+    ''' Writes back the contents a step kept, and returns the contents they replaced.
+    ''' </summary>
+    Private Function restoreStep(ByVal changedFiles As Dictionary(Of String, Byte())) As Dictionary(Of String, Byte())
+        Dim replaced As New Dictionary(Of String, Byte())
+        For Each change As KeyValuePair(Of String, Byte()) In changedFiles
+            replaced(change.Key) = File.ReadAllBytes(change.Key)
+            File.WriteAllBytes(change.Key, change.Value)
+            invalidateSingleThumbnail(change.Key)
+        Next
+        Return replaced
+    End Function
+#End Region
 
     Private Sub PerformPaste()
         Throw New NotImplementedException()
