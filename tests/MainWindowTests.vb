@@ -147,6 +147,73 @@ Public Class MainWindowTests
         Assert.NotEqual(turnedTwice, turnedBack)
     End Sub
 
+    Private Shared Function Reddish(ByVal photo As Bitmap, ByVal area As Rectangle) As Integer
+        Dim count As Integer = 0
+        For x As Integer = area.Left To area.Right - 1
+            For y As Integer = area.Top To area.Bottom - 1
+                Dim c As Color = photo.GetPixel(x, y)
+                If c.R > 180 AndAlso c.B < 120 OrElse CInt(c.R) + c.G + c.B < 150 Then count += 1
+            Next
+        Next
+        Return count
+    End Function
+
+    <Fact>
+    Public Sub StampDrawsIntoTheCornerOfTheSelectedPhotoAndUndoTakesItBack()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim photo As String = Select1(form, "m1.jpg")
+        MakeJpeg(photo, 400, 300)
+        Dim original As Byte() = File.ReadAllBytes(photo)
+
+        form.RibbonButton19.PerformClick()
+
+        Using stamped As New Bitmap(photo)
+            Assert.Equal(New Size(400, 300), stamped.Size)
+            ' Orange text outlined in black, bottom right; the blue top right stays as it was.
+            Assert.True(Reddish(stamped, New Rectangle(200, 270, 200, 30)) > 100)
+            Assert.Equal(0, Reddish(stamped, New Rectangle(200, 0, 200, 100)))
+        End Using
+        Member(form, "UndoClick", Nothing, EventArgs.Empty)
+        Assert.Equal(original, File.ReadAllBytes(photo))
+    End Sub
+
+    <Fact>
+    Public Sub StampLocationPicksTheCorner()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim location As Reflection.FieldInfo = GetType(PhotoStamper.PhotoStamper).GetField("stampLocation", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Try
+            location.SetValue(Nothing, PhotoStamper.PhotoStamper.StampLocations.TopLeft)
+            Using photo As New Bitmap(400, 300), g As Graphics = Graphics.FromImage(photo)
+                g.Clear(Color.SteelBlue)
+                form.stampImage(False, photo, "01.02.2003 04:05", 3, Color.Orange, Color.Black)
+                Assert.True(Reddish(photo, New Rectangle(0, 0, 200, 40)) > 100)
+                Assert.Equal(0, Reddish(photo, New Rectangle(0, 150, 400, 150)))
+            End Using
+        Finally
+            location.SetValue(Nothing, PhotoStamper.PhotoStamper.StampLocations.BottomRight)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DateTakenComesFromExifElseFromTheFileTime()
+        Dim photo As String = Path.Combine(folder, "m1.jpg")
+        File.SetLastWriteTime(photo, New DateTime(2018, 3, 4, 5, 6, 7))
+        Using image As New Bitmap(photo)
+            Assert.Equal(New DateTime(2018, 3, 4, 5, 6, 7), PhotoStamper.PhotoStamper.dateTaken(image, photo))
+            Dim taken As Imaging.PropertyItem = CType(Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(Imaging.PropertyItem)), Imaging.PropertyItem)
+            taken.Id = &H9003
+            taken.Type = 2
+            taken.Value = Text.Encoding.ASCII.GetBytes("2020:05:17 14:30:00" & vbNullChar)
+            taken.Len = taken.Value.Length
+            image.SetPropertyItem(taken)
+            Assert.Equal(New DateTime(2020, 5, 17, 14, 30, 0), PhotoStamper.PhotoStamper.dateTaken(image, photo))
+            ' The stamp shows it in the date and time formats of the options.
+            Dim form As PhotoStamper.PhotoStamper = Start()
+            Assert.Equal("17.05.2020 14:30", Member(form, "infoValue", image, photo, "Date Taken"))
+            Assert.Equal("400 x 300", Member(form, "infoValue", New Bitmap(400, 300), photo, "Dimensions"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ReadXmlTagValueGivesTheDefaultOnlyForAMissingElement()
         Dim doc As New XmlDocument()

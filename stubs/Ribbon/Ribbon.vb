@@ -235,7 +235,7 @@ Namespace System.Windows.Forms
 
         Protected Overrides Function CreateView() As Control
             Dim button As New Button With {.AutoSize = True, .TextImageRelation = TextImageRelation.ImageBeforeText,
-                .ImageAlign = ContentAlignment.MiddleLeft, .FlatStyle = FlatStyle.Flat, .Margin = New Padding(1)}
+                .ImageAlign = ContentAlignment.MiddleLeft, .FlatStyle = FlatStyle.Flat, .Margin = New Padding(0)}
             button.FlatAppearance.BorderSize = 0
             AddHandler button.Click, Sub() OnViewClick(button)
             Return button
@@ -278,7 +278,7 @@ Namespace System.Windows.Forms
         Inherits RibbonItem
 
         Protected Overrides Function CreateView() As Control
-            Return New Label With {.AutoSize = True, .Margin = New Padding(3, 6, 3, 3)}
+            Return New Label With {.AutoSize = True, .Margin = New Padding(3, 5, 3, 0)}
         End Function
     End Class
 
@@ -310,7 +310,7 @@ Namespace System.Windows.Forms
         Public Property CheckedGroup As String
 
         Protected Overrides Function CreateView() As Control
-            Dim box As New CheckBox With {.AutoSize = True}
+            Dim box As New CheckBox With {.AutoSize = True, .Margin = New Padding(3, 0, 3, 0)}
             AddHandler box.CheckedChanged, Sub()
                                                If box.Checked = Checked Then Return
                                                Checked = box.Checked
@@ -418,6 +418,9 @@ Namespace System.Windows.Forms
         Protected Overrides Function CreateView() As Control
             Dim box As New ComboBox With {.Width = 120}
             AddHandler box.TextChanged, Sub() TextBoxText = box.Text
+            AddHandler box.SelectedIndexChanged, Sub()
+                                                     If box.SelectedIndex >= 0 Then TextBoxText = DropDownItems(box.SelectedIndex).Text
+                                                 End Sub
             AddHandler box.SelectionChangeCommitted, Sub()
                                                          If box.SelectedIndex < 0 Then Return
                                                          TextBoxText = DropDownItems(box.SelectedIndex).Text

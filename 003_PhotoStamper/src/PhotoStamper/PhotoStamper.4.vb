@@ -521,27 +521,27 @@ Partial Public Class PhotoStamper
 #Region "Ribbon Events"
 
 
-    Private Sub StampRow0Changed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow0Changed(ByVal sender As Object, ByVal e As EventArgs) Handles cmbStampSpot.TextBoxTextChanged
         UpdateStampRows(0)
     End Sub
 
-    Private Sub StampRow1Changed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow1Changed(ByVal sender As Object, ByVal e As EventArgs) Handles cmbImageSize.TextBoxTextChanged
         UpdateStampRows(1)
     End Sub
 
-    Private Sub StampRow2Changed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow2Changed(ByVal sender As Object, ByVal e As EventArgs) Handles cmbOpenAction.TextBoxTextChanged
         UpdateStampRows(2)
     End Sub
 
-    Private Sub StampRow3Changed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow3Changed(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonComboBox1.TextBoxTextChanged
         UpdateStampRows(3)
     End Sub
 
-    Private Sub StampRow4Changed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow4Changed(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonComboBox3.TextBoxTextChanged
         UpdateStampRows(4)
     End Sub
 
-    Private Sub StampRow5Changed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow5Changed(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonComboBox5.TextBoxTextChanged
         UpdateStampRows(5)
     End Sub
 
@@ -553,27 +553,27 @@ Partial Public Class PhotoStamper
         UpdateStampRows(7)
     End Sub
 
-    Private Sub StampRow0DropDownChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow0DropDownChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbStampSpot.DropDownItemClicked
         UpdateStampRows(0)
     End Sub
 
-    Private Sub StampRow1DropDownChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow1DropDownChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbImageSize.DropDownItemClicked
         UpdateStampRows(1)
     End Sub
 
-    Private Sub StampRow2DropDownChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow2DropDownChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbOpenAction.DropDownItemClicked
         UpdateStampRows(2)
     End Sub
 
-    Private Sub StampRow3DropDownChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow3DropDownChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonComboBox1.DropDownItemClicked
         UpdateStampRows(3)
     End Sub
 
-    Private Sub StampRow4DropDownChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow4DropDownChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonComboBox3.DropDownItemClicked
         UpdateStampRows(4)
     End Sub
 
-    Private Sub StampRow5DropDownChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampRow5DropDownChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonComboBox5.DropDownItemClicked
         UpdateStampRows(5)
     End Sub
 
@@ -598,7 +598,7 @@ Partial Public Class PhotoStamper
     ''' <summary>
     ''' StampButtonClick receives Nothing for both arguments, so it must not rely on them.
     ''' </summary>
-    Private Sub StampOperationClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StampOperationClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton19.Click
         StampButtonClick(Nothing, Nothing)
     End Sub
     Private Sub UndoClick(ByVal sender As Object, ByVal e As EventArgs)

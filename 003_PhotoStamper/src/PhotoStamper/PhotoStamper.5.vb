@@ -71,6 +71,14 @@ Partial Public Class PhotoStamper
         StampRowsTxt = {cmbStampFont, cmbDefaultImageSize, cmbDeleteAction, RibbonComboBox2, RibbonComboBox4, RibbonComboBox6}
         StampRowsTxtLbl = {RibbonLabel13, RibbonLabel21, RibbonLabel2, RibbonLabel5, RibbonLabel7, RibbonLabel9}
         StampRowsGrp = {RibbonItemGroup2, RibbonItemGroup3, RibbonItemGroup4, RibbonItemGroup5, RibbonItemGroup6, RibbonItemGroup7}
+        ' The first stamp row offers the details shown and a text of the user's own; each row passes the rest on.
+        For i As Integer = 0 To showInfo.GetLength(0) - 1
+            If CBool(showInfo(i, 1)) Then StampRows(0).DropDownItems.Add(New RibbonButton(showInfo(i, 0)))
+        Next
+        StampRows(0).DropDownItems.Add(New RibbonButton(My.Resources.PhotoStamper_TextSnapDisplay))
+        For i As Short = 0 To StampRows.Length - 1
+            UpdateStampRows(i)
+        Next
         textBoxRename = New TextBox With {.Visible = False}
         ImageListView1.Controls.Add(textBoxRename)
         ImageListView1.ContextMenuStrip = ThumbnailContextMenu
@@ -325,13 +333,137 @@ Partial Public Class PhotoStamper
         Throw New NotImplementedException()
     End Sub
 
+#Region "Stamp"
+    ''' <summary>
+    ''' The EXIF tag of each showInfo row, in the order of defaultShowInfo; 0 marks the rows worked
+    ''' out otherwise (file name, date taken, dimensions, GPS position).
+    ''' </summary>
+    Private Shared ReadOnly infoTags As Integer() = {0, 0, &H10F, &H110, 0, &H829A, &H829D, &H8827, &H920A, &H9209, &H8822, &H9207,
+        &HA403, 0, 0, &H112, &H11A, &H131, &H13B, &H8298, &H9C9B, &H10E}
+
+    ''' <summary>
+    ''' Stamps every selected photo upright and writes it back with its EXIF data, as one step that
+    ''' Undo takes back.
+    ''' </summary>
     Private Sub StampButtonClick(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        currentStep = New Dictionary(Of String, Byte())
+        For Each item As ImageListViewItem In imageInfoLoop(ImageListView1.SelectedItems.GetEnumerator, False)
+            Try
+                Using stream As MemoryStream = loadImageInMemory(item.FileName), photo As New Bitmap(stream)
+                    Dim exifData As New Exif(photo)
+                    fixOrientation(photo, exifData.Orientation)
+                    exifData.ResetOrientation()
+                    exifData.SetSizeAndThumbnail()
+                    stampImage(photo, item.FileName)
+                    SaveJPEG(photo, item.FileName, exifData.GetPropertyItems().Q)
+                    rememberChange(item.FileName, stream.ToArray())
+                End Using
+                invalidateSingleThumbnail(item.FileName)
+            Catch ex As Exception
+                MessageBox.Show(Me, ex.Message, My.Resources.PhotoStamper_StampError, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
+        Next
+        endStep()
     End Sub
 
+    ''' <summary>
+    ''' Draws the stamp of a photo onto it: the date and time it was taken, then, with Use Text, the
+    ''' details and texts the stamp rows name.
+    ''' </summary>
     Friend Function stampImage(ByVal photo As Image, ByVal fileName As String) As Image
-        Throw New NotImplementedException()
+        Dim lines As New List(Of String)
+        lines.Add(dateTaken(photo, fileName).ToString(dateFormat & " " & timeFormat, culture))
+        If RibbonButtonUseText.Checked Then
+            For i As Integer = 0 To StampRows.Length - 1
+                Dim row As String = StampRows(i).TextBoxText
+                If row.ToLower() = My.Resources.PhotoStamper_TextSnapDisplay Then
+                    lines.Add(StampRowsTxt(i).TextBoxText)
+                ElseIf row.Length > 0 Then
+                    lines.Add(infoValue(photo, fileName, row))
+                End If
+            Next
+        End If
+        Return stampImage(False, DirectCast(photo, Bitmap), String.Join(vbLf, lines.Where(Function(line) line.Length > 0)),
+            CShort(outlineMethod), textColor, outlineColor)
     End Function
+
+    ''' <summary>
+    ''' Draws text in the stamp's corner, stampFontSize percent of a twentieth of the photo's shorter
+    ''' side high (a quarter of a preview's height): outline method 0 plain, 1 shadowed, 2 thin and
+    ''' 3 thick outline.
+    ''' </summary>
+    Friend Function stampImage(ByVal preview As Boolean, ByVal photo As Bitmap, ByVal text As String, ByVal method As Short,
+                               ByVal foreColor As Color, ByVal outline As Color) As Bitmap
+        Dim emSize As Single = CSng(If(preview, photo.Height / 4, Math.Min(photo.Width, photo.Height) / 20) * stampFontSize / 100)
+        Dim left As Boolean = stampLocation = StampLocations.TopLeft OrElse stampLocation = StampLocations.BottomLeft
+        Dim top As Boolean = stampLocation = StampLocations.TopLeft OrElse stampLocation = StampLocations.TopRight
+        Using g As Graphics = Graphics.FromImage(photo), textPath As New Drawing2D.GraphicsPath(), format As New StringFormat()
+            g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+            format.Alignment = If(left, StringAlignment.Near, StringAlignment.Far)
+            format.LineAlignment = If(top, StringAlignment.Near, StringAlignment.Far)
+            Dim margin As Single = emSize / 2
+            textPath.AddString(text, New FontFamily("Arial"), FontStyle.Bold, emSize,
+                New RectangleF(margin, margin, photo.Width - 2 * margin, photo.Height - 2 * margin), format)
+            Select Case method
+                Case 1
+                    Using shadow As Drawing2D.GraphicsPath = CType(textPath.Clone(), Drawing2D.GraphicsPath), brush As New SolidBrush(outline)
+                        shadow.Transform(New Drawing2D.Matrix(1, 0, 0, 1, emSize / 12, emSize / 12))
+                        g.FillPath(brush, shadow)
+                    End Using
+                Case 2, 3
+                    Using pen As New Pen(outline, emSize / If(method = 2, 12, 6)) With {.LineJoin = Drawing2D.LineJoin.Round}
+                        g.DrawPath(pen, textPath)
+                    End Using
+            End Select
+            Using brush As New SolidBrush(foreColor)
+                g.FillPath(brush, textPath)
+            End Using
+        End Using
+        Return photo
+    End Function
+
+    ''' <summary>
+    ''' When the photo was taken by its EXIF data, else the time its file was last written.
+    ''' </summary>
+    Friend Shared Function dateTaken(ByVal photo As Image, ByVal fileName As String) As DateTime
+        For Each tag As Integer In {&H9003, &H132}
+            If Array.IndexOf(photo.PropertyIdList, tag) > -1 Then
+                Dim taken As DateTime
+                If DateTime.TryParseExact(System.Text.Encoding.ASCII.GetString(photo.GetPropertyItem(tag).Value).TrimEnd(vbNullChar),
+                        "yyyy:MM:dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, taken) Then Return taken
+            End If
+        Next
+        Return File.GetLastWriteTime(fileName)
+    End Function
+
+    ''' <summary>
+    ''' A detail of the photo by its showInfo name, as text.
+    ''' </summary>
+    Private Shared Function infoValue(ByVal photo As Image, ByVal fileName As String, ByVal name As String) As String
+        Dim row As Integer = Enumerable.Range(0, defaultShowInfo.GetLength(0)).FirstOrDefault(Function(i) defaultShowInfo(i, 0) = name)
+        Select Case row
+            Case 0 : Return Path.GetFileName(fileName)
+            Case 1 : Return dateTaken(photo, fileName).ToString(dateFormat & " " & timeFormat, culture)
+            Case 4 : Return photo.Width & " x " & photo.Height
+            Case 13 : Return New Exif(DirectCast(photo, Bitmap)).GpsLatitude
+            Case 14 : Return New Exif(DirectCast(photo, Bitmap)).GpsLongitude
+        End Select
+        If Array.IndexOf(photo.PropertyIdList, infoTags(row)) = -1 Then Return String.Empty
+        Dim item As Imaging.PropertyItem = photo.GetPropertyItem(infoTags(row))
+        Select Case item.Type
+            Case 1 : Return System.Text.Encoding.Unicode.GetString(item.Value).TrimEnd(vbNullChar)
+            Case 2 : Return System.Text.Encoding.ASCII.GetString(item.Value).TrimEnd(vbNullChar)
+            Case 3 : Return BitConverter.ToUInt16(item.Value, 0).ToString()
+            Case 4 : Return BitConverter.ToUInt32(item.Value, 0).ToString()
+            Case 5, 10
+                Dim numerator As Long = BitConverter.ToInt32(item.Value, 0), denominator As Long = BitConverter.ToInt32(item.Value, 4)
+                If denominator = 0 Then Return numerator.ToString()
+                If Math.Abs(numerator) < denominator Then Return "1/" & Math.Round(denominator / numerator)
+                Return (numerator / denominator).ToString("0.#", culture)
+        End Select
+        Return String.Empty
+    End Function
+#End Region
 
 End Class
 End Namespace
