@@ -214,6 +214,64 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Pastes a file list through the paste button, answering each overwrite question as given.
+    ''' </summary>
+    Private Function PasteAnswering(ByVal form As PhotoStamper.PhotoStamper, ByVal files As String(), ByVal answer As Func(Of PhotoStamper.MessageBoxPro, Button)) As Integer
+        Dim list As New Specialized.StringCollection()
+        list.AddRange(files)
+        Clipboard.SetFileDropList(list)
+        Dim asked As Integer = 0
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each question As PhotoStamper.MessageBoxPro In Application.OpenForms.OfType(Of PhotoStamper.MessageBoxPro)().ToList()
+                                           asked += 1
+                                           answer(question).PerformClick()
+                                       Next
+                                   End Sub
+            timer.Start()
+            form.RibbonButton18.PerformClick()
+        End Using
+        Return asked
+    End Function
+
+    <Fact>
+    Public Sub PasteCopiesThePhotosAndAsksBeforeOverwriting()
+        Dim source As String = NewFolder()
+        Dim files As String() = {"s1.jpg", "s2.jpg", "s3.jpeg", "notes.txt"}.Select(Function(name) Path.Combine(source, name)).ToArray()
+        For Each file As String In files.Take(3)
+            MakeJpeg(file, 30, 20)
+        Next
+        IO.File.WriteAllText(files(3), "not a photo")
+        ' Not a JPEG, and a photo pasted onto itself, are passed over.
+        Dim pasted As String() = files.Concat({Path.Combine(folder, "m1.jpg")}).ToArray()
+        Dim target As Func(Of String, String) = Function(name) Path.Combine(folder, name)
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        ' One round a kind of answer: the number of questions, whether s1 and s2 were replaced, whether s3 came.
+        Dim round As Func(Of Func(Of PhotoStamper.MessageBoxPro, Button), Tuple(Of Integer, Boolean, Boolean)) =
+            Function(answer)
+                For Each name As String In {"s1.jpg", "s2.jpg"}
+                    MakeJpeg(target(name), 10, 10)
+                Next
+                IO.File.Delete(target("s3.jpeg"))
+                Dim asked As Integer = PasteAnswering(form, pasted, answer)
+                Return Tuple.Create(asked, IO.File.ReadAllBytes(target("s1.jpg")).SequenceEqual(IO.File.ReadAllBytes(files(0))) AndAlso
+                    IO.File.ReadAllBytes(target("s2.jpg")).SequenceEqual(IO.File.ReadAllBytes(files(1))), IO.File.Exists(target("s3.jpeg")))
+            End Function
+        Try
+            Assert.Equal(Tuple.Create(1, True, True), round(Function(q) q.YesAll_Button))
+            Assert.Contains(target("s3.jpeg"), form.ImageListView1.SelectedItems.Cast(Of Manina.Windows.Forms.ImageListViewItem).Select(Function(i) i.FileName))
+            Assert.Equal(Tuple.Create(1, False, True), round(Function(q) q.NoAll_Button))
+            Assert.Equal(Tuple.Create(2, False, True), round(Function(q) q.No_Button))
+            Assert.Equal(Tuple.Create(1, False, False), round(Function(q) q.Cancel_Button))
+            Assert.False(IO.File.Exists(target("notes.txt")))
+        Finally
+            For Each name As String In {"s1.jpg", "s2.jpg", "s3.jpeg"}
+                IO.File.Delete(target(name))
+            Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ReadXmlTagValueGivesTheDefaultOnlyForAMissingElement()
         Dim doc As New XmlDocument()

@@ -613,10 +613,10 @@ Partial Public Class PhotoStamper
     Private Sub RedoMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         PerformRedo()
     End Sub
-    Private Sub PasteClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PasteClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton18.Click
         PerformPaste()
     End Sub
-    Private Sub PasteMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PasteMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles ContextPasteMenuItem.Click, EraseMenuItem.Click, DownloadMenuItem.Click
         PerformPaste()
     End Sub
     Private Sub OpenEditorClick(ByVal sender As Object, ByVal e As EventArgs)

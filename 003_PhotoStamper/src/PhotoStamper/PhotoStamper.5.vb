@@ -36,12 +36,11 @@ Partial Public Class PhotoStamper
     Private RibbonButtonUseText As RibbonCheckBox
     Friend pictureBox1NoMetaData, ShowEngravedToolStripMenuItem As RibbonCheckBox
     Friend ListView_ThumbNails As ImageListView
-    Friend RibbonButton10, RibbonButton32, RibbonButton34, RibbonButton36, RibbonButton39, RibbonButton40, RibbonButton44, RibbonButton45,
+    Friend RibbonButton10, RibbonButton32, RibbonButton33, RibbonButton34, RibbonButton36, RibbonButton39, RibbonButton40, RibbonButton44, RibbonButton45,
         RibbonButton46, RibbonButton49, RibbonButton50, RibbonButton51, RibbonButton53, RibbonButton54 As RibbonButton
 
     ' Controls the code uses that the designer does not hold.
-    Friend WithEvents RibbonButtonInfoLeftTabMenu, GalleryDropDown1, ExifInfoButton, RibbonButton2, RibbonButton31, RibbonButton33,
-        RibbonButton41, RibbonButton52, RibbonButton55, RibbonButton69 As New RibbonButton
+    Friend WithEvents RibbonButtonInfoLeftTabMenu, GalleryDropDown1, ExifInfoButton, RibbonButton2, RibbonButton31, RibbonButton41, RibbonButton52, RibbonButton55, RibbonButton69 As New RibbonButton
     Friend WithEvents RibbonTextBox2 As New RibbonTextBox
     Friend WithEvents DeleteMenuItem As New ToolStripMenuItem
 
@@ -61,7 +60,7 @@ Partial Public Class PhotoStamper
         pictureBox1NoMetaData = RibbonCheckBox1
         ' Commands for all photos, then for the selected ones: views, select all, rotate, flip, stamp, effects.
         RibbonButton40 = RibbonButton20 : RibbonButton46 = RibbonButton22 : RibbonButton45 = RibbonButton23 : RibbonButton10 = RibbonButton26
-        RibbonButton39 = RibbonButton6
+        RibbonButton39 = RibbonButton6 : RibbonButton33 = RibbonButton18
         RibbonButton50 = RibbonButton21 : RibbonButton51 = RibbonButton24
         RibbonButton32 = RibbonButton13 : RibbonButton34 = RibbonButton11 : RibbonButton36 = RibbonButton27 : RibbonButton49 = RibbonButton15
         RibbonButton44 = RibbonButton19 : RibbonButton53 = RibbonButton28 : RibbonButton54 = RibbonButton14
@@ -329,8 +328,17 @@ Partial Public Class PhotoStamper
     End Function
 #End Region
 
+    ''' <summary>
+    ''' Copies the photos of a file list on the clipboard, as Explorer's Copy leaves it, into the folder shown.
+    ''' </summary>
     Private Sub PerformPaste()
-        Throw New NotImplementedException()
+        Dim files As String() = If(Clipboard.GetFileDropList(), New Specialized.StringCollection()).Cast(Of String)().ToArray()
+        ' A file manager of this desktop leaves its list as text/uri-list, which arrives as text.
+        If files.Length = 0 AndAlso Clipboard.ContainsText() Then
+            files = Clipboard.GetText().Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries) _
+                .Where(Function(line) line.StartsWith("file://")).Select(Function(line) New Uri(line).LocalPath).ToArray()
+        End If
+        If files.Length > 0 Then ImportFiles(files)
     End Sub
 
 #Region "Stamp"
