@@ -273,6 +273,31 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub PhotoViewerStepsRoundAndDeletesToTheRecycleBin()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim photos As ArrayList = Member(form, "imageInfoLoop", form.ImageListView1.Items.GetEnumerator(), False)
+        Dim last As Short = CShort(photos.Count - 1)
+        Using viewer As New PhotoViewer(last, False, photos)
+            viewer.Show()
+            Dim press As Action(Of Keys) = Sub(key) Member(viewer, "PhotoViewer_KeyDown", viewer, New KeyEventArgs(key))
+            press(Keys.Right)
+            Assert.Equal(0S, Member(viewer, "CurrentImageIndex"))
+            press(Keys.Left)
+            press(Keys.PageUp)
+            Assert.Equal(CShort(last - 1), Member(viewer, "CurrentImageIndex"))
+
+            press(Keys.Down)
+            Dim deleted As String = DirectCast(photos(last), Manina.Windows.Forms.ImageListViewItem).FileName
+            press(Keys.Delete)
+            Assert.False(File.Exists(deleted))
+            Assert.True(File.Exists(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "Trash", "files", Path.GetFileName(deleted))))
+            ' The main window's list loses the photo too, and the viewer wraps to the first.
+            Assert.Equal(last, CShort(form.ImageListView1.Items.Count))
+            Assert.Equal(0S, Member(viewer, "CurrentImageIndex"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadXmlTagValueGivesTheDefaultOnlyForAMissingElement()
         Dim doc As New XmlDocument()
         doc.LoadXml("<Settings><Empty /><Name>Camera</Name></Settings>")

@@ -138,7 +138,7 @@ Public NotInheritable Class PhotoViewer
         If PhotoStamper.PhotoStamper.objPhotoStamper.pictureBox1NoMetaData.Checked Then
             ' Stamps a copy so the cached bitmap stays unstamped for later redraws. The copy does
             ' not carry the property items, hence the loop.
-            Dim objImage As New Bitmap(currentImage)
+            Dim objImage As Bitmap = currentImage.Clone()
             Dim items As Imaging.PropertyItem() = currentImage.PropertyItems
             ' loop through each property item and add to the image
             For i As Short = 0 To items.Length - 1
@@ -241,7 +241,7 @@ Public NotInheritable Class PhotoViewer
 
     Private Sub ExifMenuItem_Click(sender As Object, e As EventArgs) Handles ExifMenuItem.Click
         ToggleMouse(True)
-        Dim frmExif As New PhotoInfoForm(thumbnailCollection(CurrentImageIndex).imageData)
+        Dim frmExif As New PhotoStamper.ExifWindow(thumbnailCollection(CurrentImageIndex).imageData)
         ' The thumbnail is reread only when the dialog reports the data was changed.
         If frmExif.ShowDialog = DialogResult.Yes Then
             thumbnailCollection(CurrentImageIndex).Refresh()

@@ -40,6 +40,7 @@ Namespace ExpTreeLib
 
         Private ReadOnly tree As New TreeView With {.Dock = DockStyle.Fill, .HideSelection = False}
         Private _startUpDirectory As StartDir
+        Private refreshing As Boolean
 
         Public Event ExpTreeNodeSelected(ByVal SelPath As String, ByVal Item As CShItem)
 
@@ -49,7 +50,9 @@ Namespace ExpTreeLib
         Public Sub New()
             Controls.Add(tree)
             AddHandler tree.BeforeExpand, Sub(sender, e) ShowSubfolders(e.Node)
-            AddHandler tree.AfterSelect, Sub(sender, e) RaiseEvent ExpTreeNodeSelected(SelectedItem.Path, SelectedItem)
+            AddHandler tree.AfterSelect, Sub(sender, e)
+                                             If Not refreshing Then RaiseEvent ExpTreeNodeSelected(SelectedItem.Path, SelectedItem)
+                                         End Sub
             ShowRoots()
         End Sub
 
@@ -108,13 +111,14 @@ Namespace ExpTreeLib
         ''' <summary>
         ''' Reads the folders again, keeping the selected one.
         ''' </summary>
-        Public Overrides Sub Refresh()
+        Public Shadows Sub Refresh()
             Dim selected As CShItem = SelectedItem
+            refreshing = True
             tree.BeginUpdate()
             ShowRoots()
-            If selected IsNot Nothing AndAlso Not ExpandANode(selected.Path, False) Then selected = Nothing
+            If selected IsNot Nothing AndAlso ExpandANode(selected.Path, False) Then tree.SelectedNode = FindNode(tree.Nodes, selected.Path)
             tree.EndUpdate()
-            If selected IsNot Nothing Then tree.SelectedNode = FindNode(tree.Nodes, selected.Path)
+            refreshing = False
             MyBase.Refresh()
         End Sub
 

@@ -48,7 +48,7 @@ Namespace Manina.Windows.Forms
 
         Public ReadOnly Property Index As Integer
             Get
-                Return Entry.Index
+                Return If(Owner Is Nothing, -1, Owner.BaseItems.IndexOf(Entry))
             End Get
         End Property
 

@@ -237,29 +237,35 @@ Namespace System.Windows.Forms
             Dim button As New Button With {.AutoSize = True, .TextImageRelation = TextImageRelation.ImageBeforeText,
                 .ImageAlign = ContentAlignment.MiddleLeft, .FlatStyle = FlatStyle.Flat, .Margin = New Padding(0)}
             button.FlatAppearance.BorderSize = 0
-            AddHandler button.Click, Sub() OnViewClick(button)
-            Return button
+            If Style = RibbonButtonStyle.Normal OrElse Style = RibbonButtonStyle.DropDownListItem Then
+                AddHandler button.Click, Sub() PerformClick()
+                Return button
+            End If
+            ' A drop-down button opens its items; a split button does its own action and opens its
+            ' items from the arrow beside it.
+            Dim arrow As New Button With {.Text = "▾", .AutoSize = True, .FlatStyle = FlatStyle.Flat, .Margin = New Padding(0)}
+            arrow.FlatAppearance.BorderSize = 0
+            AddHandler arrow.Click, Sub() ShowDropDown(arrow)
+            AddHandler button.Click, Sub() If Style = RibbonButtonStyle.SplitDropDown Then PerformClick() Else ShowDropDown(button)
+            Dim pair As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .Margin = New Padding(0)}
+            pair.Controls.Add(button)
+            pair.Controls.Add(arrow)
+            Return pair
         End Function
 
-        ''' <summary>
-        ''' A button with drop-down items opens them; a split button also does its own action.
-        ''' </summary>
-        Private Sub OnViewClick(ByVal button As Control)
-            If DropDownItems.Count > 0 AndAlso Style <> RibbonButtonStyle.Normal Then
-                Dim menu As New ContextMenuStrip()
-                For Each item As RibbonItem In DropDownItems
-                    menu.Items.Add(item.CreateMenuItem())
-                Next
-                menu.Show(button, New Point(0, button.Height))
-                If Style <> RibbonButtonStyle.SplitDropDown Then Return
-            End If
-            PerformClick()
+        Private Sub ShowDropDown(ByVal under As Control)
+            Dim menu As New ContextMenuStrip()
+            For Each item As RibbonItem In DropDownItems
+                menu.Items.Add(item.CreateMenuItem())
+            Next
+            menu.Show(under, New Point(0, under.Height))
         End Sub
 
         Protected Overrides Sub UpdateView()
             MyBase.UpdateView()
             If view Is Nothing Then Return
-            Dim button As Button = DirectCast(view, Button)
+            Dim button As Button = If(TryCast(view, Button), DirectCast(view.Controls(0), Button))
+            button.Text = Text
             button.Image = If(SmallImage, Image)
             button.BackColor = If(Checked, SystemColors.GradientActiveCaption, Color.Transparent)
             button.FlatAppearance.BorderSize = If(Checked, 1, 0)

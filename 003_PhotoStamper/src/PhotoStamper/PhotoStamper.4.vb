@@ -619,31 +619,31 @@ Partial Public Class PhotoStamper
     Private Sub PasteMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles ContextPasteMenuItem.Click, EraseMenuItem.Click, DownloadMenuItem.Click
         PerformPaste()
     End Sub
-    Private Sub OpenEditorClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenEditorClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton20.Click
         ShowPhotoEditor(False)
     End Sub
     Private Sub OpenEditorMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         ShowPhotoEditor(False)
     End Sub
-    Private Sub OpenEditorButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenEditorButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton22.Click
         ShowPhotoEditor(False)
     End Sub
-    Private Sub OpenSelectedClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenSelectedClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton23.Click
         ShowPhotoEditor(True)
     End Sub
-    Private Sub OpenSelectedMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenSelectedMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles SlideShowToolStripMenuItem.Click, RibbonOrbMenuItem11.Click
         ShowPhotoEditor(True)
     End Sub
-    Private Sub OpenSelectedButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenSelectedButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton26.Click
         ShowPhotoEditor(True)
     End Sub
-    Private Sub ShowSelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowSelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton21.Click
         ShowSelectedPhotoEditor(False)
     End Sub
     Private Sub ShowSelectionMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         ShowSelectedPhotoEditor(False)
     End Sub
-    Private Sub ShowSelectionAllClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowSelectionAllClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton24.Click
         ShowSelectedPhotoEditor(True)
     End Sub
     Private Sub RefreshFoldersClick(ByVal sender As Object, ByVal e As EventArgs)
