@@ -56,10 +56,11 @@ Namespace ExifLib
         ''' <summary>
         ''' A bitmap read from a stream carries no property items under Mono's GDI+, which reads them
         ''' only from a file it opens itself. The main window's loadImageInMemory keeps the items of the
-        ''' photo it read, and the Exif made next on a bitmap of that size without items puts them back.
+        ''' photo it read, and the Exif made next on that thread on a bitmap of that size without items puts
+        ''' them back.
         ''' </summary>
-        Private Shared loadedItems As PropertyItem()
-        Private Shared loadedSize As Size
+        <ThreadStatic()> Private Shared loadedItems As PropertyItem()
+        <ThreadStatic()> Private Shared loadedSize As Size
 
         Friend Shared Sub RememberItems(ByVal fileName As String)
             loadedItems = Nothing

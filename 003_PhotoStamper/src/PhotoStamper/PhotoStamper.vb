@@ -98,46 +98,46 @@ Partial Public Class PhotoStamper
     ''' common copy. textColor and outlineColor depend on the defaults declared above. If those
     ''' declarations moved below, both would start as Color.Empty.
     ''' </summary>
-    Shared textColor As Color = defaultTextColor
-    Shared outlineColor As Color = defaultOutlineColor
-    Shared outlineMethod As Integer = 3
-    Shared dateFormat As String = StringLookup.Lookup(698428862)
-    Shared timeFormat As String = StringLookup.Lookup(698428456)
-    Shared useRecycleBin As Boolean = True
-    Shared gpsInfoFormat As Integer = 0
-    Shared stampFontSize As Integer = 100
+    Friend Shared textColor As Color = defaultTextColor
+    Friend Shared outlineColor As Color = defaultOutlineColor
+    Friend Shared outlineMethod As Integer = 3
+    Friend Shared dateFormat As String = StringLookup.Lookup(698428862)
+    Friend Shared timeFormat As String = StringLookup.Lookup(698428456)
+    Friend Shared useRecycleBin As Boolean = True
+    Friend Shared gpsInfoFormat As Integer = 0
+    Friend Shared stampFontSize As Integer = 100
     Friend Shared slideShowInterval As Integer = 10000
     ''' <summary>
     ''' These are untyped ArrayLists, so their items come back as Object and must be cast by the
     ''' reader.
     ''' </summary>
-    Shared cameraNames As New ArrayList
-    Shared cameraPaths As New ArrayList
-    Shared cameraSubdirs As New ArrayList
-    Shared cameraDelete As New ArrayList
+    Friend Shared cameraNames As New ArrayList
+    Friend Shared cameraPaths As New ArrayList
+    Friend Shared cameraSubdirs As New ArrayList
+    Friend Shared cameraDelete As New ArrayList
 
 #End Region
 
 #Region "Import"
-    Shared createSubfolder As Boolean = True
-    Shared engraveDownloading As Boolean = False
-    Shared engraveMastering As Boolean = False
-    Shared fileNameFormat As String = StringLookup.Lookup(698428543)
+    Friend Shared createSubfolder As Boolean = True
+    Friend Shared engraveDownloading As Boolean = False
+    Friend Shared engraveMastering As Boolean = False
+    Friend Shared fileNameFormat As String = StringLookup.Lookup(698428543)
     ''' <summary>
     ''' downloadPath and outputPath start from the same lookup entry, so they are equal until one is
     ''' changed.
     ''' </summary>
-    Shared downloadPath As String = StringLookup.Lookup(698422912)
-    Shared outputPath As String = StringLookup.Lookup(698422912)
-    Shared rotatePortraitPictures As Boolean = False
-    Shared previewDownload As Boolean = True
-    Shared openDownloadedFolder As Boolean = True
-    Shared mergeRibbons As Boolean = False
-    Shared updatePeriod As Integer = 1
-    Shared stampLocation As StampLocations = StampLocations.BottomRight
-    Shared qualitySize As Integer = 1
-    Shared printBorderless As Boolean = True
-    Shared printEngrave As Boolean = True
+    Friend Shared downloadPath As String = StringLookup.Lookup(698422912)
+    Friend Shared outputPath As String = StringLookup.Lookup(698422912)
+    Friend Shared rotatePortraitPictures As Boolean = False
+    Friend Shared previewDownload As Boolean = True
+    Friend Shared openDownloadedFolder As Boolean = True
+    Friend Shared mergeRibbons As Boolean = False
+    Friend Shared updatePeriod As Integer = 1
+    Friend Shared stampLocation As StampLocations = StampLocations.BottomRight
+    Friend Shared qualitySize As Integer = 1
+    Friend Shared printBorderless As Boolean = True
+    Friend Shared printEngrave As Boolean = True
     ''' <summary>
     ''' Cloning gives showInfo its own array, so toggling an entry never alters defaultShowInfo, and
     ''' the defaults stay available for a reset. The clone is shallow, but the elements are
@@ -145,9 +145,9 @@ Partial Public Class PhotoStamper
     ''' are initialized in declaration order; otherwise it would still be Nothing here and the type
     ''' initializer would fail.
     ''' </summary>
-    Shared showInfo(,) As String = DirectCast(defaultShowInfo.Clone, String(,))
-    Shared downloadToCurrentFolder As Boolean = False
-    Shared OptionsTab As Integer = 0
+    Friend Shared showInfo(,) As String = DirectCast(defaultShowInfo.Clone, String(,))
+    Friend Shared downloadToCurrentFolder As Boolean = False
+    Friend Shared OptionsTab As Integer = 0
 
 #End Region
 
@@ -157,15 +157,15 @@ Partial Public Class PhotoStamper
     ''' This stays Nothing until something assigns it, and invoking it before then throws
     ''' NullReferenceException.
     ''' </summary>
-    Shared activeCamera As Func(Of Integer) = Nothing
-    Shared isDownloading As Boolean = False
-    Shared isMastering As Boolean = False
+    Friend Shared activeCamera As Func(Of Integer) = Nothing
+    Friend Shared isDownloading As Boolean = False
+    Friend Shared isMastering As Boolean = False
     ''' <summary>
     ''' An unrecognized culture name makes the CultureInfo constructor throw. Because this runs in a
     ''' shared initializer, the failure would appear as a TypeInitializationException on first use
     ''' of the class.
     ''' </summary>
-    Shared culture As CultureInfo = New CultureInfo(StringLookup.Lookup(698432877))
+    Friend Shared culture As CultureInfo = New CultureInfo(StringLookup.Lookup(698432877))
 
 #End Region
 
