@@ -14,6 +14,7 @@ Public Class MainWindowTests
     Private window As PhotoStamper.PhotoStamper
 
     Public Sub New()
+        PointUpdatesAtThisMachine()
         For Each name As String In photos
             MakeJpeg(Path.Combine(folder, name), 64, 48)
         Next

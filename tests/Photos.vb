@@ -37,6 +37,15 @@ Friend Module Photos
     End Function
 
     ''' <summary>
+    ''' The test runner reads its own .config, not the program's: 003's update address is set as
+    ''' PhotoStamper.exe.config has it, on this machine.
+    ''' </summary>
+    Sub PointUpdatesAtThisMachine()
+        Dim settings As Configuration.ApplicationSettingsBase = GetType(PhotoStamper.PhotoStamper).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing)
+        settings("UpdateAddress") = "http://localhost:8917/version.xml"
+    End Sub
+
+    ''' <summary>
     ''' A private member of a window, read or called as the window's own code does.
     ''' </summary>
     Function Member(ByVal target As Object, ByVal name As String, ParamArray args As Object()) As Object

@@ -364,7 +364,7 @@ Partial Public Class PhotoStamper
     Private Sub CheckForUpdatesClick(ByVal sender As Object, ByVal e As EventArgs)
         CheckForUpdates(updateStatus.WholeProgram, True)
     End Sub
-    Private Sub OpenDownloadPageClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenDownloadPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonOrbMenuItem8.Click
         CheckForUpdates(updateStatus.UpdateExif, True)
     End Sub
     Private Sub AutoCheckForUpdates()
@@ -655,10 +655,10 @@ Partial Public Class PhotoStamper
     Private Sub RefreshFoldersButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonOrbMenuItem6.Click
         RefreshAndLoadImages()
     End Sub
-    Private Sub CheckUpdatesButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CheckUpdatesButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonOrbMenuItem7.Click
         CheckForUpdates(updateStatus.WholeProgram, True)
     End Sub
-    Private Sub OpenProductPageClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenProductPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonOrbMenuItem9.Click
         CheckForUpdates(updateStatus.UpdateExif, True)
     End Sub
     Private Sub ShowOptionsClick(ByVal sender As Object, ByVal e As EventArgs)
