@@ -299,6 +299,41 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub RenameTakesTheTypedNameAndNeverOverwritesOrEmpties()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim textBox As TextBox = Member(form, "_textBoxRename")
+        Dim rename As Func(Of String, Keys, String) =
+            Function(typed, key)
+                Select1(form, "m1.jpg")
+                form.RibbonButton2.PerformClick()
+                Assert.True(textBox.Visible)
+                textBox.Text = typed
+                Using timer As New Timer With {.Interval = 50}
+                    AddHandler timer.Tick, Sub()
+                                               For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                                   box.Close()
+                                               Next
+                                           End Sub
+                    timer.Start()
+                    Member(form, "textBoxRename_KeyDown", textBox, New KeyEventArgs(key))
+                End Using
+                Return String.Join(",", Directory.GetFiles(folder, "*.jpg").Select(Function(f) Path.GetFileName(f)).OrderBy(Function(n) n, StringComparer.Ordinal))
+            End Function
+        MakeJpeg(Path.Combine(folder, "other.jpg"), 20, 20)
+        Try
+            Assert.Equal("m1.jpg,other.jpg", rename("holiday", Keys.Escape))
+            Assert.False(textBox.Visible)
+            Assert.Equal("m1.jpg,other.jpg", rename("other", Keys.Enter))
+            Assert.Equal("m1.jpg,other.jpg", rename("", Keys.Enter))
+            Assert.Equal("holiday.jpg,other.jpg", rename("holiday", Keys.Enter))
+            Assert.Equal(Path.Combine(folder, "holiday.jpg"), form.ImageListView1.SelectedItems(0).FileName)
+        Finally
+            File.Delete(Path.Combine(folder, "other.jpg"))
+            If File.Exists(Path.Combine(folder, "holiday.jpg")) Then File.Move(Path.Combine(folder, "holiday.jpg"), Path.Combine(folder, "m1.jpg"))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ReadXmlTagValueGivesTheDefaultOnlyForAMissingElement()
         Dim doc As New XmlDocument()
         doc.LoadXml("<Settings><Empty /><Name>Camera</Name></Settings>")

@@ -46,7 +46,7 @@ Friend Module StringLookup
         {698423578, "Paste From Clipboard"},
         {698425107, "DescriptionBox.Text"},
         {698425176, "About Photo Stamper"},
-        {698425195, "Visit the Photo Stamper website"},
+        {698425195, "Website"},
         {698425210, "AboutDialog"},
         {698425227, "aAB0AHQAcAA6AC8ALwB3AHcAdwAuAHAAaABvAHQAbwBzAHQAYQBtAHAAZQByAC4AYwBvAG0ALwA/AGEAcABwAD0AewAwAH0AJgB2AGUAcgBzAGkAbwBuAD0AewAxAH0A"},
         {698425583, "Microsoft Sans Serif"},

@@ -79,7 +79,7 @@ Partial Public Class PhotoStamper
             UpdateStampRows(i)
         Next
         textBoxRename = New TextBox With {.Visible = False}
-        ImageListView1.Controls.Add(textBoxRename)
+        Controls.Add(textBoxRename)
         ImageListView1.ContextMenuStrip = ThumbnailContextMenu
         ' The program is started with a folder to browse, or a photo whose folder it opens at that photo.
         Dim args As String() = Environment.GetCommandLineArgs()
@@ -339,6 +339,74 @@ Partial Public Class PhotoStamper
                 .Where(Function(line) line.StartsWith("file://")).Select(Function(line) New Uri(line).LocalPath).ToArray()
         End If
         If files.Length > 0 Then ImportFiles(files)
+    End Sub
+
+#Region "Rename"
+    ''' <summary>
+    ''' Opens the name of the selected photo for editing, over its thumbnail.
+    ''' </summary>
+    Private Sub BeginRename(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton2.Click, RibbonButton69.Click
+        If ImageListView1.SelectedItems.Count = 0 Then Return
+        Dim item As ImageListViewItem = ImageListView1.SelectedItems(0)
+        Dim bounds As Rectangle = ImageListView1.GetItemRect(item.Index, ItemBoundsPortion.Label)
+        bounds.Location = PointToClient(ImageListView1.PointToScreen(bounds.Location))
+        textBoxRename.SetBounds(bounds.Left, bounds.Top, Math.Max(bounds.Width, 120), textBoxRename.Height)
+        textBoxRename.BringToFront()
+        textBoxRename.Text = Path.GetFileNameWithoutExtension(item.FileName)
+        textBoxRename.Tag = item.FileName
+        textBoxRename.Visible = True
+        textBoxRename.Focus()
+        textBoxRename.SelectAll()
+    End Sub
+
+    Private Sub ImageListView1_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ImageListView1.KeyDown
+        If e.KeyCode = Keys.F2 Then BeginRename(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Enter renames the photo to the typed name with its own extension; Escape leaves it as it
+    ''' was. An empty name or one that another file has already renames nothing.
+    ''' </summary>
+    Private Sub textBoxRename_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles textBoxRename.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            textBoxRename.Visible = False
+            ImageListView1.Focus()
+        ElseIf e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            Dim oldName As String = CStr(textBoxRename.Tag)
+            Dim typed As String = textBoxRename.Text.Trim()
+            If typed.EndsWith(Path.GetExtension(oldName), StringComparison.OrdinalIgnoreCase) Then typed = typed.Substring(0, typed.Length - Path.GetExtension(oldName).Length)
+            Dim newName As String = Path.Combine(Path.GetDirectoryName(oldName), typed & Path.GetExtension(oldName))
+            If typed.Length = 0 OrElse newName = oldName Then
+                textBoxRename.Visible = False
+            ElseIf File.Exists(newName) Then
+                MessageBox.Show(Me, "The file '" & Path.GetFileName(newName) & "' already exists.", My.Resources.PhotoStamper_FileOrPathError,
+                    MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
+                Try
+                    File.Move(oldName, newName)
+                    textBoxRename.Visible = False
+                    _lastSelectedFile = newName
+                    LoadImages()
+                Catch ex As Exception
+                    MessageBox.Show(Me, ex.Message, My.Resources.PhotoStamper_FileOrPathError, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
+            End If
+        End If
+    End Sub
+
+    Private Sub textBoxRename_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles textBoxRename.Leave
+        textBoxRename.Visible = False
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' The About window of this program, with its name and version.
+    ''' </summary>
+    Private Sub AboutMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles ContextRefreshMenuItem.Click, RibbonOrbMenuItem10.Click
+        Using about As New AboutDialog(Application.ProductName, Application.ProductVersion)
+            about.ShowDialog(Me)
+        End Using
     End Sub
 
 #Region "Stamp"
