@@ -196,7 +196,8 @@ Module RegAPI
       Public Sub New()
          fD = System.IO.Directory.GetCreationTime(Application.StartupPath).Ticks
          pD = System.IO.File.GetCreationTime(Application.ExecutablePath).Ticks
-         wD = System.IO.File.GetCreationTime(System.Environment.SystemDirectory).Ticks
+         ' Mono leaves the system directory empty; the root of the file system stands for it there.
+         wD = System.IO.File.GetCreationTime(If(System.Environment.SystemDirectory = String.Empty, "/", System.Environment.SystemDirectory)).Ticks
 
          Dim t As String = Application.ProductVersion
          t = t.Substring(0, t.IndexOf(".", 3))
