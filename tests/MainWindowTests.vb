@@ -334,6 +334,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SlideShowStepsRoundAndDeletesThroughTheMainWindow()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim photos As ArrayList = Member(form, "imageInfoLoop", form.ImageListView1.Items.GetEnumerator(), False)
+        Using show As New PhotoStamper.SlideShow(0, False, photos)
+            show.Show()
+            Dim press As Action(Of Keys) = Sub(key) Member(show, "SlideShow_KeyDown", show, New KeyEventArgs(key))
+            press(Keys.Left)
+            Assert.Equal(CShort(photos.Count - 1), Member(show, "index"))
+            press(Keys.Right)
+            Assert.Equal(0S, Member(show, "index"))
+            Dim first As String = DirectCast(photos(0), Manina.Windows.Forms.ImageListViewItem).FileName
+            press(Keys.Delete)
+            Assert.False(File.Exists(first))
+            Assert.Equal(photos.Count, form.ImageListView1.Items.Count)
+            Assert.DoesNotContain(first, form.ImageListView1.Items.Cast(Of Manina.Windows.Forms.ImageListViewItem).Select(Function(i) i.FileName))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadXmlTagValueGivesTheDefaultOnlyForAMissingElement()
         Dim doc As New XmlDocument()
         doc.LoadXml("<Settings><Empty /><Name>Camera</Name></Settings>")

@@ -1,5 +1,33 @@
 Public NotInheritable Class MessageBoxForm
 
+    ''' <summary>
+    ''' The pictures the box shows beside its message.
+    ''' </summary>
+    Public Enum MessageBoxIconKind
+        Application
+        Asterisk
+        [Error]
+        Exclamation
+        Hand
+        Information
+        Question
+        Warning
+        WinLogo
+        Custom
+    End Enum
+
+    ''' <summary>
+    ''' The answer given: None until a button is pressed, ckbNormal for OK or Yes.
+    ''' </summary>
+    Public Enum MessageBoxDefaultButton
+        None
+        ckbNormal
+        ckbNo
+        ckbAllYes
+        ckbAllNo
+        ckbCancel
+    End Enum
+
     Private m_DefaultButton As MessageBoxDefaultButton = MessageBoxDefaultButton.None
 
     Sub New(ByVal aMessage As String, ByVal aCaption As String, ByVal aIcon As MessageBoxIconKind, ByVal aButtons As System.Windows.Forms.MessageBoxButtons, ByVal aDefaultButton As Byte)
@@ -108,6 +136,21 @@ Public NotInheritable Class MessageBoxForm
         Next
 
         AddHandler Me.KeyDown, AddressOf MessageBoxForm_KeyDown
+    End Sub
+
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles OK_Button.Click, Yes_Button.Click, YesAll_Button.Click, No_Button.Click, NoAll_Button.Click, Cancel_Button.Click
+        m_DefaultButton = If(sender Is YesAll_Button, MessageBoxDefaultButton.ckbAllYes, If(sender Is No_Button, MessageBoxDefaultButton.ckbNo,
+            If(sender Is NoAll_Button, MessageBoxDefaultButton.ckbAllNo, If(sender Is Cancel_Button, MessageBoxDefaultButton.ckbCancel, MessageBoxDefaultButton.ckbNormal))))
+        DialogResult = If(m_DefaultButton = MessageBoxDefaultButton.ckbCancel, DialogResult.Cancel,
+            If(m_DefaultButton = MessageBoxDefaultButton.ckbNo OrElse m_DefaultButton = MessageBoxDefaultButton.ckbAllNo, DialogResult.No,
+            If(sender Is OK_Button, DialogResult.OK, DialogResult.Yes)))
+    End Sub
+
+    ''' <summary>
+    ''' Escape answers Cancel.
+    ''' </summary>
+    Private Sub MessageBoxForm_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Escape Then Cancel_Button.PerformClick()
     End Sub
 
 End Class

@@ -25,4 +25,25 @@ Public NotInheritable Class PhotoInfoForm
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Writes the title, copyright and description into the photo; Yes tells the caller it changed.
+    ''' </summary>
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Using stream As IO.MemoryStream = PhotoStamper.PhotoStamper.loadImageInMemory(m_FileName), photo As New Bitmap(stream)
+            Dim objExifData As New ExifLib.Exif(photo)
+            Dim quality As Long = objExifData.GetPropertyItems().Q
+            objExifData.Title = Me.TextBoxTitle.Text
+            objExifData.Copyright = Me.TextBoxCopyright.Text
+            objExifData.Description = Me.TextBoxDescription.Text
+            PhotoStamper.PhotoStamper.SaveJPEG(photo, m_FileName, quality)
+        End Using
+        Me.DialogResult = System.Windows.Forms.DialogResult.Yes
+        Me.Close()
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
 End Class

@@ -38,11 +38,29 @@ Namespace ExifLib
             End Sub
 
             Public Sub SetPropertyItems(ByVal photo As Bitmap)
-                For Each item As PropertyItem In items
-                    photo.SetPropertyItem(item)
-                Next
+                Try
+                    For Each item As PropertyItem In items
+                        photo.SetPropertyItem(item)
+                    Next
+                Catch ex As NotSupportedException
+                    ' A bitmap made in memory takes no property items under Mono's GDI+; they are
+                    ' kept beside it for SaveJPEG.
+                    keptItems.Remove(photo)
+                    keptItems.Add(photo, items)
+                End Try
             End Sub
         End Class
+
+        Private Shared ReadOnly keptItems As New Runtime.CompilerServices.ConditionalWeakTable(Of Image, PropertyItem())
+
+        ''' <summary>
+        ''' The property items of a photo, or those kept beside a bitmap that takes none.
+        ''' </summary>
+        Friend Shared Function ItemsOf(ByVal photo As Image) As PropertyItem()
+            Dim kept As PropertyItem() = Nothing
+            If photo.PropertyIdList.Length = 0 AndAlso keptItems.TryGetValue(photo, kept) Then Return kept
+            Return photo.PropertyItems
+        End Function
 
         Private Const tagOrientation As Integer = &H112
         Private Const tagDescription As Integer = &H10E

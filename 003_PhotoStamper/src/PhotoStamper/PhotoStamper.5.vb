@@ -37,10 +37,10 @@ Partial Public Class PhotoStamper
     Friend pictureBox1NoMetaData, ShowEngravedToolStripMenuItem As RibbonCheckBox
     Friend ListView_ThumbNails As ImageListView
     Friend RibbonButton10, RibbonButton32, RibbonButton33, RibbonButton34, RibbonButton36, RibbonButton39, RibbonButton40, RibbonButton44, RibbonButton45,
-        RibbonButton46, RibbonButton49, RibbonButton50, RibbonButton51, RibbonButton53, RibbonButton54 As RibbonButton
+        RibbonButton46, RibbonButton31, RibbonButton41, RibbonButton52, RibbonButton49, RibbonButton50, RibbonButton51, RibbonButton53, RibbonButton54 As RibbonButton
 
     ' Controls the code uses that the designer does not hold.
-    Friend WithEvents RibbonButtonInfoLeftTabMenu, GalleryDropDown1, ExifInfoButton, RibbonButton2, RibbonButton31, RibbonButton41, RibbonButton52, RibbonButton55, RibbonButton69 As New RibbonButton
+    Friend WithEvents RibbonButtonInfoLeftTabMenu, GalleryDropDown1, ExifInfoButton, RibbonButton2, RibbonButton55, RibbonButton69 As New RibbonButton
     Friend WithEvents RibbonTextBox2 As New RibbonTextBox
     Friend WithEvents DeleteMenuItem As New ToolStripMenuItem
 
@@ -64,6 +64,7 @@ Partial Public Class PhotoStamper
         RibbonButton50 = RibbonButton21 : RibbonButton51 = RibbonButton24
         RibbonButton32 = RibbonButton13 : RibbonButton34 = RibbonButton11 : RibbonButton36 = RibbonButton27 : RibbonButton49 = RibbonButton15
         RibbonButton44 = RibbonButton19 : RibbonButton53 = RibbonButton28 : RibbonButton54 = RibbonButton14
+        RibbonButton31 = RibbonButton25 : RibbonButton41 = RibbonButton8 : RibbonButton52 = RibbonButton9
         ShowEngravedToolStripMenuItem = RibbonCheckBox1
         ListView_ThumbNails = ImageListView1
         StampRows = {cmbStampSpot, cmbImageSize, cmbOpenAction, RibbonComboBox1, RibbonComboBox3, RibbonComboBox5}
@@ -137,8 +138,9 @@ Partial Public Class PhotoStamper
             bmp.Save(jpeg, encoder, parameters)
             Dim data As Byte() = jpeg.ToArray()
             ' An encoder that keeps no property items leaves the EXIF segment to be written here.
+            Dim items As Imaging.PropertyItem() = Exif.ItemsOf(bmp)
             Dim exifSegment As Byte() = New Byte() {}
-            If bmp.PropertyIdList.Length > 0 AndAlso Not (data(2) = &HFF AndAlso data(3) = &HE1) Then exifSegment = Exif.ToApp1Segment(bmp.PropertyItems)
+            If items.Length > 0 AndAlso Not (data(2) = &HFF AndAlso data(3) = &HE1) Then exifSegment = Exif.ToApp1Segment(items)
             Using output As New FileStream(fileName, FileMode.Create)
                 output.Write(data, 0, 2)
                 output.Write(exifSegment, 0, exifSegment.Length)
@@ -408,6 +410,41 @@ Partial Public Class PhotoStamper
             about.ShowDialog(Me)
         End Using
     End Sub
+
+#Region "Photo windows"
+    ''' <summary>
+    ''' Opens a window on the first selected photo; when it reports the photo rewritten (Yes), its
+    ''' thumbnail and preview are shown anew.
+    ''' </summary>
+    Private Sub ShowPhotoWindow(ByVal create As Func(Of String, Form))
+        If ImageListView1.SelectedItems.Count = 0 Then Return
+        Dim fileName As String = ImageListView1.SelectedItems(0).FileName
+        Using window As Form = create(fileName)
+            If window.ShowDialog(Me) = DialogResult.Yes Then invalidateSingleThumbnail(fileName)
+        End Using
+    End Sub
+
+    Private Sub ExifInfoClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExifInfoButton.Click
+        ShowPhotoWindow(Function(fileName) New ExifWindow(fileName))
+    End Sub
+
+    Private Sub RedEyeClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton28.Click, ContextEffectMenuItem.Click, RibbonButton14.Click, ContextShareMenuItem.Click
+        ShowPhotoWindow(Function(fileName) New RedEyeWindow(fileName))
+    End Sub
+
+    ''' <summary>
+    ''' The selection shapes open the photo editor with that shape chosen.
+    ''' </summary>
+    Private Sub SelectionShapeClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton25.Click, ContextSendMenuItem.Click,
+            RibbonButton8.Click, ContextMoveMenuItem.Click, RibbonButton9.Click, ContextUploadMenuItem.Click
+        ShowPhotoWindow(Function(fileName)
+                            Dim editor As New PhotoEditorForm(fileName)
+                            If sender Is RibbonButton25 OrElse sender Is ContextSendMenuItem Then editor.ToolStripButtonRectangle.PerformClick()
+                            If sender Is RibbonButton9 OrElse sender Is ContextUploadMenuItem Then editor.ToolStripButtonLasso.PerformClick()
+                            Return editor
+                        End Function)
+    End Sub
+#End Region
 
 #Region "Stamp"
     ''' <summary>
