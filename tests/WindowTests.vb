@@ -122,4 +122,33 @@ Public Class WindowTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub ColorAdjustFormWritesTheBrighterPhoto()
+        Dim before As Color = Center()
+        Using adjust As New ColorAdjustForm(photo)
+            adjust.Show()
+            Dim brightness As TrackBar = Member(adjust, "_sliderBright")
+            brightness.Value = 40
+            Dim preview As Bitmap = adjust.PictureBox1.Image
+            Assert.True(preview.GetPixel(preview.Width - 3, preview.Height - 3).B > 200)
+            CType(Member(adjust, "_OK_Button"), Button).PerformClick()
+            Assert.Equal(DialogResult.Yes, adjust.DialogResult)
+        End Using
+        Dim after As Color = Center()
+        Assert.True(after.G > before.G + 60)
+        Assert.True(HasOrientation(photo))
+    End Sub
+
+    <Fact>
+    Public Sub MessageDialogAnswersWithTheChoiceOfTheButton()
+        For Each answer As Tuple(Of String, MessageDialog.DialogChoice) In {Tuple.Create("yesButton", MessageDialog.DialogChoice.Yes),
+                Tuple.Create("yesAllButton", MessageDialog.DialogChoice.No), Tuple.Create("noAllButton", MessageDialog.DialogChoice.Ignore)}
+            Using dialog As New MessageDialog("Replace?", "File exists", MessageDialog.MessageIcon.Custom, CType(62, MessageBoxButtons), 1)
+                dialog.Show()
+                CType(Member(dialog, answer.Item1), Button).PerformClick()
+                Assert.Equal(answer.Item2, Member(dialog, "result"))
+            End Using
+        Next
+    End Sub
+
 End Class

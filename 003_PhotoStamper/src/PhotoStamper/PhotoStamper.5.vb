@@ -120,6 +120,13 @@ Partial Public Class PhotoStamper
     End Sub
 
     ''' <summary>
+    ''' The same turn for an orientation as the viewer reads it.
+    ''' </summary>
+    Protected Friend Shared Sub fixOrientation(ByVal bmp As Bitmap, ByVal orientation As OrientationReader.Orientations)
+        fixOrientation(bmp, CType(orientation, Exif.Orientations))
+    End Sub
+
+    ''' <summary>
     ''' The whole file read into memory, so the file is not kept open while the image lives.
     ''' </summary>
     Protected Friend Shared Function loadImageInMemory(ByVal fileName As String) As MemoryStream
