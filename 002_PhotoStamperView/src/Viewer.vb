@@ -238,7 +238,14 @@ Partial Public Class Viewer
 
 	End Sub
 	Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
+		' Showing the menu raises Opening again, which Mono does not stop: that one goes on, and
+		' this one, at the mouse, ends.
+		Static centring As Boolean
+		If centring Then Return
+		centring = True
 		ContextMenuStrip1.Show(Me, New Point(CInt((Me.Width - ContextMenuStrip1.Width) / 2), CInt((Me.Height - ContextMenuStrip1.Height) / 2)))
+		centring = False
+		e.Cancel = True
 		' The cursor shows only while the menu is open; the Closing handler hides it again.
 		ShowCursor(CursorMode.Show)
 	End Sub

@@ -269,7 +269,14 @@ Public NotInheritable Class PhotoViewer
         SlideTimer.Stop()
         ' Stops the slideshow while the menu is open and centres the menu on the form. Closing
         ' restarts the timer and hides the cursor again.
+        ' Showing the menu raises Opening again, which Mono does not stop: that one goes on, and
+        ' this one, at the mouse, ends.
+        Static centring As Boolean
+        If centring Then Return
+        centring = True
         Me.MainContextMenu.Show(Me, New Point((Me.Width - Me.MainContextMenu.Width) / 2, (Me.Height - Me.MainContextMenu.Height) / 2))
+        centring = False
+        e.Cancel = True
         ToggleMouse(True)
 
     End Sub
