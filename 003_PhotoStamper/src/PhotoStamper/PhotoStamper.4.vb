@@ -661,7 +661,7 @@ Partial Public Class PhotoStamper
     Private Sub OpenProductPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonOrbMenuItem9.Click
         CheckForUpdates(updateStatus.UpdateExif, True)
     End Sub
-    Private Sub ShowOptionsClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowOptionsClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonOrbOptionButton1.Click
         ' The Options window lives in its own assembly beside the program, which references this one.
         Dim optionsDlg As Object = Activator.CreateInstance(Type.GetType("PhotoStamper.OptionsWindow, PhotoStamperOptions", True), False, False)
         optionsDlg.ShowDialog()

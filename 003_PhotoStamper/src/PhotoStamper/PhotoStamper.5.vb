@@ -24,6 +24,47 @@ Partial Public Class PhotoStamper
         UpdateExif
     End Enum
 
+    ' The options' first values, which the Options window restores.
+    Friend Const defaultThumbnailSize As Short = 120
+    Friend Const defaultOutlineMethod As Integer = 3
+    Friend Const defaultUseRecycleBin As Boolean = True
+    Friend Const defaultSlideShowInterval As Integer = 10000
+    Friend Const defaultCreateSubfolder As Boolean = True
+    Friend Const defaultEngraveDownloading As Boolean = False
+    Friend Const defaultEngraveMastering As Boolean = False
+    Friend Const defaultRotatePortraitPictures As Boolean = False
+    Friend Const defaultOpenDownloadedFolder As Boolean = True
+    Friend Const defaultUpdatePeriod As Integer = 1
+    Friend Const defaultStampLocation As StampLocations = StampLocations.BottomRight
+    Friend Const defaultQualitySize As Integer = 1
+    Friend Const defaultUseExifThumbnails As Boolean = False
+    Friend Const defaultGpsInfoFormat As Integer = 0
+    Friend Const defaultStampFontSize As Integer = 100
+
+    ''' <summary>
+    ''' The size of the thumbnails, which the slider sets.
+    ''' </summary>
+    Friend Shared Property thumbnailSize As Short
+        Get
+            Return CShort(objPhotoStamper.ImageListView1.ThumbnailSize.Width)
+        End Get
+        Set(ByVal value As Short)
+            objPhotoStamper.ImageListView1.ThumbnailSize = New Size(value, value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Whether the thumbnail list shows the thumbnails embedded in the photos.
+    ''' </summary>
+    Friend Shared Property useExifThumbnails As Boolean
+        Get
+            Return objPhotoStamper.ImageListView1.UseEmbeddedThumbnails = UseEmbeddedThumbnails.Always
+        End Get
+        Set(ByVal value As Boolean)
+            objPhotoStamper.ImageListView1.UseEmbeddedThumbnails = If(value, UseEmbeddedThumbnails.Always, UseEmbeddedThumbnails.Never)
+        End Set
+    End Property
+
     ''' <summary>
     ''' The running main window, which the other windows work through.
     ''' </summary>

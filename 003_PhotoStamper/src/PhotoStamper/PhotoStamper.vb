@@ -13,14 +13,14 @@ Partial Public Class PhotoStamper
     Inherits System.Windows.Forms.RibbonForm
 
 #Region "Constants"
-    Shared defaultTextColor As Color = Color.Orange
-    Shared defaultOutlineColor As Color = Color.Black
+    Friend Shared defaultTextColor As Color = Color.Orange
+    Friend Shared defaultOutlineColor As Color = Color.Black
     ''' <summary>
     ''' Each row pairs a looked-up label with whether that detail is shown. The Boolean is stored as
     ''' the text "True" or "False", so code reading the second column must convert it back. The
     ''' first nine rows start enabled and the other thirteen start disabled.
     ''' </summary>
-    Shared defaultShowInfo(,) As String = {{StringLookup.Lookup(698418079), True}, {StringLookup.Lookup(698418146), True}, {StringLookup.Lookup(698418166), True}, {StringLookup.Lookup(698418126), True}, {StringLookup.Lookup(698418138), True}, {StringLookup.Lookup(698417712), True}, {StringLookup.Lookup(698417671), True}, {StringLookup.Lookup(698417675), True}, {StringLookup.Lookup(698417773), True}, {StringLookup.Lookup(698422888), False}, {StringLookup.Lookup(698417789), False}, {StringLookup.Lookup(698417742), False}, {StringLookup.Lookup(698432683), False}, {StringLookup.Lookup(698432526), False}, {StringLookup.Lookup(698432536), False}, {StringLookup.Lookup(698417752), False}, {StringLookup.Lookup(698417839), False}, {StringLookup.Lookup(698417798), False}, {StringLookup.Lookup(698417810), False}, {StringLookup.Lookup(698417897), False}, {StringLookup.Lookup(698417860), False}, {StringLookup.Lookup(698417864), False}}
+    Friend Shared defaultShowInfo(,) As String = {{StringLookup.Lookup(698418079), True}, {StringLookup.Lookup(698418146), True}, {StringLookup.Lookup(698418166), True}, {StringLookup.Lookup(698418126), True}, {StringLookup.Lookup(698418138), True}, {StringLookup.Lookup(698417712), True}, {StringLookup.Lookup(698417671), True}, {StringLookup.Lookup(698417675), True}, {StringLookup.Lookup(698417773), True}, {StringLookup.Lookup(698422888), False}, {StringLookup.Lookup(698417789), False}, {StringLookup.Lookup(698417742), False}, {StringLookup.Lookup(698432683), False}, {StringLookup.Lookup(698432526), False}, {StringLookup.Lookup(698432536), False}, {StringLookup.Lookup(698417752), False}, {StringLookup.Lookup(698417839), False}, {StringLookup.Lookup(698417798), False}, {StringLookup.Lookup(698417810), False}, {StringLookup.Lookup(698417897), False}, {StringLookup.Lookup(698417860), False}, {StringLookup.Lookup(698417864), False}}
 
 #End Region
 

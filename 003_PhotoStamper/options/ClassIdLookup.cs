@@ -1,0 +1,33 @@
+namespace PhotoStamper {
+    /// <summary>
+    /// The Explorer registry names and texts the Options window writes, by number; 001's
+    /// PhotoStamperShell spells out the same entries.
+    /// </summary>
+    internal static class ClassIdLookup {
+        private static readonly System.Collections.Generic.Dictionary<int, string> texts = new System.Collections.Generic.Dictionary<int, string> {
+            { -1595333247, "Folder\\shell\\PhotoStamper" },
+            { -1595333211, "Browse with Photo Stamper" },
+            { -1595333179, "Command" },
+            { -1595334722, "\"" },
+            { -1595340719, "\" \"%1\"" },
+            { -1595333133, "Error" },
+            { -1595341192, ".jpg" },
+            { -1595341197, ".jpeg" },
+            { -1595333137, "shell\\PhotoStamperView" },
+            { -1595333620, "View with Photo Stamper" },
+            { -1595340746, "PhotoStamperView.exe" },
+            { -1595333590, "shell\\PhotoStamperView\\Command" },
+            { -1595333553, "shell\\" },
+            { -1595333440, "\\command" },
+            { -1595333508, "photostamper" },
+            { -1595333523, "shell\\" },
+            { -1595333531, "shell\\_prior" },
+            { -1595333489, "ddeexec" },
+            { -1595333443, "SystemFileAssociations\\image\\shell\\edit\\command" },
+        };
+
+        internal static string afu(int id) {
+            return texts[id];
+        }
+    }
+}
