@@ -35,7 +35,6 @@ Namespace ExpTreeLib
 
         Public Enum StartDir
             Desktop
-            MyComputer
         End Enum
 
         Private ReadOnly tree As New TreeView With {.Dock = DockStyle.Fill, .HideSelection = False}

@@ -12,16 +12,6 @@ Namespace Manina.Windows.Forms
         Never
     End Enum
 
-    Public Class ItemDoubleClickEventArgs
-        Inherits EventArgs
-
-        Public ReadOnly Property Item As ImageListViewItem
-
-        Public Sub New(ByVal item As ImageListViewItem)
-            Me.Item = item
-        End Sub
-    End Class
-
     ''' <summary>
     ''' One image file of the list.
     ''' </summary>
@@ -157,7 +147,6 @@ Namespace Manina.Windows.Forms
         Private ReadOnly _selectedItems As ImageListViewItemCollection
 
         Public Event SelectionChanged As EventHandler
-        Public Event ItemDoubleClick As EventHandler(Of ItemDoubleClickEventArgs)
 
         Public Property AllowDrag As Boolean
         Public Property AllowCheckBoxClick As Boolean
@@ -246,17 +235,6 @@ Namespace Manina.Windows.Forms
             RaiseEvent SelectionChanged(Me, e)
         End Sub
 
-        Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
-            MyBase.OnDoubleClick(e)
-            If FocusedItem IsNot Nothing Then RaiseEvent ItemDoubleClick(Me, New ItemDoubleClickEventArgs(DirectCast(FocusedItem.Tag, ImageListViewItem)))
-        End Sub
-
-        Protected Overrides Sub OnItemDrag(ByVal e As ItemDragEventArgs)
-            MyBase.OnItemDrag(e)
-            If Not AllowDrag Then Return
-            Dim files As String() = SelectedItems.Cast(Of ImageListViewItem).Select(Function(item) item.FileName).ToArray()
-            DoDragDrop(New DataObject(DataFormats.FileDrop, files), DragDropEffects.Copy Or DragDropEffects.Move)
-        End Sub
     End Class
 
 End Namespace

@@ -56,12 +56,6 @@ Namespace System.Windows.Forms
 
         Friend Event Changed As EventHandler
 
-        Public Sub AddRange(ByVal items As IEnumerable(Of T))
-            For Each item As T In items
-                Add(item)
-            Next
-        End Sub
-
         Public Sub RemoveRange(ByVal index As Integer, ByVal count As Integer)
             For i As Integer = 1 To count
                 Items.RemoveAt(index)
@@ -311,8 +305,6 @@ Namespace System.Windows.Forms
     Public Class RibbonCheckBox
         Inherits RibbonItem
 
-        Public Event CheckBoxCheckChanged As EventHandler
-
         Public Property CheckedGroup As String
 
         Protected Overrides Function CreateView() As Control
@@ -320,7 +312,6 @@ Namespace System.Windows.Forms
             AddHandler box.CheckedChanged, Sub()
                                                If box.Checked = Checked Then Return
                                                Checked = box.Checked
-                                               RaiseEvent CheckBoxCheckChanged(Me, EventArgs.Empty)
                                                PerformClick()
                                            End Sub
             Return box
@@ -521,7 +512,6 @@ Namespace System.Windows.Forms
 
         Public Property Text As String
         Public Property Name As String
-        Public Property Tag As Object
 
         Public ReadOnly Property Panels As RibbonCollection(Of RibbonPanel)
             Get
