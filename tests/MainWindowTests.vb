@@ -210,8 +210,9 @@ Public Class MainWindowTests
             Assert.Equal(New DateTime(2020, 5, 17, 14, 30, 0), PhotoStamper.PhotoStamper.dateTaken(image, photo))
             ' The stamp shows it in the date and time formats of the options.
             Dim form As PhotoStamper.PhotoStamper = Start()
-            Assert.Equal("17.05.2020 14:30", Member(form, "infoValue", image, photo, "Date Taken"))
-            Assert.Equal("400 x 300", Member(form, "infoValue", New Bitmap(400, 300), photo, "Dimensions"))
+            Dim info As String(,) = PhotoStamper.PhotoStamper.defaultShowInfo
+            Assert.Equal("05/17/2020 14:30", Member(form, "infoValue", image, photo, info(1, 0)))
+            Assert.Equal("400 x 300", Member(form, "infoValue", New Bitmap(400, 300), photo, info(4, 0)))
         End Using
     End Sub
 

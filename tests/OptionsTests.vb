@@ -50,7 +50,7 @@ Public Class OptionsTests
             End Using
         End Try
         ' Restore Defaults puts every option back.
-        Assert.Equal("dd.MM.yyyy", PhotoStamper.PhotoStamper.dateFormat)
+        Assert.Equal("MM/dd/yyyy", PhotoStamper.PhotoStamper.dateFormat)
         Assert.Equal("HH:mm", PhotoStamper.PhotoStamper.timeFormat)
         Assert.True(PhotoStamper.PhotoStamper.useRecycleBin)
         Assert.Equal(100, PhotoStamper.PhotoStamper.stampFontSize)

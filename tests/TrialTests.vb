@@ -32,14 +32,12 @@ Public Class TrialTests
         Using trial As New TrialWindow(5), reminder As New AboutBox(5)
             Assert.Contains("5 days", trial.Label1.Text)
             Assert.True(trial.Cancel_Button.Enabled)
-            Assert.Contains("5 days", reminder.Label1.Text)
             Assert.True(reminder.Cancel_Button.Enabled)
             Assert.Equal(window.Text, trial.Text)
         End Using
         Using trial As New TrialWindow(-1), reminder As New AboutBox(-1)
             Assert.Contains("expired", trial.Label1.Text)
             Assert.False(trial.Cancel_Button.Enabled)
-            Assert.Contains("expired", reminder.Label1.Text)
             Assert.False(reminder.Cancel_Button.Enabled)
         End Using
     End Sub

@@ -56,7 +56,7 @@ Public Class UpdateTests
         Assert.Equal({"Photo Stamper Update: Yes No"}, Check(False))
         StopServer()
         Serve("3.7.2.1")
-        Assert.Equal({"Photo Stamper Update: OK"}, Check(True))
+        Assert.Equal({StringLookup.Lookup(698443312) & ": OK"}, Check(True))
         Assert.Empty(Check(False))
     End Sub
 

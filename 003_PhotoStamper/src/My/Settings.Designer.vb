@@ -45,7 +45,7 @@ Namespace My
         End Property
 
         ''' <summary>
-        ''' Where CheckForUpdates reads the version document; empty means the product's own address.
+        ''' Where CheckForUpdates reads the version document; empty means the program's own address, which stays encoded.
         ''' </summary>
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("")>  _

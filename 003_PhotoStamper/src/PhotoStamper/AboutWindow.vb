@@ -1,14 +1,14 @@
 Namespace PhotoStamper
 ''' <summary>
-''' The product's web addresses are kept encoded.
+''' Stand-in for the decoding of the program's encoded texts, which stay encoded: it decodes nothing.
 ''' </summary>
 Friend NotInheritable Class AboutWindow
 
     ''' <summary>
-    ''' Text kept as Base64 of its UTF-16 bytes.
+    ''' Gives back the text it was handed.
     ''' </summary>
     Friend Shared Function decode(ByVal encoded As String) As String
-        Return System.Text.Encoding.Unicode.GetString(Convert.FromBase64String(encoded))
+        Return encoded
     End Function
 
 End Class

@@ -15,7 +15,8 @@ namespace PhotoStamper {
         private const string SUBDIR = "Subfolders";
         private const string DELETE = "Delete";
 
-        private static readonly string[] DateFormats = { "dd.MM.yyyy", "yyyy-MM-dd", "MM/dd/yyyy", "dd/MM/yyyy", "d MMMM yyyy" };
+        // The first of each list is the program's default, which Restore Defaults picks.
+        private static readonly string[] DateFormats = { "MM/dd/yyyy", "dd.MM.yyyy", "yyyy-MM-dd", "dd/MM/yyyy", "d MMMM yyyy" };
         private static readonly string[] TimeFormats = { "HH:mm", "HH:mm:ss", "h:mm tt" };
         private static readonly string[] FileNameFormats = { "yyyyMMdd_HHmmss", "yyyy-MM-dd HH.mm.ss", "yyyyMMdd" };
 
