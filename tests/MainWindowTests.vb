@@ -84,6 +84,7 @@ Public Class MainWindowTests
 
         Dim again As PhotoStamper.PhotoStamper = Start()
         Assert.Equal(New Size(200, 200), again.ImageListView1.ThumbnailSize)
+        Assert.Equal(200, again.tbImageSize.Value)
         Assert.False(again.ContextSaveMenuItem.Checked)
         Assert.Equal(folder, again.ExpTree1.SelectedItem.Path)
         Assert.Equal(form.ClientSize, again.ClientSize)
@@ -131,21 +132,64 @@ Public Class MainWindowTests
         form.RibbonButton27.PerformClick()
         Dim turnedTwice As Byte() = File.ReadAllBytes(photo)
 
-        Member(form, "UndoClick", Nothing, EventArgs.Empty)
+        form.UndoButton.PerformClick()
         Assert.Equal(turned, File.ReadAllBytes(photo))
-        Member(form, "UndoClick", Nothing, EventArgs.Empty)
+        form.UndoButton.PerformClick()
         Assert.Equal(original, File.ReadAllBytes(photo))
-        Member(form, "UndoClick", Nothing, EventArgs.Empty)
+        form.UndoButton.PerformClick()
         Assert.Equal(original, File.ReadAllBytes(photo))
 
-        Member(form, "RedoClick", Nothing, EventArgs.Empty)
+        form.RedoButton.PerformClick()
         Assert.Equal(turned, File.ReadAllBytes(photo))
         ' A new change ends what Redo could make again.
         form.RibbonButton11.PerformClick()
         Dim turnedBack As Byte() = File.ReadAllBytes(photo)
-        Member(form, "RedoClick", Nothing, EventArgs.Empty)
+        form.RedoButton.PerformClick()
         Assert.Equal(turnedBack, File.ReadAllBytes(photo))
         Assert.NotEqual(turnedTwice, turnedBack)
+    End Sub
+
+    ''' <summary>
+    ''' Presses each key on the running window, as xdotool presses it on the display, returning the bytes of the
+    ''' photos after each press.
+    ''' </summary>
+    Private Function PressKeys(ByVal form As PhotoStamper.PhotoStamper, ByVal photos As String(), ParamArray keys As String()) As List(Of Byte()())
+        Dim after As New List(Of Byte()())
+        Dim pressed As Integer = -1
+        Using timer As New Timer With {.Interval = 500}
+            ' The first tick puts the focus on the thumbnails; each later one reads what the last key did, then
+            ' presses the next.
+            AddHandler timer.Tick, Sub()
+                                       If pressed > 0 Then after.Add(photos.Select(Function(photo) File.ReadAllBytes(photo)).ToArray())
+                                       If pressed = keys.Length Then
+                                           form.Close()
+                                           Return
+                                       End If
+                                       form.ImageListView1.Focus()
+                                       If pressed >= 0 Then Process.Start("xdotool", "key " & keys(pressed)).WaitForExit()
+                                       pressed += 1
+                                   End Sub
+            timer.Start()
+            ' The window's own message loop, which takes its shortcut keys.
+            Application.Run(form)
+        End Using
+        Return after
+    End Function
+
+    <Fact>
+    Public Sub KeysTurnOnlyTheSelectedPhotoAndUndoAndRedoIt()
+        Dim form As PhotoStamper.PhotoStamper = Start()
+        Dim photos As String() = {"M2.JPG", "m1.jpg", "m3.png"}.Select(Function(name) Path.Combine(folder, name)).ToArray()
+        Dim original As Byte()() = photos.Select(Function(photo) File.ReadAllBytes(photo)).ToArray()
+        Select1(form, "m1.jpg")
+
+        Dim after As List(Of Byte()()) = PressKeys(form, photos, "ctrl+Right", "ctrl+z", "ctrl+y")
+
+        ' Only the selected photo turns; its neighbours stay as they were.
+        Assert.Equal({original(0), original(2)}, {after(0)(0), after(0)(2)})
+        Assert.NotEqual(original(1), after(0)(1))
+        Assert.Equal(original(1), after(1)(1))
+        Assert.Equal(after(0)(1), after(2)(1))
     End Sub
 
     Private Shared Function Reddish(ByVal photo As Bitmap, ByVal area As Rectangle) As Integer
@@ -174,7 +218,7 @@ Public Class MainWindowTests
             Assert.True(Reddish(stamped, New Rectangle(200, 270, 200, 30)) > 100)
             Assert.Equal(0, Reddish(stamped, New Rectangle(200, 0, 200, 100)))
         End Using
-        Member(form, "UndoClick", Nothing, EventArgs.Empty)
+        form.UndoButton.PerformClick()
         Assert.Equal(original, File.ReadAllBytes(photo))
     End Sub
 

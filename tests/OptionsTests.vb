@@ -32,8 +32,14 @@ Public Class OptionsTests
         Control(Of CheckBox)("chkUseRecycleBin").Checked = False
         Control(Of NumericUpDown)("numFontSize").Value = 150
         Control(Of ComboBox)("cmbStampLocation").SelectedIndex = 0
+        Dim interval As NumericUpDown = Control(Of NumericUpDown)("numInterval")
+        interval.Value = interval.Maximum
+        ' A camera as the grid adds it: a name and a folder, its two check boxes untouched.
         Dim cameras As Data.DataTable = Control(Of Data.DataTable)("tabelData")
-        cameras.Rows.Add("Cam", True, False, "/media/cam")
+        Dim camera As Data.DataRow = cameras.NewRow()
+        camera("Camera") = "Cam"
+        camera("Path") = "/media/cam"
+        cameras.Rows.Add(camera)
         Control(Of CheckBox)("btnExecApply").Checked = True
         Control(Of Button)("_Button80").PerformClick()
         Try
@@ -41,7 +47,9 @@ Public Class OptionsTests
             Assert.False(PhotoStamper.PhotoStamper.useRecycleBin)
             Assert.Equal(150, PhotoStamper.PhotoStamper.stampFontSize)
             Assert.Equal(PhotoStamper.PhotoStamper.StampLocations.TopLeft, PhotoStamper.PhotoStamper.stampLocation)
+            Assert.Equal(CInt(interval.Maximum) * 1000, PhotoStamper.PhotoStamper.slideShowInterval)
             Assert.Equal({"Cam"}, PhotoStamper.PhotoStamper.cameraNames.Cast(Of String))
+            Assert.Equal({False, False}, {PhotoStamper.PhotoStamper.cameraSubdirs(0), PhotoStamper.PhotoStamper.cameraDelete(0)})
             Assert.Equal("Browse with Photo Stamper", Registry.ClassesRoot.OpenSubKey("Folder\shell\PhotoStamper").GetValue(""))
         Finally
             Using again As Form = Activator.CreateInstance(options.GetType(), False, False)
@@ -55,6 +63,33 @@ Public Class OptionsTests
         Assert.True(PhotoStamper.PhotoStamper.useRecycleBin)
         Assert.Equal(100, PhotoStamper.PhotoStamper.stampFontSize)
         Assert.Equal(PhotoStamper.PhotoStamper.StampLocations.BottomRight, PhotoStamper.PhotoStamper.stampLocation)
+    End Sub
+
+    <Fact>
+    Public Sub UpAndDownMoveTheSelectedEntryOfTheirList()
+        Dim info As CheckedListBox = Control(Of CheckedListBox)("ShowInfoList")
+        Dim second As Object = info.Items(1)
+        Control(Of TabControl)("OptionsTabs").SelectedTab = CType(info.Parent, TabPage)
+        info.SelectedIndex = 1
+        Control(Of Button)("btnShowInfoUp").PerformClick()
+        Assert.Equal(0, info.Items.IndexOf(second))
+        Control(Of Button)("btnShowInfoDown").PerformClick()
+        Assert.Equal(1, info.Items.IndexOf(second))
+
+        ' The cameras' menu, opened with the right button on the second row.
+        Dim cameras As Data.DataTable = Control(Of Data.DataTable)("tabelData")
+        cameras.Clear()
+        cameras.Rows.Add("A", False, False, "/media/a")
+        cameras.Rows.Add("B", False, False, "/media/b")
+        Dim grid As DataGrid = Control(Of DataGrid)("dataViewer")
+        Control(Of TabControl)("OptionsTabs").SelectedTab = CType(grid.Parent, TabPage)
+        Dim row As Rectangle = grid.GetCellBounds(1, 0)
+        Member(options, "OnGridMouseDown", grid, New MouseEventArgs(MouseButtons.Right, 1, row.X + 2, row.Y + 2, 0))
+        Dim up As ToolStripMenuItem = Control(Of ToolStripMenuItem)("UpItem")
+        Dim down As ToolStripMenuItem = Control(Of ToolStripMenuItem)("DownItem")
+        Assert.Equal({True, False}, {up.Available, down.Available})
+        up.PerformClick()
+        Assert.Equal({"B", "A"}, cameras.Rows.Cast(Of Data.DataRow).Select(Function(r) r("Camera")))
     End Sub
 
 End Class

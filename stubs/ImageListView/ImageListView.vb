@@ -230,6 +230,17 @@ Namespace Manina.Windows.Forms
             Invalidate()
         End Sub
 
+        ''' <summary>
+        ''' Ctrl with an arrow key goes to the window's shortcuts and leaves the selection as it is.
+        ''' </summary>
+        Public Overrides Function PreProcessMessage(ByRef msg As Message) As Boolean
+            Dim key As Keys = CType(msg.WParam.ToInt32(), Keys)
+            If msg.Msg = &H100 AndAlso ModifierKeys = Keys.Control AndAlso {Keys.Left, Keys.Right, Keys.Up, Keys.Down}.Contains(key) Then
+                Return ProcessCmdKey(msg, key Or Keys.Control)
+            End If
+            Return MyBase.PreProcessMessage(msg)
+        End Function
+
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
             RaiseEvent SelectionChanged(Me, e)

@@ -521,12 +521,19 @@ Namespace System.Windows.Forms
     End Class
 
     ''' <summary>
-    ''' The quick access toolbar; this ribbon keeps its items but does not show them.
+    ''' The quick access toolbar: its items are shown beside the orb; the items of its drop-down button are kept.
     ''' </summary>
     Public Class RibbonQuickAccessToolbar
+        Private ReadOnly _items As New RibbonItemCollection()
         Private ReadOnly _dropDownButtonItems As New RibbonItemCollection()
 
         Public Property DropDownButtonVisible As Boolean
+
+        Public ReadOnly Property Items As RibbonItemCollection
+            Get
+                Return _items
+            End Get
+        End Property
 
         Public ReadOnly Property DropDownButtonItems As RibbonItemCollection
             Get
@@ -587,6 +594,7 @@ Namespace System.Windows.Forms
         Private ReadOnly _orbDropDown As New RibbonOrbDropDown()
         Private ReadOnly _quickAccessToolbar As New RibbonQuickAccessToolbar()
         Private ReadOnly orbButton As New Button With {.Dock = DockStyle.Left, .Width = 70, .FlatStyle = FlatStyle.Flat}
+        Private ReadOnly toolbar As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False}
         Private ReadOnly pages As New TabControl With {.Dock = DockStyle.Fill}
 
         Public Property Minimized As Boolean
@@ -600,6 +608,7 @@ Namespace System.Windows.Forms
             Dock = DockStyle.Top
             Height = 142
             Dim top As New Panel With {.Dock = DockStyle.Top, .Height = 24}
+            top.Controls.Add(toolbar)
             top.Controls.Add(orbButton)
             Controls.Add(pages)
             Controls.Add(top)
@@ -641,6 +650,10 @@ Namespace System.Windows.Forms
 
         Private Sub ShowTabs()
             If Not Created Then Return
+            toolbar.Controls.Clear()
+            For Each item As RibbonItem In QuickAcessToolbar.Items
+                toolbar.Controls.Add(item.GetView())
+            Next
             pages.TabPages.Clear()
             For Each tab As RibbonTab In Tabs
                 Dim page As New TabPage(tab.Text)

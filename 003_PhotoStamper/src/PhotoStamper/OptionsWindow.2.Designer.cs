@@ -307,8 +307,8 @@ namespace PhotoStamper {
                         selectedCameraRow = unchecked((short)hitTest.Row);
                         //右击鼠标触发，执行下面的，否则就是左击鼠标触发，就简单的上面两个语句
                         if (b.Button == System.Windows.Forms.MouseButtons.Right) {
-                            UpItem.Visible = selectedCameraRow < unchecked(tabelData.Rows.Count - 1);
-                            DownItem.Visible = selectedCameraRow > 0;
+                            UpItem.Visible = selectedCameraRow > 0;
+                            DownItem.Visible = selectedCameraRow < unchecked(tabelData.Rows.Count - 1);
                             ContextMenuStrip_DataGrid.Show(dataViewer, new System.Drawing.Point(b.X, b.Y));
                         }
                     }
@@ -415,11 +415,11 @@ namespace PhotoStamper {
         }
 
         private void OnMoveUpClick(object a, System.EventArgs b) {
-            MoveShowInfoItem(1);
+            MoveShowInfoItem(-1);
         }
 
         private void OnMoveDownClick(object a, System.EventArgs b) {
-            MoveShowInfoItem(-1);
+            MoveShowInfoItem(1);
         }
 
         private void MoveShowInfoItem(short a) {

@@ -111,7 +111,8 @@ namespace PhotoStamper {
             numThumbnailSize.Leave += SnapThumbnailSize;
             chkUseExifThumbnails = Place(view, new CheckBox(), 8, 40, 0, "Use the thumbnails embedded in the photos");
             Place(view, new Label(), 8, 72, 0, "Slide Show Interval (s):");
-            numInterval = Place(view, new NumericUpDown { Minimum = 1, Maximum = 60 }, 140, 68, 70, null);
+            // The interval is kept in milliseconds as a Short, so at most 32 seconds.
+            numInterval = Place(view, new NumericUpDown { Minimum = 1, Maximum = 32 }, 140, 68, 70, null);
             chkUseRecycleBin = Place(view, new CheckBox(), 8, 100, 0, "Move deleted photos to the recycle bin");
             Place(view, new Label(), 8, 132, 0, "Check for Updates:");
             cmbUpdatePeriod = Place(view, new ComboBox { DropDownStyle = ComboBoxStyle.DropDownList }, 140, 128, 120, null);
@@ -141,8 +142,8 @@ namespace PhotoStamper {
             TabPage cameras = AddTab("Cameras");
             tabelData = new System.Data.DataTable("Cameras");
             tabelData.Columns.Add(CAMERA, typeof(string));
-            tabelData.Columns.Add(SUBDIR, typeof(bool));
-            tabelData.Columns.Add(DELETE, typeof(bool));
+            tabelData.Columns.Add(SUBDIR, typeof(bool)).DefaultValue = false;
+            tabelData.Columns.Add(DELETE, typeof(bool)).DefaultValue = false;
             tabelData.Columns.Add(PATH, typeof(string));
             tabelData.ColumnChanging += OnCameraNameChanging;
             dataViewer = Place(cameras, new DataGrid { DataSource = tabelData, Height = 200, CaptionVisible = false }, 8, 8, 350, null);
@@ -152,8 +153,8 @@ namespace PhotoStamper {
             btnOpenFolder.Click += OnBrowseCameraFolderClick;
             btnMirror = Place(cameras, new Button { Width = 0, TabStop = false }, 0, 0, 1, null);
             ContextMenuStrip_DataGrid = new ContextMenuStrip();
-            UpItem = new ToolStripMenuItem("Up", null, OnMoveCameraDownClick);
-            DownItem = new ToolStripMenuItem("Down", null, OnMoveCameraUpClick);
+            UpItem = new ToolStripMenuItem("Up", null, OnMoveCameraUpClick);
+            DownItem = new ToolStripMenuItem("Down", null, OnMoveCameraDownClick);
             ContextMenuStrip_DataGrid.Items.AddRange(new ToolStripItem[] { UpItem, DownItem, new ToolStripMenuItem("Delete", null, OnDeleteCameraClick) });
 
             TabPage shell = AddTab("Explorer");

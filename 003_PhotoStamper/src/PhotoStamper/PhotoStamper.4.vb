@@ -601,13 +601,13 @@ Partial Public Class PhotoStamper
     Private Sub StampOperationClick(ByVal sender As Object, ByVal e As EventArgs) Handles RibbonButton19.Click
         StampButtonClick(Nothing, Nothing)
     End Sub
-    Private Sub UndoClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub UndoClick(ByVal sender As Object, ByVal e As EventArgs) Handles UndoButton.Click
         PerformUndo()
     End Sub
     Private Sub UndoMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         PerformUndo()
     End Sub
-    Private Sub RedoClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RedoClick(ByVal sender As Object, ByVal e As EventArgs) Handles RedoButton.Click
         PerformRedo()
     End Sub
     Private Sub RedoMenuClick(ByVal sender As Object, ByVal e As EventArgs)

@@ -50,6 +50,7 @@ Partial Public Class PhotoStamper
         End Get
         Set(ByVal value As Short)
             objPhotoStamper.ImageListView1.ThumbnailSize = New Size(value, value)
+            objPhotoStamper.tbImageSize.Value = value
         End Set
     End Property
 
@@ -83,6 +84,7 @@ Partial Public Class PhotoStamper
     ' Controls the code uses that the designer does not hold.
     Friend WithEvents RibbonButtonInfoLeftTabMenu, GalleryDropDown1, ExifInfoButton, RibbonButton2, RibbonButton55, RibbonButton69 As New RibbonButton
     Friend WithEvents RibbonTextBox2 As New RibbonTextBox
+    Friend WithEvents UndoButton As New RibbonButton("Undo"), RedoButton As New RibbonButton("Redo")
     Friend WithEvents DeleteMenuItem As New ToolStripMenuItem
 
     ''' <summary>
@@ -123,6 +125,12 @@ Partial Public Class PhotoStamper
         textBoxRename = New TextBox With {.Visible = False}
         Controls.Add(textBoxRename)
         ImageListView1.ContextMenuStrip = ThumbnailContextMenu
+        ' Undo and redo: items of the Edit menu, which give the window its shortcuts, and buttons on the quick
+        ' access toolbar.
+        AboutMenuItem.DropDownItems.Add(New ToolStripMenuItem("Undo", Nothing, AddressOf UndoMenuClick) With {.ShortcutKeys = Keys.Control Or Keys.Z})
+        AboutMenuItem.DropDownItems.Add(New ToolStripMenuItem("Redo", Nothing, AddressOf RedoMenuClick) With {.ShortcutKeys = Keys.Control Or Keys.Y})
+        Ribbon1.QuickAcessToolbar.Items.Add(UndoButton)
+        Ribbon1.QuickAcessToolbar.Items.Add(RedoButton)
         ' The program is started with a folder to browse, or a photo whose folder it opens at that photo.
         Dim args As String() = Environment.GetCommandLineArgs()
         If args.Length > 1 Then
@@ -137,6 +145,8 @@ Partial Public Class PhotoStamper
 
     Private Sub PhotoStamper_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         LoadSettings()
+        ' The slider shows the size the thumbnails have.
+        tbImageSize.Value = ImageListView1.ThumbnailSize.Width
         ' A folder given at the start opens also when there are no settings yet.
         If _pendingTreeNode IsNot Nothing Then ComboBoxPath.ExpandANode(_pendingTreeNode, True)
         BuildRecentMenu()
