@@ -148,7 +148,7 @@ Partial Class MessageBoxForm
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "Label1"
         '
-        'MessageBoxPro
+        'MessageBoxForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
