@@ -15,7 +15,7 @@ Public Class ViewerTests
     Public Sub New()
         MakeJpeg(Path.Combine(folder, "a.jpg"), 60, 40)
         MakeJpeg(Path.Combine(folder, "b.jpg"), 60, 40, 6)
-        MakeJpeg(Path.Combine(folder, "c.jpg"), 60, 40)
+        MakeJpeg(Path.Combine(folder, "c.jpeg"), 60, 40)
         File.WriteAllText(Path.Combine(folder, "notes.txt"), "not a photo")
         viewer = New Viewer()
         viewer.Show()
@@ -23,7 +23,7 @@ Public Class ViewerTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         viewer.Dispose()
-        For Each name As String In {"a.jpg", "b.jpg", "c.jpg", "notes.txt"}
+        For Each name As String In {"a.jpg", "b.jpg", "c.jpeg", "notes.txt", "Explorer.log"}
             File.Delete(Path.Combine(folder, name))
         Next
     End Sub
@@ -46,10 +46,13 @@ Public Class ViewerTests
 
     <Fact>
     Public Sub ListsTheFolderPhotosAndWrapsAround()
-        Assert.Equal({"a.jpg", "b.jpg", "c.jpg"}, Files.Cast(Of String).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+        Assert.Equal({"a.jpg", "b.jpg", "c.jpeg"}, Files.Cast(Of String).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
         Dim first As String = Current
+        Dim passed As Bitmap = Member(viewer, "bNext")
         Press(Keys.Left)
         Assert.Equal(Path.GetFileName(Files(Files.Count - 1)), Current)
+        ' The photo two steps away leaves the cache and is let go.
+        Assert.Throws(Of ArgumentException)(Function() passed.Width)
         Press(Keys.Right)
         Assert.Equal(first, Current)
         Press(Keys.PageDown)
@@ -87,6 +90,36 @@ Public Class ViewerTests
         Assert.Equal(New Size(40, 60), shown.Size)
         ' The red corner, top left as stored, is top right once turned upright.
         Assert.True(shown.GetPixel(35, 2).R > 200)
+    End Sub
+
+    <Fact>
+    Public Sub EnterShowsThePhotoInExplorer()
+        ' Explorer.exe is found by name, as Windows finds it; here the stand-in in the current folder.
+        Dim started As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Try
+            Dim shown As String = Files(Member(viewer, "iCurIndex"))
+            Dim log As String = Path.Combine(folder, "Explorer.log")
+            File.Delete(log)
+            Press(Keys.Enter)
+            For wait As Integer = 1 To 100
+                If File.Exists(log) Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal("/select," & shown, File.ReadAllText(log).Trim())
+        Finally
+            Environment.CurrentDirectory = started
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartedWithoutAPhotoTheViewerClosesQuietly()
+        For Each arguments As String In {"", "/no/such/photo.jpg"}
+            Using viewerProcess As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(folder, "PhotoStamperView.exe") & """ " & arguments) With {.UseShellExecute = False})
+                Assert.True(viewerProcess.WaitForExit(30000))
+                Assert.Equal(0, viewerProcess.ExitCode)
+            End Using
+        Next
     End Sub
 
     <Fact>

@@ -24,11 +24,12 @@ Partial Public Class Viewer
 			End If
 		End If
 
-		Dim dirFiles() As String = System.IO.Directory.GetFiles(fpPath, "*.jpg")
+		' Without a photo to start from there is no folder, and nothing to show.
+		Dim dirFiles() As String = If(fpPath Is Nothing, New String() {}, System.IO.Directory.GetFiles(fpPath, "*.jp*"))
 
 		For iPos As Int16 = 0 To dirFiles.Length - 1
 			Dim fName As String = dirFiles(iPos).ToLower
-			' The three-letter "*.jpg" pattern also matches longer extensions such as ".jpgx";
+			' The "*.jp*" pattern also matches other extensions such as ".jpe" or ".jpgx";
 			' this check drops them.
 			If fName.EndsWith(".jpg") OrElse fName.EndsWith(".jpeg") Then
 				Dim fPath As String = System.IO.Path.Combine(fpPath, dirFiles(iPos))
@@ -72,13 +73,13 @@ Partial Public Class Viewer
 						img.RotateFlip(RotateFlipType.Rotate180FlipX)
 
 					Case OrientationReader.Orientations.LeftTop
-						img.RotateFlip(RotateFlipType.Rotate270FlipX)
+						img.RotateFlip(RotateFlipType.Rotate90FlipX)
 
 					Case OrientationReader.Orientations.RightTop
 						img.RotateFlip(RotateFlipType.Rotate90FlipNone)
 
 					Case OrientationReader.Orientations.RightBottom
-						img.RotateFlip(RotateFlipType.Rotate90FlipX)
+						img.RotateFlip(RotateFlipType.Rotate270FlipX)
 
 					Case OrientationReader.Orientations.LeftBottom
 						img.RotateFlip(RotateFlipType.Rotate270FlipNone)
@@ -94,8 +95,9 @@ Partial Public Class Viewer
 			' Any load failure yields a placeholder with a message, so callers always get a
 			' bitmap and navigation continues.
 			b = New Bitmap(800, 600)
-			Dim g As Graphics = Graphics.FromImage(b)
-			g.DrawString("Error loading image...", New Font("Times New Roman", 16), Brushes.OrangeRed, 20, 20)
+			Using g As Graphics = Graphics.FromImage(b), f As New Font("Times New Roman", 16)
+				g.DrawString("Error loading image...", f, Brushes.OrangeRed, 20, 20)
+			End Using
 		End Try
 		Return b
 
@@ -114,7 +116,7 @@ Partial Public Class Viewer
 	End Sub
 
 	Private Sub ShowInExplorer()
-		Shell(Chr(34) & IO.Path.Combine(Application.StartupPath, "Explorer.exe") & Chr(34) & " /select," & Chr(34) & FileList(iCurIndex) & Chr(34), AppWinStyle.NormalFocus)
+		Shell("Explorer.exe /select," & Chr(34) & FileList(iCurIndex) & Chr(34), AppWinStyle.NormalFocus)
 		Me.Close()
 
 	End Sub
@@ -133,11 +135,14 @@ Partial Public Class Viewer
 	End Function
 
 	Private Sub DisplayPics()
-		If FileList.Count = 0 Then Me.Close()
+		' Mono cannot close a form while it loads: the close waits till the form is shown.
+		If FileList.Count = 0 Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close)) : Return
 		If bCurrent Is Nothing Then bCurrent = GetBitMap(iCurIndex)
 		PictureBox1.Image = bCurrent
 		PictureBox1.Refresh()
+		If bNext IsNot Nothing Then bNext.Dispose()
 		bNext = GetBitMap(getNextIndex)
+		If bPrev IsNot Nothing Then bPrev.Dispose()
 		bPrev = GetBitMap(getPriorIndex)
 	End Sub
 
@@ -148,6 +153,7 @@ Partial Public Class Viewer
 	''' </summary>
 	Private Sub LoadNext()
 		iCurIndex = getNextIndex()
+		If bPrev IsNot Nothing Then bPrev.Dispose()
 		bPrev = bCurrent
 		If bNext Is Nothing Then
 			bCurrent = GetBitMap(iCurIndex)
@@ -164,6 +170,7 @@ Partial Public Class Viewer
 	''' </summary>
 	Private Sub LoadPrior()
 		iCurIndex = Me.getPriorIndex
+		If bNext IsNot Nothing Then bNext.Dispose()
 		bNext = bCurrent
 		If bPrev Is Nothing Then
 			bCurrent = GetBitMap(iCurIndex)
@@ -206,6 +213,7 @@ Partial Public Class Viewer
 			Else
 				If iCurIndex > FileList.Count - 1 Then iCurIndex = 0
 				' Clearing bCurrent makes DisplayPics decode the new current photo.
+				bCurrent.Dispose()
 				bCurrent = Nothing
 				DisplayPics()
 			End If

@@ -309,11 +309,11 @@ Partial Public Class PhotoStamper
             Case Exif.Orientations.flipVertical
                 bmp.RotateFlip(RotateFlipType.Rotate180FlipX)
             Case Exif.Orientations.rotate90_flipHorizontal
-                bmp.RotateFlip(RotateFlipType.Rotate270FlipX)
+                bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
             Case Exif.Orientations.rotate90
                 bmp.RotateFlip(RotateFlipType.Rotate90FlipNone)
             Case Exif.Orientations.rotate90_flipVertical
-                bmp.RotateFlip(RotateFlipType.Rotate90FlipX)
+                bmp.RotateFlip(RotateFlipType.Rotate270FlipX)
             Case Exif.Orientations.rotate270
                 bmp.RotateFlip(RotateFlipType.Rotate270FlipNone)
         End Select
