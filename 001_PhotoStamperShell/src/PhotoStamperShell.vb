@@ -34,13 +34,13 @@ Public Class PhotoStamperShell
 
     Private Shared Sub shellIntegrationSetPath()
         Try
-            Dim reg As RegistryKey = Registry.ClassesRoot.CreateSubKey(shellRegPath)
-            reg.SetValue("", "Browse with Photo Stamper")
-            reg = reg.CreateSubKey("Command")
-            ' Both parts are quoted so paths with spaces stay one argument, e.g. "C:\Program
-            ' Files\App\PhotoStamper.exe" "D:\My Photos".
-            reg.SetValue("", """" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """ ""%1""")
-            reg.SetValue("Icon", """" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """")
+            Using reg As RegistryKey = Registry.ClassesRoot.CreateSubKey(shellRegPath), command As RegistryKey = reg.CreateSubKey("Command")
+                reg.SetValue("", "Browse with Photo Stamper")
+                ' Both parts are quoted so paths with spaces stay one argument, e.g. "C:\Program
+                ' Files\App\PhotoStamper.exe" "D:\My Photos".
+                command.SetValue("", """" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """ ""%1""")
+                command.SetValue("Icon", """" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """")
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -59,13 +59,13 @@ Public Class PhotoStamperShell
     ''' </summary>
     Private Shared Function shellIntegrationCheckPath() As Boolean
         Try
-            Dim reg As RegistryKey = Registry.ClassesRoot.OpenSubKey(shellRegPath)
-            If reg.GetValue("").Equals("Browse with Photo Stamper") Then
-                reg = reg.OpenSubKey("Command")
-                If reg.GetValue("").Equals("""" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """ ""%1""") Then
-                    Return True
+            Using reg As RegistryKey = Registry.ClassesRoot.OpenSubKey(shellRegPath), command As RegistryKey = reg.OpenSubKey("Command")
+                If reg.GetValue("").Equals("Browse with Photo Stamper") Then
+                    If command.GetValue("").Equals("""" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """ ""%1""") Then
+                        Return True
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
         End Try
         Return False
@@ -73,11 +73,11 @@ Public Class PhotoStamperShell
 
     Private Shared Sub shellIntegrationSetJPGview()
         Try
-            Dim reg As RegistryKey = Registry.ClassesRoot.CreateSubKey(shellRegJPGview)
-            reg.SetValue("", "View with Photo Stamper")
-            reg = reg.CreateSubKey("Command")
-            reg.SetValue("", """" + Path.Combine(Application.StartupPath, "PhotoStamperView.exe") + """ ""%1""")
-            reg.SetValue("Icon", """" + Path.Combine(Application.StartupPath, "PhotoStamperView.exe") + """")
+            Using reg As RegistryKey = Registry.ClassesRoot.CreateSubKey(shellRegJPGview), command As RegistryKey = reg.CreateSubKey("Command")
+                reg.SetValue("", "View with Photo Stamper")
+                command.SetValue("", """" + Path.Combine(Application.StartupPath, "PhotoStamperView.exe") + """ ""%1""")
+                command.SetValue("Icon", """" + Path.Combine(Application.StartupPath, "PhotoStamperView.exe") + """")
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -92,13 +92,13 @@ Public Class PhotoStamperShell
 
     Private Shared Function shellIntegrationCheckJPGview() As Boolean
         Try
-            Dim reg As RegistryKey = Registry.ClassesRoot.OpenSubKey(shellRegJPGview)
-            If reg.GetValue("").Equals("View with Photo Stamper") Then
-                reg = reg.OpenSubKey("Command")
-                If reg.GetValue("").Equals("""" + Path.Combine(Application.StartupPath, "PhotoStamperView.exe") + """ ""%1""") Then
-                    Return True
+            Using reg As RegistryKey = Registry.ClassesRoot.OpenSubKey(shellRegJPGview), command As RegistryKey = reg.OpenSubKey("Command")
+                If reg.GetValue("").Equals("View with Photo Stamper") Then
+                    If command.GetValue("").Equals("""" + Path.Combine(Application.StartupPath, "PhotoStamperView.exe") + """ ""%1""") Then
+                        Return True
+                    End If
                 End If
-            End If
+            End Using
         Catch ex As Exception
         End Try
         Return False
@@ -122,6 +122,7 @@ Public Class PhotoStamperShell
                 End If
             End If
             reg.SetValue("", """" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """ ""%1""", RegistryValueKind.ExpandString)
+            reg.Close()
         Catch ex As Exception
             MessageBox.Show(ex.ToString(), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -140,16 +141,18 @@ Public Class PhotoStamperShell
                 ' Removing the saved value lets a later Set record the editor in use at that time.
                 reg.DeleteValue(priorPhotoStamper)
             End If
+            reg.Close()
         Catch ex As Exception
         End Try
     End Sub
 
     Private Shared Function shellIntegrationCheckJPGedit() As Boolean
         Try
-            Dim reg As RegistryKey = Registry.ClassesRoot.OpenSubKey(shellRegJPGedit)
-            If reg.GetValue("").Equals("""" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """ ""%1""") Then
-                Return True
-            End If
+            Using reg As RegistryKey = Registry.ClassesRoot.OpenSubKey(shellRegJPGedit)
+                If reg.GetValue("").Equals("""" + Path.Combine(Application.StartupPath, "PhotoStamper.exe") + """ ""%1""") Then
+                    Return True
+                End If
+            End Using
         Catch ex As Exception
         End Try
         Return False
