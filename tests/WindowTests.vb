@@ -111,10 +111,27 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub ShiftStartsTheSelectionAtTheCursorOnThePicture()
+        ' A photo larger than the screen, scrolled on.
+        MakeJpeg(photo, 2000, 1500)
+        For Each window As Tuple(Of Form, String, String) In {Tuple.Create(Of Form, String, String)(New RedEyeWindow(photo), "CropWindow_KeyDown", "lastMousePos"),
+                                                              Tuple.Create(Of Form, String, String)(New PhotoEditorForm(photo), "AnnotationForm_KeyDown", "lastmouselocation")}
+            Using editor As Form = window.Item1
+                editor.Show()
+                Dim picture As Control = editor.Controls.Find("PictureBox1", True)(0)
+                CType(picture.Parent, Panel).AutoScrollPosition = New Point(100, 80)
+                Cursor.Position = picture.PointToScreen(New Point(240, 230))
+                Member(editor, window.Item2, editor, New KeyEventArgs(Keys.ShiftKey))
+                Assert.Equal(New Point(240, 230), Member(editor, window.Item3))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub MessageBoxFormAnswersWithTheButtonPressed()
         For Each answer As Tuple(Of String, DialogResult) In {Tuple.Create("Yes_Button", DialogResult.Yes), Tuple.Create("NoAll_Button", DialogResult.No),
                                                               Tuple.Create("Cancel_Button", DialogResult.Cancel)}
-            Using box As New MessageBoxForm("Replace?", "File exists", MessageBoxForm.MessageBoxIconKind.Question, CType(62, MessageBoxButtons), 1)
+            Using box As New MessageBoxForm("Replace?", "File exists", MessageBoxForm.MessageBoxIconKind.Question, CType(62, PhotoStamper.MessageBoxPro.Buttons), 1)
                 box.Show()
                 CType(box.Controls.Find(answer.Item1, True)(0), Button).PerformClick()
                 Assert.Equal(answer.Item2, box.DialogResult)
@@ -142,11 +159,24 @@ Public Class WindowTests
     <Fact>
     Public Sub MessageDialogAnswersWithTheChoiceOfTheButton()
         For Each answer As Tuple(Of String, MessageDialog.DialogChoice) In {Tuple.Create("yesButton", MessageDialog.DialogChoice.Yes),
-                Tuple.Create("yesAllButton", MessageDialog.DialogChoice.No), Tuple.Create("noAllButton", MessageDialog.DialogChoice.Ignore)}
-            Using dialog As New MessageDialog("Replace?", "File exists", MessageDialog.MessageIcon.Custom, CType(62, MessageBoxButtons), 1)
+                Tuple.Create("yesAllButton", MessageDialog.DialogChoice.YesToAll), Tuple.Create("noButton", MessageDialog.DialogChoice.No),
+                Tuple.Create("noAllButton", MessageDialog.DialogChoice.NoToAll)}
+            Using dialog As New MessageDialog("Replace?", "File exists", MessageDialog.MessageIcon.Custom, CType(62, MessageDialog.DialogChoice), 1)
                 dialog.Show()
                 CType(Member(dialog, answer.Item1), Button).PerformClick()
                 Assert.Equal(answer.Item2, Member(dialog, "result"))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub MessageBoxesAskedForNoButtonsOpenWithNone()
+        For Each box As Form In {New MessageBoxForm("Wait", "Busy", MessageBoxForm.MessageBoxIconKind.Information, 0, 1),
+                                 New PhotoStamper.MessageBoxPro("Wait", "Busy", PhotoStamper.MessageBoxPro.Icons.Information, 0, 1),
+                                 New MessageDialog("Wait", "Busy", MessageDialog.MessageIcon.Information, 0, 1)}
+            Using box
+                box.Show()
+                Assert.Empty(box.Controls.Cast(Of Control)().SelectMany(Function(panel) panel.Controls.OfType(Of Button)()).Where(Function(button) button.Visible))
             End Using
         Next
     End Sub

@@ -3,18 +3,17 @@ using System.Drawing;
 public sealed partial class MessageDialog
 {
 	/// <summary>
-	/// The answer of the dialog. Its values are the bits of the buttons that give them (OK 1, Yes 2,
-	/// Yes to all 4, Cancel 8, No 16, No to all 32), under the names of the answers the handlers
-	/// store for them.
+	/// The buttons of the dialog, and the answer of the one pressed. Its values are bits, so the
+	/// buttons to show are combined (OK 1, Yes 2, Yes to all 4, Cancel 8, No 16, No to all 32).
 	/// </summary>
 	public enum DialogChoice
 	{
 		OK = 1,
 		Yes = 2,
-		No = 4,
+		YesToAll = 4,
 		Cancel = 8,
-		Retry = 16,
-		Ignore = 32
+		No = 16,
+		NoToAll = 32
 	}
 
 	/// <summary>

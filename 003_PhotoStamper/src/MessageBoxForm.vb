@@ -30,7 +30,7 @@ Public NotInheritable Class MessageBoxForm
 
     Private m_DefaultButton As MessageBoxDefaultButton = MessageBoxDefaultButton.None
 
-    Sub New(ByVal aMessage As String, ByVal aCaption As String, ByVal aIcon As MessageBoxIconKind, ByVal aButtons As System.Windows.Forms.MessageBoxButtons, ByVal aDefaultButton As Byte)
+    Sub New(ByVal aMessage As String, ByVal aCaption As String, ByVal aIcon As MessageBoxIconKind, ByVal aButtons As PhotoStamper.MessageBoxPro.Buttons, ByVal aDefaultButton As Byte)
 
         ' This call is required by the designer.
         InitializeComponent()
@@ -79,7 +79,7 @@ Public NotInheritable Class MessageBoxForm
         Me.Label1.Size = System.Drawing.Size.Round(sizText)
 
         Dim objButton As Button
-        Dim bytIndex As Byte
+        Dim bytIndex As Integer
 
         ' Size.Round may round the width down, so the extra pixel keeps the label from wrapping
         ' the measured text again.
@@ -115,8 +115,8 @@ Public NotInheritable Class MessageBoxForm
             colButtons.Add(Me.Cancel_Button)
         End If
 
-        ' Buttons are 66 wide with 6 between, so three buttons give 210. At least one bit must be
-        ' set, because with none the loop's CByte(-1) throws OverflowException.
+        ' Buttons are 66 wide with 6 between, so three buttons give 210. With no bit set no button
+        ' is shown, and only Escape or the title bar closes the box.
         shtButtonsWidth = CShort(66 * colButtons.Count + 6 * (colButtons.Count - 1))
         ' The width is the larger of the message row and the button row. The border size is added
         ' to turn client size into window size.
@@ -124,7 +124,7 @@ Public NotInheritable Class MessageBoxForm
                                           Math.Max(Me.Label1.Bottom, Me.PictureBox1.Bottom) + 15 + Me.Panel1.Height + Me.Height - Me.ClientSize.Height)
         shtButtonsLeft = CShort((Me.ClientSize.Width - shtButtonsWidth) / 2)
 
-        For bytIndex = 0 To CByte(colButtons.Count - 1)
+        For bytIndex = 0 To colButtons.Count - 1
             objButton = CType(colButtons(bytIndex), Button)
             objButton.Visible = True
             ' The step of 72 is the button width 66 plus the 6 gap.

@@ -50,7 +50,7 @@ public sealed partial class MessageDialog : Form
 	/// Builds the dialog from the message, caption, icon choice, button flags and a 1-based default
 	/// button index; result starts as Cancel so closing by any other route reports Cancel.
 	/// </summary>
-	public MessageDialog(string a, string b, MessageDialog.MessageIcon g, MessageBoxButtons x, byte y)
+	public MessageDialog(string a, string b, MessageDialog.MessageIcon g, MessageDialog.DialogChoice x, byte y)
 	{
 		base.KeyDown += new KeyEventHandler(this.MessageDialog_KeyDown);
 		this.result = MessageDialog.DialogChoice.Cancel;
@@ -144,8 +144,7 @@ public sealed partial class MessageDialog : Form
 				buttons.Add(this.CancelButton());
 			}
 			// Each button is laid out 66 wide with a 6 gap, so three buttons need 66*3 + 6*2 =
-			// 210; with no flags set this gives -6 and the loop below still runs over an empty
-			// list.
+			// 210; with no flags set this gives -6 and the loop below shows no button.
 			short buttonsWidth = (short)(66 * buttons.Count + 6 * (buttons.Count - 1));
 			// Width is the larger of the icon-plus-text width and the button row plus side
 			// margins, converted from client to outer size by adding the border difference; height
@@ -154,10 +153,8 @@ public sealed partial class MessageDialog : Form
 			// Centres the button row in the new client width, e.g. client 400 and row 210 gives
 			// left 95.
 			short buttonsLeft = (short)Math.Round((double)(this.ClientSize.Width - (int)buttonsWidth) / 2.0);
-			// With an empty list this is 255 after the byte cast, so the loop indexes past the
-			// list.
-			byte lastIndex = (byte)(buttons.Count - 1);
-			for (byte index = firstIndex; index <= lastIndex; index++)
+			int lastIndex = buttons.Count - 1;
+			for (int index = firstIndex; index <= lastIndex; index++)
 			{
 				Button button = (Button)buttons[(int)index];
 				button.Visible = true;
@@ -494,7 +491,7 @@ public sealed partial class MessageDialog : Form
 	/// Shows the dialog modally and reads the result before disposing, since the form's fields are
 	/// not usable afterwards.
 	/// </summary>
-	public static MessageDialog.DialogChoice ShowMessage(string a, string b, MessageDialog.MessageIcon g, MessageBoxButtons x, byte y)
+	public static MessageDialog.DialogChoice ShowMessage(string a, string b, MessageDialog.MessageIcon g, MessageDialog.DialogChoice x, byte y)
 	{
 		MessageDialog dialog = new MessageDialog(a, b, g, x, y);
 		dialog.ShowDialog();
@@ -527,19 +524,19 @@ public sealed partial class MessageDialog : Form
 	/// </summary>
 	private void YesAllButton_Click(object a, EventArgs b)
 	{
-		this.result = MessageDialog.DialogChoice.No;
+		this.result = MessageDialog.DialogChoice.YesToAll;
 		base.Close();
 	}
 
 	private void NoButton_Click(object a, EventArgs b)
 	{
-		this.result = MessageDialog.DialogChoice.Retry;
+		this.result = MessageDialog.DialogChoice.No;
 		base.Close();
 	}
 
 	private void NoAllButton_Click(object a, EventArgs b)
 	{
-		this.result = MessageDialog.DialogChoice.Ignore;
+		this.result = MessageDialog.DialogChoice.NoToAll;
 		base.Close();
 	}
 

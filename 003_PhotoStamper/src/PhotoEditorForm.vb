@@ -179,7 +179,7 @@ Public NotInheritable Class PhotoEditorForm
                     ' A press is only simulated when the real left button is up, so Shift doesn't
                     ' restart a drag.
                     If (Control.MouseButtons And MouseButtons.Left) = 0 Then
-                        Dim clientPoint As Point = Me.PointToClient(Cursor.Position)
+                        Dim clientPoint As Point = PictureBox1.PointToClient(Cursor.Position)
                         PictureBoxFrame_Mousedown(Nothing, New System.Windows.Forms.MouseEventArgs(MouseButtons.Left, 1, clientPoint.X, clientPoint.Y, 0))
                     End If
                     reverted = True

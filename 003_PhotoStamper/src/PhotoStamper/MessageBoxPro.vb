@@ -44,7 +44,7 @@ Public Class MessageBoxPro
     ''' If the form closes without a button press, for example from the title bar, the result stays
     ''' Cancel.
     ''' </summary>
-    Public Shared Function Show(ByVal message As String, ByVal title As String, ByVal icon As Icons, ByVal buttons As MessageBoxButtons, Optional ByVal selectedButton As Byte = 1) As Buttons
+    Public Shared Function Show(ByVal message As String, ByVal title As String, ByVal icon As Icons, ByVal buttons As Buttons, Optional ByVal selectedButton As Byte = 1) As Buttons
         Dim mb As New MessageBoxPro(message, title, icon, buttons, selectedButton)
         mb.ShowDialog()
         Show = mb.result
@@ -56,7 +56,7 @@ Public Class MessageBoxPro
     '------------------------------------------------------------------------------------------
     Private result As Buttons = Buttons.Cancel
 
-    Public Sub New(ByVal message As String, ByVal title As String, ByVal icon As Icons, ByVal buttons As MessageBoxButtons, ByVal selectedButton As Byte)
+    Public Sub New(ByVal message As String, ByVal title As String, ByVal icon As Icons, ByVal buttons As Buttons, ByVal selectedButton As Byte)
         MyBase.New()
         InitializeComponent()
 
@@ -117,7 +117,7 @@ Public Class MessageBoxPro
         Size = New Size(Math.Max(Panel2.Width + Label1.Right + PictureBox1.Left, buttonsWidth + 2 * PictureBox1.Left) + Width - ClientSize.Width, Math.Max(Label1.Bottom, PictureBox1.Bottom) + 15 + Panel1.Height + Height - ClientSize.Height)
 
         Dim buttonsLeft As Short = (ClientSize.Width - buttonsWidth) / 2
-        For continueLoop As Byte = 0 To buttonsArray.Count - 1
+        For continueLoop As Integer = 0 To buttonsArray.Count - 1
             Dim tmpButton As Button = buttonsArray(continueLoop)
             tmpButton.Visible = True
             ' The step of 72 is one button width (66) plus one gap (6), matching the row width

@@ -69,7 +69,7 @@ Partial Public Class PhotoStamper
                         fastDownload = MessageBoxPro.Show(MessageBoxPro.BuildFileOverwriteMessage(fileName), _
                                 MessageBoxPro.ConfirmReplace, _
                                 MessageBoxPro.Icons.ReplaceFile, _
-                                CType(62, MessageBoxButtons), 3)
+                                CType(62, MessageBoxPro.Buttons), 3)
                     End If
                 End If
                 ' Normal (no conflict) and AllYes overwrite, and AllNo copies only files not yet

@@ -188,7 +188,7 @@ Public Class RedEyeWindow
             Case Windows.Forms.Keys.ShiftKey
                 If Not ctrlKeyPressed Then
                     If (MouseButtons And MouseButtons.Left) = 0 Then
-                        PictureBox1_MouseDown(Nothing, New System.Windows.Forms.MouseEventArgs(MouseButtons.Left, 1, Me.PointToClient(Cursor.Position).X, Me.PointToClient(Cursor.Position).Y, 0))
+                        PictureBox1_MouseDown(Nothing, New System.Windows.Forms.MouseEventArgs(MouseButtons.Left, 1, PictureBox1.PointToClient(Cursor.Position).X, PictureBox1.PointToClient(Cursor.Position).Y, 0))
                     End If
                     ctrlKeyPressed = True
                 End If
