@@ -341,6 +341,12 @@ Public Class MainWindowTests
             Assert.Equal(last, CShort(form.ImageListView1.Items.Count))
             Assert.Equal(0S, Member(viewer, "CurrentImageIndex"))
         End Using
+        ' A slide show whose last photo is deleted closes and stops.
+        Using viewer As New PhotoViewer(0, True, New ArrayList From {photos(0)})
+            viewer.Show()
+            Member(viewer, "PhotoViewer_KeyDown", viewer, New KeyEventArgs(Keys.Delete))
+            Assert.False(viewer.SlideTimer.Enabled)
+        End Using
     End Sub
 
     <Fact>
@@ -394,6 +400,11 @@ Public Class MainWindowTests
             Assert.False(File.Exists(first))
             Assert.Equal(photos.Count, form.ImageListView1.Items.Count)
             Assert.DoesNotContain(first, form.ImageListView1.Items.Cast(Of Manina.Windows.Forms.ImageListViewItem).Select(Function(i) i.FileName))
+        End Using
+        Using show As New PhotoStamper.SlideShow(0, True, New ArrayList From {photos(0)})
+            show.Show()
+            Member(show, "SlideShow_KeyDown", show, New KeyEventArgs(Keys.Delete))
+            Assert.False(show.Timer1.Enabled)
         End Using
     End Sub
 

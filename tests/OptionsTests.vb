@@ -90,6 +90,9 @@ Public Class OptionsTests
         Assert.Equal({True, False}, {up.Available, down.Available})
         up.PerformClick()
         Assert.Equal({"B", "A"}, cameras.Rows.Cast(Of Data.DataRow).Select(Function(r) r("Camera")))
+        ' A camera's name cannot be cleared.
+        cameras.Rows(0)("Camera") = " "
+        Assert.Equal("B", cameras.Rows(0)("Camera"))
     End Sub
 
 End Class

@@ -76,6 +76,12 @@ Public Class WindowTests
             Assert.Equal(New Size(100, 75), image.Size)
         End Using
         Assert.True(HasOrientation(photo))
+        ' A square photo's presets are the taller size, and so are their labels.
+        Using square As New ResizeWindow(photo, New Size(150, 150))
+            square.Show()
+            square.RadioButton640.Checked = True
+            Assert.StartsWith(square.LabelSize.Text.Replace(" pixels", ""), square.RadioButton640.Text)
+        End Using
     End Sub
 
     ''' <summary>

@@ -87,24 +87,27 @@ Public NotInheritable Class PhotoViewer
     End Function
     Private Sub loadPicture()
         SlideTimer.Stop()
-        If (thumbnailCollection.Count = 0) Then Me.Close()
+        If (thumbnailCollection.Count = 0) Then Me.Close() : Exit Sub
         If currentImage Is Nothing Then currentImage = loadPicture(CurrentImageIndex)
 
         updatePictureBox()
+        If nextImage IsNot Nothing Then nextImage.Dispose()
         nextImage = loadPicture(pictureIndexNext())
+        If previousImage IsNot Nothing Then previousImage.Dispose()
         previousImage = loadPicture(pictureIndexPrevious())
         bForward = True
         SlideTimer.Start()
     End Sub
     ''' <summary>
     ''' Shifts the cache one step, so only the new next picture is read from disk. The old previous
-    ''' bitmap is dropped.
+    ''' bitmap is let go.
     ''' </summary>
     Private Sub nextPicture()
         ' Stopping and restarting the timer gives a manual step a full interval before the next
         ' automatic one.
         SlideTimer.Stop()
         Me.CurrentImageIndex = pictureIndexNext()
+        If previousImage IsNot Nothing Then previousImage.Dispose()
         previousImage = currentImage
 
         If nextImage Is Nothing Then
@@ -122,6 +125,7 @@ Public NotInheritable Class PhotoViewer
     Private Sub previousPicture()
         SlideTimer.Stop()
         CurrentImageIndex = pictureIndexPrevious()
+        If nextImage IsNot Nothing Then nextImage.Dispose()
         nextImage = currentImage
         If previousImage Is Nothing Then
             currentImage = loadPicture(CurrentImageIndex)
@@ -144,6 +148,8 @@ Public NotInheritable Class PhotoViewer
             For i As Short = 0 To items.Length - 1
                 objImage.SetPropertyItem(items(i))
             Next
+            ' The stamped copy shown before is let go.
+            If ImageBox.Image IsNot Nothing Then ImageBox.Image.Dispose()
             ImageBox.Image = PhotoStamper.PhotoStamper.objPhotoStamper.stampImage(objImage, thumbnailCollection.Item(CurrentImageIndex).imageData)
             objImage = Nothing
         Else
@@ -205,12 +211,14 @@ Public NotInheritable Class PhotoViewer
             thumbnailCollection.RemoveAt(CurrentImageIndex)
             If (thumbnailCollection.Count = 0) Then
                 Me.Close()
+                Exit Sub
             Else
                 ' After removal the same index holds the following picture. Past the end it wraps
                 ' to the first.
                 If (CurrentImageIndex > (thumbnailCollection.Count - 1)) Then CurrentImageIndex = 0
                 ' Cleared so loadPicture reads the picture now at this index instead of showing
                 ' the deleted one.
+                currentImage.Dispose()
                 currentImage = Nothing
                 loadPicture()
             End If
@@ -241,11 +249,14 @@ Public NotInheritable Class PhotoViewer
 
     Private Sub ExifMenuItem_Click(sender As Object, e As EventArgs) Handles ExifMenuItem.Click
         ToggleMouse(True)
-        Dim frmExif As New PhotoStamper.ExifWindow(thumbnailCollection(CurrentImageIndex).imageData)
+        ' The timer may move on while the dialog is open, so the picture's item is kept.
+        Dim item As ImageListViewItem = thumbnailCollection(CurrentImageIndex)
+        Dim frmExif As New PhotoStamper.ExifWindow(item.imageData)
         ' The thumbnail is reread only when the dialog reports the data was changed.
         If frmExif.ShowDialog = DialogResult.Yes Then
-            thumbnailCollection(CurrentImageIndex).Refresh()
+            item.Refresh()
         End If
+        frmExif.Dispose()
 
         ToggleMouse(False)
     End Sub

@@ -358,7 +358,7 @@ namespace PhotoStamper {
         }
 
         private void OnCameraNameChanging(object a, System.Data.DataColumnChangeEventArgs b) {
-            if (b.Column.ColumnName.Equals(CAMERA) && b.ProposedValue.ToString().Trim().Length == 0) b = (System.Data.DataColumnChangeEventArgs)System.EventArgs.Empty;
+            if (b.Column.ColumnName.Equals(CAMERA) && b.ProposedValue.ToString().Trim().Length == 0) b.ProposedValue = b.Row[b.Column];
         }
 
         private void OnBrowseDownloadPathClick(object a, System.EventArgs b) {

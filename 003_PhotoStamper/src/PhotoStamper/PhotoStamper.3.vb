@@ -65,7 +65,8 @@ Partial Public Class PhotoStamper
             writer.WriteElementString(StringLookup.Lookup(698449013) & i.ToString("00"), GalleryDropDown1.DropDownItems(i).Text)
         Next
         writer.WriteEndElement()
-        writer.WriteElementString("PathUsed", ComboBoxPath.SelectedItem.Path)
+        ' With no folder selected LoadImages lists the desktop, the folder kept in pathUsed.
+        writer.WriteElementString("PathUsed", If(ComboBoxPath.SelectedItem Is Nothing, pathUsed, ComboBoxPath.SelectedItem.Path))
         writer.WriteElementString("OutputPath", outputPath)
         writer.WriteElementString("DownloadPath", downloadPath)
         ' ToArgb gives a signed Integer, so opaque colours are negative; opaque white is -1.

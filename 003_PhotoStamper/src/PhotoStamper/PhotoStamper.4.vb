@@ -302,21 +302,21 @@ Partial Public Class PhotoStamper
         Dim downloadPage As String
         Dim verNum As String = String.Empty
         Dim updateSource As String = String.Empty
+        Dim remoteVersion As Version = Nothing
         downloadPage = String.Empty
         ' Any failure in the request or XML parse is swallowed. The three values then stay empty,
         ' and the empty checks below report it.
         Try
             Dim updateDoc As XmlDocument
             Dim updateRequest As HttpWebRequest
-            Dim updateResponse As HttpWebResponse
             Dim verInfo As String = StringLookup.Lookup(698442982)
             ' The program's .config file may point the check at another address.
             Dim updateAddress As String = If(My.Settings.UpdateAddress = String.Empty, AboutWindow.decode(verInfo), My.Settings.UpdateAddress)
             updateRequest = CType(HttpWebRequest.Create(updateAddress), HttpWebRequest)
-            updateResponse = CType(updateRequest.GetResponse(), HttpWebResponse)
-            updateDoc = New XmlDocument()
-            updateDoc.Load(updateResponse.GetResponseStream())
-            updateResponse.Close()
+            Using updateResponse As HttpWebResponse = CType(updateRequest.GetResponse(), HttpWebResponse)
+                updateDoc = New XmlDocument()
+                updateDoc.Load(updateResponse.GetResponseStream())
+            End Using
             verNum = updateDoc.DocumentElement.GetAttribute(StringLookup.Lookup(698443589))
             updateSource = updateDoc.DocumentElement.GetAttribute(StringLookup.Lookup(698443595))
             downloadPage = updateDoc.DocumentElement.GetAttribute(StringLookup.Lookup(698443609))
@@ -329,7 +329,7 @@ Partial Public Class PhotoStamper
             If notify AndAlso verNum = String.Empty Then
                 MessageBox.Show(Me, My.Resources.PhotoStamper_UpdateNetworkError, My.Resources.PhotoStamper_StampError, _
                             MessageBoxButtons.OK, MessageBoxIcon.Error)
-            ElseIf Val(verNum) > Val(Application.ProductVersion) Then
+            ElseIf Version.TryParse(verNum, remoteVersion) AndAlso remoteVersion > New Version(Application.ProductVersion) Then
                 If MessageBox.Show(Me, My.Resources.PhotoStamper_UpdateUpdateFound1 & _
                     verNum & My.Resources.PhotoStamper_UpdateUpdateFound2, _
                             My.Resources.PhotoStamper_Updater, _

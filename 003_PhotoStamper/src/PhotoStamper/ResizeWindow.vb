@@ -41,6 +41,9 @@ Public Class ResizeWindow
         newExif.SetSizeAndThumbnail()
 
         SaveJPEG(Image, fileName, read.Q)
+        g.Dispose()
+        Image.Dispose()
+        bmp.Dispose()
         ' The stream stays open until after the save because GDI+ needs it for the whole life of
         ' bmp.
         inMemory.Close()
@@ -133,8 +136,9 @@ Public Class ResizeWindow
         ' The ratio is computed only after the pixel boxes are filled, so keepProportions stays
         ' False until the end. Otherwise the value changes above would divide by a ratio of 0.
         ratio = _size.Width / _size.Height
-        ' Portrait pictures show the preset labels with width and height swapped.
-        If ratio < 1 Then
+        ' Square and portrait pictures show the preset labels with width and height swapped, as
+        ' their presets are the taller variant.
+        If ratio <= 1 Then
             switchDimentions(RadioButton1600)
             switchDimentions(RadioButton1024)
             switchDimentions(RadioButton640)
@@ -230,7 +234,9 @@ Public Class ResizeWindow
             With Graphics.FromImage(PictureBox2.Image)
                 ' The clean background is redrawn first to erase the previous arrows. Outward
                 ' arrows mean enlarging and inward arrows mean shrinking.
-                .DrawImageUnscaled(My.Resources.ResizeCanvas, 0, 0)
+                Using canvas As Image = My.Resources.ResizeCanvas
+                    .DrawImageUnscaled(canvas, 0, 0)
+                End Using
                 If newWidth > origImageSize.Width Then
                     .DrawImageUnscaled(leftBmp, 9, 40)
                     .DrawImageUnscaled(rightBmp, 60, 40)
@@ -247,6 +253,7 @@ Public Class ResizeWindow
                     .DrawImageUnscaled(upBmp, 39, 59)
                 End If
                 PictureBox2.Refresh()
+                .Dispose()
             End With
         Catch ex As Exception
             'Problems With GDI +

@@ -34,10 +34,10 @@ Public Class SlideShow
         loadImage = Image.FromStream(memoryStream)
         If PhotoStamper.objPhotoStamper.ShowEngravedToolStripMenuItem.Checked = True Then
             loadImage = PhotoStamper.objPhotoStamper.stampImage(loadImage, Path.GetFileName(CStr(picturesList.Item(index).fileName)))
+            ' Once drawn on, the picture no longer reads the stream; an unstamped one reads it as
+            ' long as it lives.
+            memoryStream.Close()
         End If
-
-        'without this the memorystream is locked
-        memoryStream.Close()
     End Function
 
     Private Overloads Sub SlideShow_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -85,7 +85,9 @@ Public Class SlideShow
         PictureBox1.Refresh()
         ' Preloads both neighbours so the arrow keys show the next picture without waiting for a
         ' load.
+        If nextImage IsNot Nothing Then nextImage.Dispose()
         nextImage = loadImage(getNextIndex())
+        If prevImage IsNot Nothing Then prevImage.Dispose()
         prevImage = loadImage(getPrevIndex())
         ' The timer keeps moving in the direction of the last move: forward here, backward after
         ' showPrevImage.
@@ -96,6 +98,7 @@ Public Class SlideShow
         Timer1.Stop()
         index = getNextIndex()
         ' Moves the cache along, so only the newly exposed neighbour has to be loaded.
+        If prevImage IsNot Nothing Then prevImage.Dispose()
         prevImage = curImage
         If nextImage Is Nothing Then
             curImage = loadImage(index)
@@ -111,6 +114,7 @@ Public Class SlideShow
     Private Overloads Sub showPrevImage()
         Timer1.Stop()
         index = getPrevIndex()
+        If nextImage IsNot Nothing Then nextImage.Dispose()
         nextImage = curImage
         If prevImage Is Nothing Then
             curImage = loadImage(index)
@@ -158,12 +162,14 @@ Public Class SlideShow
 
             If picturesList.Count = 0 Then
                 Me.Close()
+                Exit Sub
             Else
                 ' Deleting the last picture wraps to the first.
                 If index > picturesList.Count - 1 Then
                     index = 0
                 End If
                 ' Forces showCurImage to load the picture that now sits at index.
+                curImage.Dispose()
                 curImage = Nothing
                 Me.showCurImage()
             End If
@@ -192,10 +198,13 @@ Public Class SlideShow
     Private Overloads Sub ExifDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExifDataToolStripMenuItem.Click
         SetCursorState(CursorEnum.Show)
 
-        Dim frm As New ExifWindow(CStr(picturesList.Item(index).fileName))
+        ' The timer may move on while the dialog is open, so the picture's name is kept.
+        Dim fileName As String = CStr(picturesList.Item(index).fileName)
+        Dim frm As New ExifWindow(fileName)
         If frm.ShowDialog = System.Windows.Forms.DialogResult.Yes Then
-            PhotoStamper.invalidateSingleThumbnail(picturesList.Item(index).fileName)
+            PhotoStamper.invalidateSingleThumbnail(fileName)
         End If
+        frm.Dispose()
 
         SetCursorState(CursorEnum.Hide)
     End Sub
