@@ -99,7 +99,10 @@ Public Class WindowTests
     Public Sub RedEyeWindowsTurnTheRedInsideTheSelectionGrey()
         Using window As New RedEyeWindow(photo)
             window.Show()
+            Dim firstUndo As Bitmap = Member(window, "undoImage")
             DragOverTheEye(window, "PictureBox1_MouseDown", "PictureBox1_MouseMove", "PictureBox1_MouseUp")
+            ' The undo step it replaces is let go.
+            Assert.Throws(Of ArgumentException)(Function() firstUndo.Width)
             window.ToolStripButtonCrop.PerformClick()
         End Using
         Dim grey As Color = Center()

@@ -148,6 +148,7 @@ Public NotInheritable Class PhotoEditorForm
                     leftMouseCropPreselect = False
                     Timer1.Stop()
                     PictureBox1.Image = targetImage.Clone
+                    g.Dispose()
                     g = Graphics.FromImage(PictureBox1.Image)
                 Else
                     '' no, cancel the form
@@ -335,7 +336,9 @@ Public NotInheritable Class PhotoEditorForm
         ' Only pixels inside myPath are copied from mark onto targetImage.
         imageGraphics.SetClip(myPath)
         imageGraphics.DrawImage(mark, 0, 0)
+        imageGraphics.Dispose()
         PictureBox1.Image = CType(targetImage.Clone, Bitmap)
+        g.Dispose()
         g = Graphics.FromImage(PictureBox1.Image)
     End Sub
     Private Sub UndoButton_Click()
@@ -345,6 +348,7 @@ Public NotInheritable Class PhotoEditorForm
 
         Dim tempImage As Bitmap = CType(PictureBox1.Image, Bitmap)
         PictureBox1.Image = changedmark
+        g.Dispose()
         g = Graphics.FromImage(PictureBox1.Image)
         changedmark = tempImage
     End Sub

@@ -194,6 +194,10 @@ public sealed class PhotoListView : ListView {
             }
             catch (Exception) {
             }
+            finally {
+                // Each read of the image list gives a new copy of the image.
+                image?.Dispose();
+            }
             // Unselected items get a dark-gray frame of BorderWidth first, then the thin border
             // pen on top.
             if (!item.Selected) {

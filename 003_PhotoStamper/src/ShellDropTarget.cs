@@ -128,9 +128,10 @@ public sealed class ShellDropTarget : OleNativeMethods.IDropTarget
 			}
 			else
 			{
-				// Data the wrapper rejects gets no effect, so the cursor shows that dropping is
-				// refused.
+				// Data the wrapper rejects gets no effect, here and on every DragOver, so the cursor
+				// shows that dropping is refused.
 				x = 0;
+				this.allowedEffect = 0;
 			}
 			return 0;
 		}
@@ -138,7 +139,8 @@ public sealed class ShellDropTarget : OleNativeMethods.IDropTarget
 
 	public int DragOver(int a, OleNativeMethods.IDataObject2 b, ref int g)
 	{
-		// The target is looked up again on every move and the earlier one is not released first.
+		// The target is looked up again on every move; the earlier one is left and released first.
+		this.ReleaseDropTarget();
 		this.dropTarget = PhotoStamper.CShItem.GetDropTargetOf(PhotoStamper.PhotoStamper.objPhotoStamper.GetExpTree1().er(), this.control);
 		if (!Information.IsNothing(this.dropTarget))
 		{

@@ -40,6 +40,7 @@ Public Class ExifWindow
         exifData.Copyright = TextBoxCopyright.Text
         exifData.Description = TextBoxDescription.Text
         SaveJPEG(myImage, fileName, exifItems.Q)
+        myImage.Dispose()
         ' Bitmap.FromStream needs its stream open for the bitmap's lifetime, so the stream is
         ' closed only after SaveJPEG.
         originalImageStream.Close()

@@ -460,8 +460,8 @@ namespace PhotoStamper {
                 objBitmap = new System.Drawing.Bitmap(this.Panel1.ClientRectangle.Width, this.Panel1.ClientRectangle.Height,
                     System.Drawing.Imaging.PixelFormat.Format24bppRgb);
                 System.Drawing.Graphics objGraphics = System.Drawing.Graphics.FromImage(objBitmap);
-                objGraphics.FillRectangle(new System.Drawing.SolidBrush(System.Drawing.SystemColors.Control), 0, 0, objBitmap.Width,
-                    objBitmap.Height);
+                using (System.Drawing.SolidBrush background = new System.Drawing.SolidBrush(System.Drawing.SystemColors.Control))
+                    objGraphics.FillRectangle(background, 0, 0, objBitmap.Width, objBitmap.Height);
                 objGraphics.Dispose();
                 System.DateTime objNow = System.DateTime.Now;
                 string strSamplePrompt =
@@ -469,6 +469,8 @@ namespace PhotoStamper {
                     objNow.ToString(TimeFormats[cmbTimeFormat.SelectedIndex]);
                 objBitmap = PhotoStamper.objPhotoStamper.stampImage(true, objBitmap, strSamplePrompt,
                     unchecked((short)cmbTextStyle.SelectedIndex), ColorTextButton.BackColor, ColorOutlineButton.BackColor);
+                // The preview shown before is let go.
+                Panel1.Image?.Dispose();
                 Panel1.Image = objBitmap;
             }
             catch (System.Exception ex) {

@@ -14,13 +14,12 @@ namespace PhotoStamper {
 
         private void RegisterShellMenu() {
             try {
-                RegistryKey key2;
                 // CreateSubKey opens the key when it already exists, so registering twice
                 // overwrites the same values.
-                key2 = Registry.ClassesRoot.CreateSubKey(ClassIdLookup.afu(-1595333247));
-                key2.SetValue(string.Empty, ClassIdLookup.afu(-1595333211));
-                key2 = key2.CreateSubKey(ClassIdLookup.afu(-1595333179));
-                key2.SetValue(string.Empty, ClassIdLookup.afu(-1595334722) + Application.ExecutablePath + ClassIdLookup.afu(-1595340719));
+                using (RegistryKey key2 = Registry.ClassesRoot.CreateSubKey(ClassIdLookup.afu(-1595333247)), command = key2.CreateSubKey(ClassIdLookup.afu(-1595333179))) {
+                    key2.SetValue(string.Empty, ClassIdLookup.afu(-1595333211));
+                    command.SetValue(string.Empty, ClassIdLookup.afu(-1595334722) + Application.ExecutablePath + ClassIdLookup.afu(-1595340719));
+                }
             } catch (Exception exception1) {
                 ProjectData.SetProjectError(exception1);
                 Exception exception = exception1;
@@ -48,13 +47,13 @@ namespace PhotoStamper {
         /// </summary>
         private bool IsShellMenuRegistered() {
             try {
-                RegistryKey key = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.afu(-1595333247));
-                if (key.GetValue(string.Empty).Equals(ClassIdLookup.afu(-1595333211))) {
-                    key = key.OpenSubKey(ClassIdLookup.afu(-1595333179));
-                    // The command must match the current executable path exactly, so a moved
-                    // install reads as not registered.
-                    if (key.GetValue(string.Empty).Equals(ClassIdLookup.afu(-1595334722) + Application.ExecutablePath + ClassIdLookup.afu(-1595340719))) {
-                        return true;
+                using (RegistryKey key = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.afu(-1595333247)), command = key.OpenSubKey(ClassIdLookup.afu(-1595333179))) {
+                    if (key.GetValue(string.Empty).Equals(ClassIdLookup.afu(-1595333211))) {
+                        // The command must match the current executable path exactly, so a moved
+                        // install reads as not registered.
+                        if (command.GetValue(string.Empty).Equals(ClassIdLookup.afu(-1595334722) + Application.ExecutablePath + ClassIdLookup.afu(-1595340719))) {
+                            return true;
+                        }
                     }
                 }
             } catch(Exception ex) {
@@ -76,21 +75,22 @@ namespace PhotoStamper {
         /// </summary>
         private void RegisterExtensionKey(string parent) {
             try {
-                RegistryKey key2;
                 // Opened writable because subkeys are created under it; a missing key is skipped
                 // without error.
                 RegistryKey key = Registry.ClassesRoot.OpenSubKey(parent, true);
                 if (key != null) {
                     object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
                     if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
+                        key.Close();
                         key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
                     }
                 }
                 if (key != null) {
-                    key2 = key.CreateSubKey(ClassIdLookup.afu(-1595333137));
-                    key2.SetValue(string.Empty, ClassIdLookup.afu(-1595333620));
-                    key2 = key2.CreateSubKey(ClassIdLookup.afu(-1595333179));
-                    key2.SetValue(string.Empty, ClassIdLookup.afu(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.afu(-1595340746)) + ClassIdLookup.afu(-1595340719));
+                    using (RegistryKey key2 = key.CreateSubKey(ClassIdLookup.afu(-1595333137)), command = key2.CreateSubKey(ClassIdLookup.afu(-1595333179))) {
+                        key2.SetValue(string.Empty, ClassIdLookup.afu(-1595333620));
+                        command.SetValue(string.Empty, ClassIdLookup.afu(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.afu(-1595340746)) + ClassIdLookup.afu(-1595340719));
+                    }
+                    key.Close();
                 }
             } catch (Exception exception1) {
                 ProjectData.SetProjectError(exception1);
@@ -345,15 +345,15 @@ namespace PhotoStamper {
         }
 
         /// <summary>
-        /// Recursively copies all values and subkeys. Every value is turned into a string but
-        /// written with its original kind. A null source or destination copies nothing.
+        /// Recursively copies all values and subkeys, each value as stored and with its kind. A null
+        /// source or destination copies nothing.
         /// </summary>
         private static void CopyRegistryKey(RegistryKey sourceKey, RegistryKey destinationKey) {
             if (((sourceKey != null) && (destinationKey != null))) {
                 string[] valueNames = sourceKey.GetValueNames();
                 for (int i = 0; i < valueNames.Length; i++) {
                     string name = valueNames[i];
-                    string value = Conversions.ToString(sourceKey.GetValue(name));
+                    object value = sourceKey.GetValue(name, null, RegistryValueOptions.DoNotExpandEnvironmentNames);
                     destinationKey.SetValue(name, value, sourceKey.GetValueKind(name));
                 }
                 string[] subKeyNames = sourceKey.GetSubKeyNames();

@@ -410,11 +410,12 @@ namespace PhotoStamper
                 // The maximum equals the picture count, so the value set below runs from 1 up to
                 // the count and never goes past the maximum.
                 this.GetStatusProgressBar().Maximum = this.picturesInfo.Count;
-                string text2 = "pictures found.";
+                string text2 = "picture";
                 if (this.picturesInfo.Count > 1)
                 {
                     text2 = text2 + "s";
                 }
+                text2 = text2 + " found.";
                 for (int num1 = 0; num1 <= this.picturesInfo.Count - 1; num1++)
                 {
                     this.GetStatusProgressBar().Value = checked(num1 + 1);

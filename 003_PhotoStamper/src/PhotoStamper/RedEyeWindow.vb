@@ -148,6 +148,8 @@ Public Class RedEyeWindow
 
                     ' Cancels the selection in progress; nothing was applied, so the last
                     ' processed image is shown again without an outline.
+                    Me.grph.Dispose()
+                    Me.PictureBox1.Image.Dispose()
                     Me.PictureBox1.Image = Me.processedImage.Clone
                     Me.grph = Graphics.FromImage(Me.PictureBox1.Image)
                 Else
@@ -323,6 +325,7 @@ Public Class RedEyeWindow
                     g.DrawPath(penDashed, selectPath)
             End Select
 
+            g.Dispose()
             backSurface.ReleaseDc(hdc)
 
             'Draw the backsurface onto the primarysurface.
@@ -406,6 +409,7 @@ Public Class RedEyeWindow
 
     'Remove RedEye
     Private Sub removeRedEye()
+        undoImage.Dispose()
         undoImage = processedImage.Clone
         Dim g As Graphics = Graphics.FromImage(processedImage)
         ' Only pixels inside the selection receive the grey copy; bwImage has processedImage's
@@ -416,6 +420,8 @@ Public Class RedEyeWindow
 
         ' The picture box gets its own copy so outlines drawn through grph never reach
         ' processedImage.
+        grph.Dispose()
+        PictureBox1.Image.Dispose()
         PictureBox1.Image = processedImage.Clone
         grph = Graphics.FromImage(PictureBox1.Image)
 
@@ -427,9 +433,11 @@ Public Class RedEyeWindow
     ''' re-applies the change just undone. Only one step is ever kept.
     ''' </summary>
     Private Sub undoRedEye()
+        processedImage.Dispose()
         processedImage = undoImage.Clone
         Dim temp As Bitmap = PictureBox1.Image
         PictureBox1.Image = undoImage
+        grph.Dispose()
         grph = Graphics.FromImage(PictureBox1.Image)
 
         undoImage = temp

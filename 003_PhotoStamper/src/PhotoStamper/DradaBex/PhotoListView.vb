@@ -61,7 +61,7 @@ Namespace PhotoStamper.DradaBex
 
             Public Structure NMHDR
                 Public hwndFrom As IntPtr
-                Public idFrom As Integer
+                Public idFrom As IntPtr
                 Public code As Integer
             End Structure
 
@@ -74,7 +74,7 @@ Namespace PhotoStamper.DradaBex
                 Public dwDrawStage As Integer
                 Public hdc As IntPtr
                 Public rc As RECT
-                Public dwItemSpec As Integer
+                Public dwItemSpec As IntPtr
                 Public uItemState As Integer
                 Public lItemlParam As IntPtr
             End Structure
@@ -229,6 +229,8 @@ Namespace PhotoStamper.DradaBex
                     g.DrawImage(thumbNail, imgRect.Left + (Me.LargeImageList.ImageSize.Width - thumbNail.Width) \ 2, imgRect.Top + (Me.LargeImageList.ImageSize.Height - thumbNail.Height) \ 2, thumbNail.Width, thumbNail.Height)
                 Catch ex As Exception
                 Finally
+                    ' Each read of the image list gives a new copy of the image.
+                    If thumbNail IsNot Nothing Then thumbNail.Dispose()
                 End Try
 
                 ' Unselected boxes get a dark gray border as wide as the selection frame, with the
@@ -319,12 +321,12 @@ Namespace PhotoStamper.DradaBex
 
                 Case Win32.Consts.CDDS_ITEMPREPAINT
                     m.Result = New IntPtr(Win32.Consts.CDRF_SKIPDEFAULT)
-                    If Me.IsItemVisible(nmcd.dwItemSpec) Then
+                    If Me.IsItemVisible(nmcd.dwItemSpec.ToInt32()) Then
                         ' Disposed after every item. Disposing the Graphics does not release the
                         ' HDC, which stays with the control.
                         Dim g As Graphics = Graphics.FromHdc(nmcd.hdc)
                         Try
-                            Me.DrawItem(g, nmcd.dwItemSpec)
+                            Me.DrawItem(g, nmcd.dwItemSpec.ToInt32())
                             handled = True
                         Finally
                             g.Dispose()
