@@ -321,6 +321,7 @@ namespace PhotoStamper
             this._chkFont.Size = new global::System.Drawing.Size(350, 24);
             this._chkFont.TabIndex = 4;
             this._chkFont.Text = "Use Best Fit Font Size";
+            this.cmbTimeFormat.DropDownStyle = global::System.Windows.Forms.ComboBoxStyle.DropDownList;
             this.cmbTimeFormat.FormattingEnabled = true;
             this.HelpProvider1.SetHelpKeyword(this.cmbTimeFormat, "wtmopt-timestamp.html#time-format");
             this.HelpProvider1.SetHelpNavigator(this.cmbTimeFormat, global::System.Windows.Forms.HelpNavigator.Topic);
