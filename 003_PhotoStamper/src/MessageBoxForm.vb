@@ -79,7 +79,7 @@ Public NotInheritable Class MessageBoxForm
         Me.Label1.Size = System.Drawing.Size.Round(sizText)
 
         Dim objButton As Button
-        Dim bytIndex As Integer
+        Dim intIndex As Integer
 
         ' Size.Round may round the width down, so the extra pixel keeps the label from wrapping
         ' the measured text again.
@@ -124,13 +124,13 @@ Public NotInheritable Class MessageBoxForm
                                           Math.Max(Me.Label1.Bottom, Me.PictureBox1.Bottom) + 15 + Me.Panel1.Height + Me.Height - Me.ClientSize.Height)
         shtButtonsLeft = CShort((Me.ClientSize.Width - shtButtonsWidth) / 2)
 
-        For bytIndex = 0 To colButtons.Count - 1
-            objButton = CType(colButtons(bytIndex), Button)
+        For intIndex = 0 To colButtons.Count - 1
+            objButton = CType(colButtons(intIndex), Button)
             objButton.Visible = True
             ' The step of 72 is the button width 66 plus the 6 gap.
-            objButton.Left = shtButtonsLeft + bytIndex * 72
+            objButton.Left = shtButtonsLeft + intIndex * 72
             ' aDefaultButton counts from 1. A value of 0 or past the last button selects none.
-            If bytIndex + 1 = aDefaultButton Then
+            If intIndex + 1 = aDefaultButton Then
                 objButton.Select()
             End If
         Next

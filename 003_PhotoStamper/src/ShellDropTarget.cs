@@ -139,7 +139,8 @@ public sealed class ShellDropTarget : OleNativeMethods.IDropTarget
 
 	public int DragOver(int a, OleNativeMethods.IDataObject2 b, ref int g)
 	{
-		// The target is looked up again on every move; the earlier one is left and released first.
+		// The target is looked up again on every move; the earlier one gets its DragLeave and is
+		// released first.
 		this.ReleaseDropTarget();
 		this.dropTarget = PhotoStamper.CShItem.GetDropTargetOf(PhotoStamper.PhotoStamper.objPhotoStamper.GetExpTree1().er(), this.control);
 		if (!Information.IsNothing(this.dropTarget))
