@@ -38,7 +38,7 @@ Public Class ShellTests
         form.CheckBoxShellFolder.Checked = True
         form.CheckBoxShellViewJPEG.Checked = True
         form.CheckBoxShellEditJPEG.Checked = True
-        form.Button3.PerformClick()
+        form.ButtonApply.PerformClick()
 
         Assert.Equal("Browse with Photo Stamper", Registry.ClassesRoot.OpenSubKey(folderKey).GetValue(""))
         Assert.Equal(Command("PhotoStamper.exe"), Registry.ClassesRoot.OpenSubKey(folderKey & "\Command").GetValue(""))
@@ -50,7 +50,7 @@ Public Class ShellTests
         form.CheckBoxShellFolder.Checked = False
         form.CheckBoxShellViewJPEG.Checked = False
         form.CheckBoxShellEditJPEG.Checked = False
-        form.Button3.PerformClick()
+        form.ButtonApply.PerformClick()
 
         Assert.Null(Registry.ClassesRoot.OpenSubKey(folderKey))
         Assert.Null(Registry.ClassesRoot.OpenSubKey(viewKey))
@@ -61,8 +61,8 @@ Public Class ShellTests
 
     <Fact>
     Public Sub RestoreDefaultsSetsAllAndKeepsTheFirstEditor()
-        form.Button4.PerformClick()
-        form.Button4.PerformClick()
+        form.ButtonRestoreDefaults.PerformClick()
+        form.ButtonRestoreDefaults.PerformClick()
 
         Assert.True(form.CheckBoxShellFolder.Checked AndAlso form.CheckBoxShellViewJPEG.Checked AndAlso form.CheckBoxShellEditJPEG.Checked)
         Assert.NotNull(Registry.ClassesRoot.OpenSubKey(folderKey))
@@ -74,7 +74,7 @@ Public Class ShellTests
     <Fact>
     Public Sub OkAppliesAndCloses()
         form.CheckBoxShellViewJPEG.Checked = True
-        form.Button1.PerformClick()
+        form.ButtonOK.PerformClick()
 
         Assert.NotNull(Registry.ClassesRoot.OpenSubKey(viewKey))
         Assert.Null(Registry.ClassesRoot.OpenSubKey(folderKey))
@@ -84,7 +84,7 @@ Public Class ShellTests
     <Fact>
     Public Sub LoadShowsWhatTheRegistryHolds()
         form.CheckBoxShellFolder.Checked = True
-        form.Button1.PerformClick()
+        form.ButtonOK.PerformClick()
 
         Using reopened As New PhotoStamperShell.PhotoStamperShell()
             reopened.Show()

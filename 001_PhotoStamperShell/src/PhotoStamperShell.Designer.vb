@@ -27,10 +27,10 @@ Partial Class PhotoStamperShell
         Me.CheckBoxShellViewJPEG = New System.Windows.Forms.CheckBox()
         Me.CheckBoxShellFolder = New System.Windows.Forms.CheckBox()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button4 = New System.Windows.Forms.Button()
-        Me.Button3 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.ButtonOK = New System.Windows.Forms.Button()
+        Me.ButtonRestoreDefaults = New System.Windows.Forms.Button()
+        Me.ButtonApply = New System.Windows.Forms.Button()
+        Me.ButtonCancel = New System.Windows.Forms.Button()
         Me.HelpProvider1 = New System.Windows.Forms.HelpProvider()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
@@ -80,10 +80,10 @@ Partial Class PhotoStamperShell
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
-        Me.TableLayoutPanel1.Controls.Add(Me.Button1, 0, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.Button4, 3, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.Button3, 2, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.Button2, 1, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.ButtonOK, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.ButtonRestoreDefaults, 3, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.ButtonApply, 2, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.ButtonCancel, 1, 0)
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(28, 118)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.RowCount = 1
@@ -91,50 +91,50 @@ Partial Class PhotoStamperShell
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(345, 34)
         Me.TableLayoutPanel1.TabIndex = 106
         '
-        'Button1
+        'ButtonOK
         '
-        Me.HelpProvider1.SetHelpKeyword(Me.Button1, "html\OptionsGeneral.htm")
-        Me.HelpProvider1.SetHelpNavigator(Me.Button1, System.Windows.Forms.HelpNavigator.Topic)
-        Me.Button1.Location = New System.Drawing.Point(3, 3)
-        Me.Button1.Name = "Button1"
-        Me.HelpProvider1.SetShowHelp(Me.Button1, True)
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 80
-        Me.Button1.Text = "OK"
+        Me.HelpProvider1.SetHelpKeyword(Me.ButtonOK, "html\OptionsGeneral.htm")
+        Me.HelpProvider1.SetHelpNavigator(Me.ButtonOK, System.Windows.Forms.HelpNavigator.Topic)
+        Me.ButtonOK.Location = New System.Drawing.Point(3, 3)
+        Me.ButtonOK.Name = "ButtonOK"
+        Me.HelpProvider1.SetShowHelp(Me.ButtonOK, True)
+        Me.ButtonOK.Size = New System.Drawing.Size(75, 23)
+        Me.ButtonOK.TabIndex = 80
+        Me.ButtonOK.Text = "OK"
         '
-        'Button4
+        'ButtonRestoreDefaults
         '
-        Me.HelpProvider1.SetHelpKeyword(Me.Button4, "html\OptionsGeneral.htm")
-        Me.HelpProvider1.SetHelpNavigator(Me.Button4, System.Windows.Forms.HelpNavigator.Topic)
-        Me.Button4.Location = New System.Drawing.Point(246, 3)
-        Me.Button4.Name = "Button4"
-        Me.HelpProvider1.SetShowHelp(Me.Button4, True)
-        Me.Button4.Size = New System.Drawing.Size(96, 23)
-        Me.Button4.TabIndex = 83
-        Me.Button4.Text = "Restore defaults"
+        Me.HelpProvider1.SetHelpKeyword(Me.ButtonRestoreDefaults, "html\OptionsGeneral.htm")
+        Me.HelpProvider1.SetHelpNavigator(Me.ButtonRestoreDefaults, System.Windows.Forms.HelpNavigator.Topic)
+        Me.ButtonRestoreDefaults.Location = New System.Drawing.Point(246, 3)
+        Me.ButtonRestoreDefaults.Name = "ButtonRestoreDefaults"
+        Me.HelpProvider1.SetShowHelp(Me.ButtonRestoreDefaults, True)
+        Me.ButtonRestoreDefaults.Size = New System.Drawing.Size(96, 23)
+        Me.ButtonRestoreDefaults.TabIndex = 83
+        Me.ButtonRestoreDefaults.Text = "Restore defaults"
         '
-        'Button3
+        'ButtonApply
         '
-        Me.HelpProvider1.SetHelpKeyword(Me.Button3, "html\OptionsGeneral.htm")
-        Me.HelpProvider1.SetHelpNavigator(Me.Button3, System.Windows.Forms.HelpNavigator.Topic)
-        Me.Button3.Location = New System.Drawing.Point(165, 3)
-        Me.Button3.Name = "Button3"
-        Me.HelpProvider1.SetShowHelp(Me.Button3, True)
-        Me.Button3.Size = New System.Drawing.Size(75, 23)
-        Me.Button3.TabIndex = 82
-        Me.Button3.Text = "Apply"
+        Me.HelpProvider1.SetHelpKeyword(Me.ButtonApply, "html\OptionsGeneral.htm")
+        Me.HelpProvider1.SetHelpNavigator(Me.ButtonApply, System.Windows.Forms.HelpNavigator.Topic)
+        Me.ButtonApply.Location = New System.Drawing.Point(165, 3)
+        Me.ButtonApply.Name = "ButtonApply"
+        Me.HelpProvider1.SetShowHelp(Me.ButtonApply, True)
+        Me.ButtonApply.Size = New System.Drawing.Size(75, 23)
+        Me.ButtonApply.TabIndex = 82
+        Me.ButtonApply.Text = "Apply"
         '
-        'Button2
+        'ButtonCancel
         '
-        Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.HelpProvider1.SetHelpKeyword(Me.Button2, "html\OptionsGeneral.htm")
-        Me.HelpProvider1.SetHelpNavigator(Me.Button2, System.Windows.Forms.HelpNavigator.Topic)
-        Me.Button2.Location = New System.Drawing.Point(84, 3)
-        Me.Button2.Name = "Button2"
-        Me.HelpProvider1.SetShowHelp(Me.Button2, True)
-        Me.Button2.Size = New System.Drawing.Size(75, 23)
-        Me.Button2.TabIndex = 81
-        Me.Button2.Text = "Cancel"
+        Me.ButtonCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.HelpProvider1.SetHelpKeyword(Me.ButtonCancel, "html\OptionsGeneral.htm")
+        Me.HelpProvider1.SetHelpNavigator(Me.ButtonCancel, System.Windows.Forms.HelpNavigator.Topic)
+        Me.ButtonCancel.Location = New System.Drawing.Point(84, 3)
+        Me.ButtonCancel.Name = "ButtonCancel"
+        Me.HelpProvider1.SetShowHelp(Me.ButtonCancel, True)
+        Me.ButtonCancel.Size = New System.Drawing.Size(75, 23)
+        Me.ButtonCancel.TabIndex = 81
+        Me.ButtonCancel.Text = "Cancel"
         '
         'HelpProvider1
         '
@@ -145,7 +145,7 @@ Partial Class PhotoStamperShell
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.Window
-        Me.CancelButton = Me.Button2
+        Me.CancelButton = Me.ButtonCancel
         Me.ClientSize = New System.Drawing.Size(400, 154)
         Me.Controls.Add(Me.CheckBoxShellEditJPEG)
         Me.Controls.Add(Me.CheckBoxShellViewJPEG)
@@ -170,10 +170,10 @@ Partial Class PhotoStamperShell
     Friend WithEvents CheckBoxShellViewJPEG As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBoxShellFolder As System.Windows.Forms.CheckBox
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button4 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents ButtonOK As System.Windows.Forms.Button
+    Friend WithEvents ButtonRestoreDefaults As System.Windows.Forms.Button
+    Friend WithEvents ButtonCancel As System.Windows.Forms.Button
+    Friend WithEvents ButtonApply As System.Windows.Forms.Button
     Friend WithEvents HelpProvider1 As System.Windows.Forms.HelpProvider
 
 End Class

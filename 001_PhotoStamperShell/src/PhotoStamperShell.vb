@@ -28,8 +28,7 @@ Public Class PhotoStamperShell
             Exit Sub
         End If
         Application.EnableVisualStyles()
-        Dim psForm As New PhotoStamperShell()
-        Application.Run(psForm)
+        Application.Run(New PhotoStamperShell())
     End Sub
 
     Private Shared Sub shellIntegrationSetPath()
@@ -167,7 +166,7 @@ Public Class PhotoStamperShell
         CheckBoxShellEditJPEG.Checked = shellEditJPGfile
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub ButtonApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonApply.Click
         ' Only settings whose box differs from the cached state are written.
         If Not (shellBrowseFolder = CheckBoxShellFolder.Checked) Then
             shellBrowseFolder = CheckBoxShellFolder.Checked
@@ -195,17 +194,17 @@ Public Class PhotoStamperShell
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
         ' OK applies first, then closes.
-        Button3_Click(Nothing, Nothing)
-        Button2_Click(Nothing, Nothing)
+        ButtonApply_Click(Nothing, Nothing)
+        ButtonCancel_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub ButtonCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
         Me.Close()
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub ButtonRestoreDefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRestoreDefaults.Click
         shellIntegrationSetPath()
         shellIntegrationSetJPGview()
         shellIntegrationSetJPGedit()
@@ -216,7 +215,7 @@ Public Class PhotoStamperShell
 
         ' This brings the cached fields in line with the boxes; any that were off run their Set
         ' routine a second time.
-        Button3_Click(Nothing, Nothing)
+        ButtonApply_Click(Nothing, Nothing)
     End Sub
 
 End Class
