@@ -7,7 +7,7 @@ Option Explicit On
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
  Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-Friend Module Resources2
+Friend Module Resources
 
 	Private resourceMan As Global.System.Resources.ResourceManager
 
