@@ -5,7 +5,7 @@ Partial Public Class Viewer
 	Inherits Form
 
 
-	Private iCurIndex As Short = Nothing
+	Private iCurIndex As Short
 	Dim bCurrent As Bitmap = Nothing, bPrev As Bitmap = Nothing, bNext As Bitmap = Nothing
 	Private FileList As ArrayList = New ArrayList
 
@@ -27,16 +27,16 @@ Partial Public Class Viewer
 		' Without a photo to start from there is no folder, and nothing to show.
 		Dim dirFiles() As String = If(fpPath Is Nothing, New String() {}, System.IO.Directory.GetFiles(fpPath, "*.jp*"))
 
-		For iPos As Int16 = 0 To dirFiles.Length - 1
+		For iPos As Short = 0 To dirFiles.Length - 1
 			Dim fName As String = dirFiles(iPos).ToLower
 			' The "*.jp*" pattern also matches other extensions such as ".jpe" or ".jpgx";
 			' this check drops them.
 			If fName.EndsWith(".jpg") OrElse fName.EndsWith(".jpeg") Then
 				Dim fPath As String = System.IO.Path.Combine(fpPath, dirFiles(iPos))
-				Dim iPos2 As Integer = FileList.Add(fPath)
+				Dim iListIndex As Integer = FileList.Add(fPath)
 				' If no entry matches the argument, iCurIndex stays 0 and viewing starts at
 				' the first file.
-				If fPath.Equals(args(1)) Then iCurIndex = iPos2
+				If fPath.Equals(args(1)) Then iCurIndex = iListIndex
 			End If
 		Next
 		ShowCursor(CursorMode.Hide)
@@ -108,7 +108,7 @@ Partial Public Class Viewer
 		Select Case e.KeyCode
 			Case Keys.Escape : Me.Close()
 			' Keys.Decimal is the keypad Del key while NumLock is on.
-			Case Keys.Delete, Keys.Decimal : DeleteToolStripMenuItem_Click()
+			Case Keys.Delete, Keys.Decimal : DeleteCurrentPhoto()
 			Case Keys.Left, Keys.Up, Keys.PageUp : LoadPrior()
 			Case Keys.Right, Keys.Down, Keys.PageDown : LoadNext()
 			Case Keys.Enter : ShowInExplorer()
@@ -189,10 +189,10 @@ Partial Public Class Viewer
 	End Sub
 
 	Private Sub DeleteMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-		DeleteToolStripMenuItem_Click()
+		DeleteCurrentPhoto()
 	End Sub
 #End Region
-	Private Sub DeleteToolStripMenuItem_Click()
+	Private Sub DeleteCurrentPhoto()
 		ShowCursor(CursorMode.Show)
 		Dim sFile As String = FileList.Item(iCurIndex)
 		Try
@@ -231,7 +231,7 @@ Partial Public Class Viewer
 	End Sub
 
 	Private Sub DeleteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
-		DeleteToolStripMenuItem_Click()
+		DeleteCurrentPhoto()
 	End Sub
 
 	Private Sub ContextMenuStrip1_Closed(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripDropDownClosedEventArgs) Handles ContextMenuStrip1.Closed
@@ -271,20 +271,20 @@ Partial Public Class Viewer
 		Else
 			bCursorVisible = CBool(state)
 		End If
-		Dim b As Boolean
-		Dim i As Long
+		Dim bRaise As Boolean
+		Dim lTargetCount As Long
 		If bCursorVisible Then
-			b = CBool(IIf((lCursorCount > 0), False, True))
-			i = 0
+			bRaise = lCursorCount <= 0
+			lTargetCount = 0
 		Else
-			b = CBool(IIf((lCursorCount > -1), False, True))
-			i = -1
+			bRaise = lCursorCount <= -1
+			lTargetCount = -1
 		End If
 		' The first call's return value gives the current counter; the loop then steps it to
 		' the target.
-		lCursorCount = ShowCursorApi(CBool(Not (b)))
-		While lCursorCount <> i
-			lCursorCount = ShowCursorApi(CBool(b))
+		lCursorCount = ShowCursorApi(Not bRaise)
+		While lCursorCount <> lTargetCount
+			lCursorCount = ShowCursorApi(bRaise)
 		End While
 	End Function
 
