@@ -77,7 +77,7 @@ Public Class MainWindowTests
     Public Sub ClosingSavesTheSettingsAndTheNextStartReadsThem()
         Dim form As PhotoStamper.PhotoStamper = Start()
         form.ImageListView1.ThumbnailSize = New Size(200, 200)
-        form.RibbonButton29.Checked = False
+        form.RibbonButtonLockWorkspace.Checked = False
         form.Close()
         Dim saved As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\PhotoStamper\settings.xml"
         Assert.True(File.Exists(saved))

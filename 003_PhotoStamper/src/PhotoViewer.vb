@@ -139,7 +139,7 @@ Public NotInheritable Class PhotoViewer
         SlideTimer.Start()
     End Sub
     Private Sub updatePictureBox()
-        If PhotoStamper.PhotoStamper.objPhotoStamper.pictureBox1NoMetaData.Checked Then
+        If PhotoStamper.PhotoStamper.objPhotoStamper.RibbonCheckBoxShowEngraved.Checked Then
             ' Stamps a copy so the cached bitmap stays unstamped for later redraws. The copy does
             ' not carry the property items, hence the loop.
             Dim objImage As Bitmap = currentImage.Clone()

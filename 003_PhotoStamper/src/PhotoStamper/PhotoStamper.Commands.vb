@@ -245,7 +245,7 @@ Partial Public Class PhotoStamper
                 End If
                 useFilesFrom = FolderBrowserDialog1.SelectedPath
             ElseIf index = Ribbon1.OrbDropDown.RecentItems.Count - 1 Then
-                useFilesFrom = RibbonExplorerSidebar1.SelectedItem.Path
+                useFilesFrom = ExpTree1.SelectedItem.Path
             Else
                 ' Step past the title separator so the index lines up with the parallel camera
                 ' lists.
@@ -262,7 +262,7 @@ Partial Public Class PhotoStamper
             End If
             ' IIf evaluates both arguments, so the sidebar's SelectedItem is read even when
             ' downloads go to downloadPath. It must not be Nothing here.
-            Dim useDownloadTo As String = IIf(downloadToCurrentFolder, RibbonExplorerSidebar1.SelectedItem.Path, downloadPath)
+            Dim useDownloadTo As String = IIf(downloadToCurrentFolder, ExpTree1.SelectedItem.Path, downloadPath)
 
             If useDownloadTo.Equals(My.Resources.PhotoStamper_PathMyComputer) Then
                 useDownloadTo = ExpTreeLib.CShItem.DesktopDirectoryPath
@@ -275,12 +275,12 @@ Partial Public Class PhotoStamper
             downloadDlg.ShowDialog()
             previewDownload = downloadDlg.RibbonCheckBox1.Checked
 
-            RibbonExplorerSidebar1.Refresh()
+            ExpTree1.Refresh()
             ' The sidebar moves to the output folder only when that option is set and the download
             ' was not cancelled.
             If openDownloadedFolder AndAlso Not (downloadDlg.cancelPressed) Then
                 outputPath = downloadDlg.pathOut
-                RibbonExplorerSidebar1.ExpandANode(outputPath, True)
+                ExpTree1.ExpandANode(outputPath, True)
             End If
             downloadDlg.Dispose()
         End If
@@ -290,7 +290,7 @@ Partial Public Class PhotoStamper
 #End Region
 
     Private Sub RefreshAndLoadImages()
-        RibbonExplorerSidebar1.Refresh()
+        ExpTree1.Refresh()
         LoadImages()
     End Sub
 
@@ -402,12 +402,12 @@ Partial Public Class PhotoStamper
         If _hasItems <> dspFocused Then
             _hasItems = dspFocused
             PrintMenuItem.Enabled = dspFocused
-            RibbonButton45.Enabled = dspFocused
-            RibbonButton46.Enabled = dspFocused
-            RibbonButton39.Enabled = dspFocused
-            RibbonButton40.Enabled = dspFocused
+            RibbonButton23.Enabled = dspFocused
+            RibbonButton22.Enabled = dspFocused
+            RibbonButton6.Enabled = dspFocused
+            RibbonButton20.Enabled = dspFocused
             ToolsMenuItem.Enabled = dspFocused
-            RibbonButton10.Enabled = dspFocused
+            RibbonButton26.Enabled = dspFocused
         End If
 
         selectedImages = imageInfoLoop(ImageListView1.SelectedItems.GetEnumerator, False)
@@ -417,25 +417,25 @@ Partial Public Class PhotoStamper
             _hasSelection = enabledStatus
             RibbonButton17.Enabled = enabledStatus
             ZoomMenuItem.Enabled = enabledStatus
-            RibbonButton32.Enabled = enabledStatus
-            RibbonButton34.Enabled = enabledStatus
-            RibbonButton36.Enabled = enabledStatus
+            RibbonButton13.Enabled = enabledStatus
+            RibbonButton11.Enabled = enabledStatus
+            RibbonButton27.Enabled = enabledStatus
             HelpMenuItem.Enabled = enabledStatus
             SettingsMenuItem.Enabled = enabledStatus
-            RibbonButton44.Enabled = enabledStatus
-            RibbonButton49.Enabled = enabledStatus
-            RibbonButton50.Enabled = enabledStatus
-            RibbonButton51.Enabled = enabledStatus
+            RibbonButton19.Enabled = enabledStatus
+            RibbonButton15.Enabled = enabledStatus
+            RibbonButton21.Enabled = enabledStatus
+            RibbonButton24.Enabled = enabledStatus
             LanguageMenuItem.Enabled = enabledStatus
-            RibbonButton53.Enabled = enabledStatus
-            RibbonButton54.Enabled = enabledStatus
+            RibbonButton28.Enabled = enabledStatus
+            RibbonButton14.Enabled = enabledStatus
             RibbonButton55.Enabled = enabledStatus
             RibbonButton30.Enabled = enabledStatus
-            RibbonButton31.Enabled = enabledStatus
+            RibbonButton25.Enabled = enabledStatus
             RibbonButton7.Enabled = enabledStatus
-            RibbonButton41.Enabled = enabledStatus
+            RibbonButton8.Enabled = enabledStatus
             RotateMenuItem.Enabled = enabledStatus
-            RibbonButton52.Enabled = enabledStatus
+            RibbonButton9.Enabled = enabledStatus
         End If
 
         ' AndAlso keeps Item(0) from being read on an empty selection. The result depends only on
@@ -467,11 +467,11 @@ Partial Public Class PhotoStamper
         End If
 
         ' Reuses the focused-selection result from just above.
-        enabledStatus = If(RibbonExplorerSidebar1.AllowFolderRename OrElse enabledStatus, True, False)
+        enabledStatus = If(ExpTree1.AllowFolderRename OrElse enabledStatus, True, False)
         If _canRenameFolder <> enabledStatus Then
             _canRenameFolder = enabledStatus
             EraseMenuItem.Enabled = enabledStatus
-            RibbonButton33.Enabled = enabledStatus
+            RibbonButton18.Enabled = enabledStatus
         End If
     End Sub
     ''' <summary>

@@ -126,14 +126,14 @@ Partial Public Class PhotoStamper
     Friend WithEvents RibbonButton24 As System.Windows.Forms.RibbonButton
     Friend WithEvents RibbonButton26 As System.Windows.Forms.RibbonButton
     ''' <summary>
-    ''' Both check boxes start checked. RibbonButton29 also starts checked and toggles on click.
+    ''' Both check boxes start checked. RibbonButtonLockWorkspace also starts checked and toggles on click.
     ''' </summary>
-    Friend WithEvents RibbonCheckBox1 As System.Windows.Forms.RibbonCheckBox
-    Friend WithEvents RibbonCheckBox2 As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents RibbonCheckBoxShowEngraved As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents RibbonCheckBoxUseText As System.Windows.Forms.RibbonCheckBox
     Friend WithEvents RibbonPanel4 As System.Windows.Forms.RibbonPanel
     Friend WithEvents RibbonButton28 As System.Windows.Forms.RibbonButton
     Friend WithEvents RibbonPanel5 As System.Windows.Forms.RibbonPanel
-    Friend WithEvents RibbonButton29 As System.Windows.Forms.RibbonButton
+    Friend WithEvents RibbonButtonLockWorkspace As System.Windows.Forms.RibbonButton
     Friend WithEvents RibbonButton30 As System.Windows.Forms.RibbonButton
     ''' <summary>
     ''' Panel1 is added before Ribbon1 and StatusBar, and later-added controls take their edges
@@ -304,12 +304,12 @@ Partial Public Class PhotoStamper
         Me.RibbonButton23 = New System.Windows.Forms.RibbonButton
         Me.RibbonButton24 = New System.Windows.Forms.RibbonButton
         Me.RibbonButton26 = New System.Windows.Forms.RibbonButton
-        Me.RibbonCheckBox1 = New System.Windows.Forms.RibbonCheckBox
-        Me.RibbonCheckBox2 = New System.Windows.Forms.RibbonCheckBox
+        Me.RibbonCheckBoxShowEngraved = New System.Windows.Forms.RibbonCheckBox
+        Me.RibbonCheckBoxUseText = New System.Windows.Forms.RibbonCheckBox
         Me.RibbonPanel4 = New System.Windows.Forms.RibbonPanel
         Me.RibbonButton28 = New System.Windows.Forms.RibbonButton
         Me.RibbonPanel5 = New System.Windows.Forms.RibbonPanel
-        Me.RibbonButton29 = New System.Windows.Forms.RibbonButton
+        Me.RibbonButtonLockWorkspace = New System.Windows.Forms.RibbonButton
         Me.RibbonButton30 = New System.Windows.Forms.RibbonButton
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.tbImageSize = New System.Windows.Forms.TrackBar
@@ -1354,8 +1354,8 @@ Partial Public Class PhotoStamper
         Me.RibbonPanel3.Items.Add(Me.RibbonButton19)
         Me.RibbonPanel3.Items.Add(Me.RibbonButton20)
         Me.RibbonPanel3.Items.Add(Me.RibbonButton23)
-        Me.RibbonPanel3.Items.Add(Me.RibbonCheckBox1)
-        Me.RibbonPanel3.Items.Add(Me.RibbonCheckBox2)
+        Me.RibbonPanel3.Items.Add(Me.RibbonCheckBoxShowEngraved)
+        Me.RibbonPanel3.Items.Add(Me.RibbonCheckBoxUseText)
         Me.RibbonPanel3.Text = StringLookup.Lookup(698448341)
         '
         'RibbonButton19
@@ -1420,18 +1420,18 @@ Partial Public Class PhotoStamper
         Me.RibbonButton26.SmallImage = CType(resources.GetObject(StringLookup.Lookup(698448445)), System.Drawing.Image)
         Me.RibbonButton26.Text = StringLookup.Lookup(698448740)
         '
-        'RibbonCheckBox1
+        'RibbonCheckBoxShowEngraved
         '
-        Me.RibbonCheckBox1.Checked = True
-        Me.RibbonCheckBox1.CheckedGroup = String.Empty
-        Me.RibbonCheckBox1.Text = StringLookup.Lookup(698448495)
-        Me.RibbonCheckBox1.ToolTip = StringLookup.Lookup(698448453)
+        Me.RibbonCheckBoxShowEngraved.Checked = True
+        Me.RibbonCheckBoxShowEngraved.CheckedGroup = String.Empty
+        Me.RibbonCheckBoxShowEngraved.Text = StringLookup.Lookup(698448495)
+        Me.RibbonCheckBoxShowEngraved.ToolTip = StringLookup.Lookup(698448453)
         '
-        'RibbonCheckBox2
+        'RibbonCheckBoxUseText
         '
-        Me.RibbonCheckBox2.Checked = True
-        Me.RibbonCheckBox2.Text = StringLookup.Lookup(698448473)
-        Me.RibbonCheckBox2.ToolTip = StringLookup.Lookup(698448567)
+        Me.RibbonCheckBoxUseText.Checked = True
+        Me.RibbonCheckBoxUseText.Text = StringLookup.Lookup(698448473)
+        Me.RibbonCheckBoxUseText.ToolTip = StringLookup.Lookup(698448567)
         '
         'RibbonPanel4
         '
@@ -1449,18 +1449,18 @@ Partial Public Class PhotoStamper
         'RibbonPanel5
         '
         Me.RibbonPanel5.ButtonMoreVisible = False
-        Me.RibbonPanel5.Items.Add(Me.RibbonButton29)
+        Me.RibbonPanel5.Items.Add(Me.RibbonButtonLockWorkspace)
         Me.RibbonPanel5.Items.Add(Me.RibbonButton30)
         Me.RibbonPanel5.Text = StringLookup.Lookup(698448577)
         '
-        'RibbonButton29
+        'RibbonButtonLockWorkspace
         '
-        Me.RibbonButton29.Checked = True
-        Me.RibbonButton29.CheckOnClick = True
-        Me.RibbonButton29.Image = ImageResources.GetImage036()
-        Me.RibbonButton29.SmallImage = ImageResources.GetImage035()
-        Me.RibbonButton29.Text = StringLookup.Lookup(698448597)
-        Me.RibbonButton29.ToolTip = StringLookup.Lookup(698449197)
+        Me.RibbonButtonLockWorkspace.Checked = True
+        Me.RibbonButtonLockWorkspace.CheckOnClick = True
+        Me.RibbonButtonLockWorkspace.Image = ImageResources.GetImage036()
+        Me.RibbonButtonLockWorkspace.SmallImage = ImageResources.GetImage035()
+        Me.RibbonButtonLockWorkspace.Text = StringLookup.Lookup(698448597)
+        Me.RibbonButtonLockWorkspace.ToolTip = StringLookup.Lookup(698449197)
         '
         'RibbonButton30
         '

@@ -71,16 +71,6 @@ Partial Public Class PhotoStamper
     ''' </summary>
     Friend Shared objPhotoStamper As PhotoStamper
 
-    ' The designer's controls under the names the code uses.
-    Private ComboBoxPath, RibbonExplorerSidebar1 As ExpTreeLib.ExpTree
-    Private SplitContainer1 As PictureBox
-    Private RibbonButtonLockWorkspace As RibbonButton
-    Private RibbonButtonUseText As RibbonCheckBox
-    Friend pictureBox1NoMetaData, ShowEngravedToolStripMenuItem As RibbonCheckBox
-    Friend ListView_ThumbNails As ImageListView
-    Friend RibbonButton10, RibbonButton32, RibbonButton33, RibbonButton34, RibbonButton36, RibbonButton39, RibbonButton40, RibbonButton44, RibbonButton45,
-        RibbonButton46, RibbonButton31, RibbonButton41, RibbonButton52, RibbonButton49, RibbonButton50, RibbonButton51, RibbonButton53, RibbonButton54 As RibbonButton
-
     ' Controls the code uses that the designer does not hold.
     Friend WithEvents RibbonButtonInfoLeftTabMenu, GalleryDropDown1, ExifInfoButton, RibbonButton2, RibbonButton55, RibbonButton69 As New RibbonButton
     Friend WithEvents RibbonTextBox2 As New RibbonTextBox
@@ -95,21 +85,6 @@ Partial Public Class PhotoStamper
     Public Sub New()
         InitializeComponent()
         objPhotoStamper = Me
-        ComboBoxPath = ExpTree1
-        RibbonExplorerSidebar1 = ExpTree1
-        SplitContainer1 = PictureBox1
-        RibbonButtonLockWorkspace = RibbonButton29
-        RibbonButtonUseText = RibbonCheckBox2
-        pictureBox1NoMetaData = RibbonCheckBox1
-        ' Commands for all photos, then for the selected ones: views, select all, rotate, flip, stamp, effects.
-        RibbonButton40 = RibbonButton20 : RibbonButton46 = RibbonButton22 : RibbonButton45 = RibbonButton23 : RibbonButton10 = RibbonButton26
-        RibbonButton39 = RibbonButton6 : RibbonButton33 = RibbonButton18
-        RibbonButton50 = RibbonButton21 : RibbonButton51 = RibbonButton24
-        RibbonButton32 = RibbonButton13 : RibbonButton34 = RibbonButton11 : RibbonButton36 = RibbonButton27 : RibbonButton49 = RibbonButton15
-        RibbonButton44 = RibbonButton19 : RibbonButton53 = RibbonButton28 : RibbonButton54 = RibbonButton14
-        RibbonButton31 = RibbonButton25 : RibbonButton41 = RibbonButton8 : RibbonButton52 = RibbonButton9
-        ShowEngravedToolStripMenuItem = RibbonCheckBox1
-        ListView_ThumbNails = ImageListView1
         StampRows = {cmbStampSpot, cmbImageSize, cmbOpenAction, RibbonComboBox1, RibbonComboBox3, RibbonComboBox5}
         StampRowsTxt = {cmbStampFont, cmbDefaultImageSize, cmbDeleteAction, RibbonComboBox2, RibbonComboBox4, RibbonComboBox6}
         StampRowsTxtLbl = {RibbonLabel13, RibbonLabel21, RibbonLabel2, RibbonLabel5, RibbonLabel7, RibbonLabel9}
@@ -148,7 +123,7 @@ Partial Public Class PhotoStamper
         ' The slider shows the size the thumbnails have.
         tbImageSize.Value = ImageListView1.ThumbnailSize.Width
         ' A folder given at the start opens also when there are no settings yet.
-        If _pendingTreeNode IsNot Nothing Then ComboBoxPath.ExpandANode(_pendingTreeNode, True)
+        If _pendingTreeNode IsNot Nothing Then ExpTree1.ExpandANode(_pendingTreeNode, True)
         BuildRecentMenu()
         LoadImages()
         AutoCheckForUpdates()
@@ -267,7 +242,7 @@ Partial Public Class PhotoStamper
     End Sub
 
     Private Sub RefreshFolders()
-        RibbonExplorerSidebar1.Refresh()
+        ExpTree1.Refresh()
     End Sub
 
     ''' <summary>
@@ -544,7 +519,7 @@ Partial Public Class PhotoStamper
     Friend Function stampImage(ByVal photo As Image, ByVal fileName As String) As Image
         Dim lines As New List(Of String)
         lines.Add(dateTaken(photo, fileName).ToString(dateFormat & " " & timeFormat, culture))
-        If RibbonButtonUseText.Checked Then
+        If RibbonCheckBoxUseText.Checked Then
             For i As Integer = 0 To StampRows.Length - 1
                 Dim row As String = StampRows(i).TextBoxText
                 If row.ToLower() = My.Resources.PhotoStamper_TextSnapDisplay Then

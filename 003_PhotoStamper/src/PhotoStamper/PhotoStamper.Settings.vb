@@ -40,8 +40,8 @@ Partial Public Class PhotoStamper
                 writer.WriteElementString("WinHeight", Me.ClientSize.Height)
                 writer.WriteElementString("WinLeft", Me.Left)
                 writer.WriteElementString("WinTop", Me.Top)
-                writer.WriteElementString("PreviewWidth", Me.ComboBoxPath.Width)
-                writer.WriteElementString("PreviewHeight", Me.SplitContainer1.Height)
+                writer.WriteElementString("PreviewWidth", Me.ExpTree1.Width)
+                writer.WriteElementString("PreviewHeight", Me.PictureBox1.Height)
             End If
         End If
         writer.WriteElementString("LockToControlBox", RibbonButtonLockWorkspace.Checked)
@@ -56,7 +56,7 @@ Partial Public Class PhotoStamper
             writer.WriteElementString("Row" & CStr(i + 1), StampRowsTxt(i).TextBoxText)
         Next
         writer.WriteEndElement()
-        writer.WriteElementString("CustomText", RibbonButtonUseText.Checked)
+        writer.WriteElementString("CustomText", RibbonCheckBoxUseText.Checked)
         writer.WriteElementString("RotatePortraitPictures", rotatePortraitPictures)
         writer.WriteStartElement("Filters")
         For i As Short = 0 To GalleryDropDown1.DropDownItems.Count - 1
@@ -66,7 +66,7 @@ Partial Public Class PhotoStamper
         Next
         writer.WriteEndElement()
         ' With no folder selected LoadImages lists the desktop, the folder kept in pathUsed.
-        writer.WriteElementString("PathUsed", If(ComboBoxPath.SelectedItem Is Nothing, pathUsed, ComboBoxPath.SelectedItem.Path))
+        writer.WriteElementString("PathUsed", If(ExpTree1.SelectedItem Is Nothing, pathUsed, ExpTree1.SelectedItem.Path))
         writer.WriteElementString("OutputPath", outputPath)
         writer.WriteElementString("DownloadPath", downloadPath)
         ' ToArgb gives a signed Integer, so opaque colours are negative; opaque white is -1.
@@ -143,8 +143,8 @@ Partial Public Class PhotoStamper
             Me.ClientSize = New Size(readXmlTagValue(mainNode, "WinWidth", Me.ClientSize.Width), readXmlTagValue(mainNode, "WinHeight", Me.ClientSize.Height))
             Me.Left = readXmlTagValue(mainNode, "WinLeft", Me.Left)
             Me.Top = readXmlTagValue(mainNode, "WinTop", Me.Top)
-            ComboBoxPath.Width = readXmlTagValue(mainNode, "PreviewWidth", ComboBoxPath.Width)
-            SplitContainer1.Height = readXmlTagValue(mainNode, "PreviewHeight", SplitContainer1.Height)
+            ExpTree1.Width = readXmlTagValue(mainNode, "PreviewWidth", ExpTree1.Width)
+            PictureBox1.Height = readXmlTagValue(mainNode, "PreviewHeight", PictureBox1.Height)
             ' Defaults to the context menu state, then copies the result back so both controls
             ' agree.
             RibbonButtonLockWorkspace.Checked = readXmlTagValue(mainNode, "LockToControlBox", ContextSaveMenuItem.Checked)
@@ -162,7 +162,7 @@ Partial Public Class PhotoStamper
                     StampRowsTxt(i).TextBoxText = readXmlTagValue(rowsNode, "Row" & CStr(i + 1), StampRowsTxt(i).TextBoxText)
                 Next
             End If
-            RibbonButtonUseText.Checked = readXmlTagValue(mainNode, "CustomText", RibbonButtonUseText.Checked)
+            RibbonCheckBoxUseText.Checked = readXmlTagValue(mainNode, "CustomText", RibbonCheckBoxUseText.Checked)
             RibbonButtonInfoLeftTabMenu.Checked = readXmlTagValue(mainNode, "ReduceMenuLeft", RibbonButtonInfoLeftTabMenu.Checked)
             ResetDownloadButtons()
             rotatePortraitPictures = readXmlTagValue(mainNode, "RotatePortraitPictures", rotatePortraitPictures)
@@ -181,11 +181,11 @@ Partial Public Class PhotoStamper
             Dim sPath As String
             ' A pending tree node takes precedence over the saved PathUsed.
             If _pendingTreeNode IsNot Nothing Then
-                ComboBoxPath.ExpandANode(_pendingTreeNode, True)
+                ExpTree1.ExpandANode(_pendingTreeNode, True)
             Else
                 sPath = readXmlTagValue(mainNode, "PathUsed", Nothing)
                 If (sPath IsNot Nothing) AndAlso (sPath.Length > 0) Then
-                    ComboBoxPath.ExpandANode(sPath, True)
+                    ExpTree1.ExpandANode(sPath, True)
                 End If
             End If
             outputPath = readXmlTagValue(mainNode, "OutputPath", outputPath)
@@ -251,7 +251,7 @@ Partial Public Class PhotoStamper
                 Next
             End If
             downloadToCurrentFolder = readXmlTagValue(mainNode, "DownloadToCurrentFolder", downloadToCurrentFolder)
-            RibbonButtonUseText.Checked = readXmlTagValue(mainNode, "CustomText", RibbonButtonUseText.Checked)
+            RibbonCheckBoxUseText.Checked = readXmlTagValue(mainNode, "CustomText", RibbonCheckBoxUseText.Checked)
             RibbonButtonInfoLeftTabMenu.Checked = readXmlTagValue(mainNode, "ReduceMenuLeft", RibbonButtonInfoLeftTabMenu.Checked)
         Catch IOe As System.IO.IOException
         Catch XMLe As XmlException
@@ -325,10 +325,10 @@ Partial Public Class PhotoStamper
         UpdatePictureBox1(String.Empty, False)
         Dim seletedFolder As String
         ' A missing selection or the Desktop item is mapped to the real desktop directory.
-        If (ComboBoxPath.SelectedItem Is Nothing) OrElse ComboBoxPath.SelectedItem.DisplayName.Equals("Desktop") Then
+        If (ExpTree1.SelectedItem Is Nothing) OrElse ExpTree1.SelectedItem.DisplayName.Equals("Desktop") Then
             seletedFolder = CShItem.DesktopDirectoryPath
         Else
-            seletedFolder = ComboBoxPath.SelectedItem.Path
+            seletedFolder = ExpTree1.SelectedItem.Path
         End If
         ' Paired with ResumeLayout below. The exceptions in between are caught, so layout always
         ' resumes.

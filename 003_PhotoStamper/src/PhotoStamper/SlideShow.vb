@@ -32,7 +32,7 @@ Public Class SlideShow
         Dim memoryStream As IO.MemoryStream = PhotoStamper.loadImageInMemory(CStr(picturesList.Item(index).fileName))
 
         loadImage = Image.FromStream(memoryStream)
-        If PhotoStamper.objPhotoStamper.ShowEngravedToolStripMenuItem.Checked = True Then
+        If PhotoStamper.objPhotoStamper.RibbonCheckBoxShowEngraved.Checked = True Then
             loadImage = PhotoStamper.objPhotoStamper.stampImage(loadImage, Path.GetFileName(CStr(picturesList.Item(index).fileName)))
             ' Once drawn on, the picture no longer reads the stream; an unstamped one reads it as
             ' long as it lives.
@@ -154,7 +154,7 @@ Public Class SlideShow
         ' both lists unchanged.
         If Not System.IO.File.Exists(fileName) Then
             ' Thumbnails are keyed by bare file name, not full path.
-            Dim thumbnailIndex As Int16 = PhotoStamper.objPhotoStamper.ListView_ThumbNails.Items(Path.GetFileName(fileName)).Index
+            Dim thumbnailIndex As Int16 = PhotoStamper.objPhotoStamper.ImageListView1.Items(Path.GetFileName(fileName)).Index
             PhotoStamper.objPhotoStamper.removeThumbnailItem(thumbnailIndex)
             PhotoStamper.objPhotoStamper.refreshImageIndexes(thumbnailIndex)
 
