@@ -28,7 +28,7 @@ namespace PhotoStamper {
             { -1595333443, "SystemFileAssociations\\image\\shell\\edit\\command" },
         };
 
-        internal static string afu(int id) {
+        internal static string Lookup(int id) {
             string name;
             return registryNames.TryGetValue(id, out name) ? name : id.ToString();
         }

@@ -42,7 +42,7 @@ internal static class IconResources
 	/// <summary>
 	/// The custom picture, the one the Visual Basic message box shows.
 	/// </summary>
-	internal static Image sn()
+	internal static Image CustomImage()
 	{
 		return ImageResources.GetImage053();
 	}

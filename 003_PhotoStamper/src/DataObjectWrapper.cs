@@ -35,7 +35,7 @@ public sealed partial class DataObjectWrapper
 			{
 				// If the COM interface cannot be obtained, the wrapper is reset to invalid with an
 				// empty format list and a zero pointer.
-				this.comPointer = Marshal.GetComInterfaceForObject(dataObject, Type.GetTypeFromCLSID(new Guid(ClassIdLookup.Get(-1595338691)), true));
+				this.comPointer = Marshal.GetComInterfaceForObject(dataObject, Type.GetTypeFromCLSID(new Guid(ClassIdLookup.Lookup(-1595338691)), true));
 			}
 			catch (Exception projectError)
 			{

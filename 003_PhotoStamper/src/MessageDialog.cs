@@ -86,7 +86,7 @@ public sealed partial class MessageDialog : Form
 				this.IconBox().Image = System.Drawing.SystemIcons.WinLogo.ToBitmap();
 				break;
 			case MessageDialog.MessageIcon.Custom:
-				this.IconBox().Image = IconResources.sn();
+				this.IconBox().Image = IconResources.CustomImage();
 				break;
 		}
 		checked

@@ -131,7 +131,7 @@ public sealed class PhotoListView : ListView {
             // OLE drag and drop needs an STA thread. RegisterDragDrop fails on any other
             // apartment.
             if (Application.OleRequired() != ApartmentState.STA) {
-                throw new ThreadStateException(ClassIdLookup.afu(-1595335086));
+                throw new ThreadStateException(ClassIdLookup.Lookup(-1595335086));
             }
             DragDropHandler = new ShellDropTarget(this);
             // Any registration already on the handle is revoked first, so this object becomes the
@@ -143,7 +143,7 @@ public sealed class PhotoListView : ListView {
                 // ThrowExceptionForHR throws for failing HRESULTs. The generic exception covers a
                 // nonzero code that it does not treat as a failure.
                 Marshal.ThrowExceptionForHR(num);
-                throw new Exception(ClassIdLookup.afu(-1595335109) + Name);
+                throw new Exception(ClassIdLookup.Lookup(-1595335109) + Name);
             }
         }
     }
@@ -416,9 +416,9 @@ public sealed class PhotoListView : ListView {
         // pick a format they read.
         dataObject.SetData(shellItems);
         if (!Information.IsNothing(memoryStream)) {
-            dataObject.SetData(ClassIdLookup.afu(-1595338680), true, memoryStream);
+            dataObject.SetData(ClassIdLookup.Lookup(-1595338680), true, memoryStream);
         }
-        dataObject.SetData(ClassIdLookup.afu(-1595338639), true, paths);
+        dataObject.SetData(ClassIdLookup.Lookup(-1595338639), true, paths);
         return dataObject;
     }
 

@@ -16,16 +16,16 @@ namespace PhotoStamper {
             try {
                 // CreateSubKey opens the key when it already exists, so registering twice
                 // overwrites the same values.
-                using (RegistryKey key2 = Registry.ClassesRoot.CreateSubKey(ClassIdLookup.afu(-1595333247)), command = key2.CreateSubKey(ClassIdLookup.afu(-1595333179))) {
-                    key2.SetValue(string.Empty, ClassIdLookup.afu(-1595333211));
-                    command.SetValue(string.Empty, ClassIdLookup.afu(-1595334722) + Application.ExecutablePath + ClassIdLookup.afu(-1595340719));
+                using (RegistryKey key2 = Registry.ClassesRoot.CreateSubKey(ClassIdLookup.Lookup(-1595333247)), command = key2.CreateSubKey(ClassIdLookup.Lookup(-1595333179))) {
+                    key2.SetValue(string.Empty, ClassIdLookup.Lookup(-1595333211));
+                    command.SetValue(string.Empty, ClassIdLookup.Lookup(-1595334722) + Application.ExecutablePath + ClassIdLookup.Lookup(-1595340719));
                 }
             } catch (Exception exception1) {
                 ProjectData.SetProjectError(exception1);
                 Exception exception = exception1;
                 // Registration errors are shown to the user, while unregister errors are
                 // swallowed.
-                MessageBox.Show(this, exception.ToString(), ClassIdLookup.afu(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                MessageBox.Show(this, exception.ToString(), ClassIdLookup.Lookup(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 ProjectData.ClearProjectError();
             }
         }
@@ -34,7 +34,7 @@ namespace PhotoStamper {
             try {
                 // Deletes the whole menu tree in one call; a key that is already gone throws,
                 // which is ignored.
-                Registry.ClassesRoot.DeleteSubKeyTree(ClassIdLookup.afu(-1595333247));
+                Registry.ClassesRoot.DeleteSubKeyTree(ClassIdLookup.Lookup(-1595333247));
             } catch (Exception exception1) {
                 ProjectData.SetProjectError(exception1);
                 ProjectData.ClearProjectError();
@@ -47,11 +47,11 @@ namespace PhotoStamper {
         /// </summary>
         private bool IsShellMenuRegistered() {
             try {
-                using (RegistryKey key = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.afu(-1595333247)), command = key.OpenSubKey(ClassIdLookup.afu(-1595333179))) {
-                    if (key.GetValue(string.Empty).Equals(ClassIdLookup.afu(-1595333211))) {
+                using (RegistryKey key = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.Lookup(-1595333247)), command = key.OpenSubKey(ClassIdLookup.Lookup(-1595333179))) {
+                    if (key.GetValue(string.Empty).Equals(ClassIdLookup.Lookup(-1595333211))) {
                         // The command must match the current executable path exactly, so a moved
                         // install reads as not registered.
-                        if (command.GetValue(string.Empty).Equals(ClassIdLookup.afu(-1595334722) + Application.ExecutablePath + ClassIdLookup.afu(-1595340719))) {
+                        if (command.GetValue(string.Empty).Equals(ClassIdLookup.Lookup(-1595334722) + Application.ExecutablePath + ClassIdLookup.Lookup(-1595340719))) {
                             return true;
                         }
                     }
@@ -64,8 +64,8 @@ namespace PhotoStamper {
         }
 
         private void RegisterFileMenus() {
-            RegisterExtensionKey(ClassIdLookup.afu(-1595341192));
-            RegisterExtensionKey(ClassIdLookup.afu(-1595341197));
+            RegisterExtensionKey(ClassIdLookup.Lookup(-1595341192));
+            RegisterExtensionKey(ClassIdLookup.Lookup(-1595341197));
         }
 
         /// <summary>
@@ -86,23 +86,23 @@ namespace PhotoStamper {
                     }
                 }
                 if (key != null) {
-                    using (RegistryKey key2 = key.CreateSubKey(ClassIdLookup.afu(-1595333137)), command = key2.CreateSubKey(ClassIdLookup.afu(-1595333179))) {
-                        key2.SetValue(string.Empty, ClassIdLookup.afu(-1595333620));
-                        command.SetValue(string.Empty, ClassIdLookup.afu(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.afu(-1595340746)) + ClassIdLookup.afu(-1595340719));
+                    using (RegistryKey key2 = key.CreateSubKey(ClassIdLookup.Lookup(-1595333137)), command = key2.CreateSubKey(ClassIdLookup.Lookup(-1595333179))) {
+                        key2.SetValue(string.Empty, ClassIdLookup.Lookup(-1595333620));
+                        command.SetValue(string.Empty, ClassIdLookup.Lookup(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.Lookup(-1595340746)) + ClassIdLookup.Lookup(-1595340719));
                     }
                     key.Close();
                 }
             } catch (Exception exception1) {
                 ProjectData.SetProjectError(exception1);
                 Exception exception = exception1;
-                MessageBox.Show(this, exception.ToString(), ClassIdLookup.afu(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                MessageBox.Show(this, exception.ToString(), ClassIdLookup.Lookup(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 ProjectData.ClearProjectError();
             }
         }
 
         private void UnregisterFileMenus() {
-            UnregisterExtensionKey(ClassIdLookup.afu(-1595341192));
-            UnregisterExtensionKey(ClassIdLookup.afu(-1595341197));
+            UnregisterExtensionKey(ClassIdLookup.Lookup(-1595341192));
+            UnregisterExtensionKey(ClassIdLookup.Lookup(-1595341197));
         }
 
         /// <summary>
@@ -120,7 +120,7 @@ namespace PhotoStamper {
                     }
                 }
                 if (key != null) {
-                    key.DeleteSubKeyTree(ClassIdLookup.afu(-1595333137));
+                    key.DeleteSubKeyTree(ClassIdLookup.Lookup(-1595333137));
                 }
             } catch (Exception exception1) {
                 ProjectData.SetProjectError(exception1);
@@ -131,7 +131,7 @@ namespace PhotoStamper {
         private bool AreFileMenusRegistered() {
             // The non-short-circuit & always checks both parent keys; true needs both to be
             // registered.
-            return (IsExtensionKeyRegistered(ClassIdLookup.afu(-1595341192)) & IsExtensionKeyRegistered(ClassIdLookup.afu(-1595341197)));
+            return (IsExtensionKeyRegistered(ClassIdLookup.Lookup(-1595341192)) & IsExtensionKeyRegistered(ClassIdLookup.Lookup(-1595341197)));
         }
 
         /// <summary>
@@ -150,10 +150,10 @@ namespace PhotoStamper {
                     }
                 }
                 if (key != null) {
-                    key = key.OpenSubKey(ClassIdLookup.afu(-1595333590));
+                    key = key.OpenSubKey(ClassIdLookup.Lookup(-1595333590));
                     if (key != null) {
                         object obj3 = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                        if ((obj3 != null) && obj3.Equals(ClassIdLookup.afu(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.afu(-1595340746)) + ClassIdLookup.afu(-1595340719))) {
+                        if ((obj3 != null) && obj3.Equals(ClassIdLookup.Lookup(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.Lookup(-1595340746)) + ClassIdLookup.Lookup(-1595340719))) {
                             return true;
                         }
                     }
@@ -172,8 +172,8 @@ namespace PhotoStamper {
         /// in one shows a message and the other is still attempted.
         /// </summary>
         private static void RegisterImageEntries(ImageType format) {
-            RegisterImageEntry(ClassIdLookup.afu(-1595341192), format);
-            RegisterImageEntry(ClassIdLookup.afu(-1595341197), format);
+            RegisterImageEntry(ClassIdLookup.Lookup(-1595341192), format);
+            RegisterImageEntry(ClassIdLookup.Lookup(-1595341197), format);
         }
 
         /// <summary>
@@ -196,19 +196,19 @@ namespace PhotoStamper {
                     RegistryKey key3;
                     // format is cast to an index, so every ImageType value needs a matching slot
                     // in extensionKeys and menuTexts.
-                    str = ClassIdLookup.afu(-1595333553) + extensionKeys[(int) format];
+                    str = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
                     key = key.CreateSubKey(str);
-                    key3 = key.OpenSubKey(ClassIdLookup.afu(-1595333179));
+                    key3 = key.OpenSubKey(ClassIdLookup.Lookup(-1595333179));
                     if (key3 != null) {
                         string str2 = Conversions.ToString(key3.GetValue(string.Empty));
                         // The existing open command is backed up only when its lowercased text
                         // lacks this marker, so a command already written by this tool is never
                         // saved as the backup to restore.
-                        if ((str2 != null) && (str2.ToLower().IndexOf(ClassIdLookup.afu(-1595333508), 0) == -1)) {
+                        if ((str2 != null) && (str2.ToLower().IndexOf(ClassIdLookup.Lookup(-1595333508), 0) == -1)) {
                             // The backup key name comes from the entry path with one substring
                             // replaced, so it sits next to the entry under the same parent key;
                             // UnregisterImageEntry derives the same name the same way.
-                            string str3 = str.Replace(ClassIdLookup.afu(-1595333523), ClassIdLookup.afu(-1595333531));
+                            string str3 = str.Replace(ClassIdLookup.Lookup(-1595333523), ClassIdLookup.Lookup(-1595333531));
                             // The backup is taken before the delete and overwrite below; reversing
                             // the order would save this tool's command instead of the previous
                             // one.
@@ -218,26 +218,26 @@ namespace PhotoStamper {
                     // The subkey may not exist, so a failed delete is ignored and the new command
                     // is still written.
                     try {
-                        key.DeleteSubKeyTree(ClassIdLookup.afu(-1595333489));
+                        key.DeleteSubKeyTree(ClassIdLookup.Lookup(-1595333489));
                     }
                     catch (Exception exception1){
                         ProjectData.SetProjectError(exception1);
                         ProjectData.ClearProjectError();
                     }
-                    key = key.CreateSubKey(ClassIdLookup.afu(-1595333179));
+                    key = key.CreateSubKey(ClassIdLookup.Lookup(-1595333179));
                     key.SetValue(string.Empty, menuTexts[(int) format]);
                 }
             } catch (Exception exception3) {
                 ProjectData.SetProjectError(exception3);
                 Exception exception2 = exception3;
-                MessageBox.Show(exception2.ToString(), ClassIdLookup.afu(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
+                MessageBox.Show(exception2.ToString(), ClassIdLookup.Lookup(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 ProjectData.ClearProjectError();
             }
         }
 
         private static void UnregisterImageEntries(ImageType format) {
-            UnregisterImageEntry(ClassIdLookup.afu(-1595341192), format);
-            UnregisterImageEntry(ClassIdLookup.afu(-1595341197), format);
+            UnregisterImageEntry(ClassIdLookup.Lookup(-1595341192), format);
+            UnregisterImageEntry(ClassIdLookup.Lookup(-1595341197), format);
         }
 
         /// <summary>
@@ -262,14 +262,14 @@ namespace PhotoStamper {
                     // str2 stays null when a backup exists or the fallback lookup fails; null
                     // decides below whether the entry is overwritten or deleted.
                     str2 = null;
-                    str = ClassIdLookup.afu(-1595333553) + extensionKeys[(int) format];
-                    str3 = str.Replace(ClassIdLookup.afu(-1595333523), ClassIdLookup.afu(-1595333531));
+                    str = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
+                    str3 = str.Replace(ClassIdLookup.Lookup(-1595333523), ClassIdLookup.Lookup(-1595333531));
                     key2 = key.OpenSubKey(str3);
                     // With no backup, a default value from another class key is used as the
                     // command to put back.
                     if (key2 == null) {
                         try {
-                            RegistryKey key3 = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.afu(-1595333443));
+                            RegistryKey key3 = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.Lookup(-1595333443));
                             str2 = Conversions.ToString(key3.GetValue(string.Empty));
                         }
                         catch (Exception exception1) {
@@ -282,13 +282,13 @@ namespace PhotoStamper {
                     if (str2 != null) {
                         key = key.CreateSubKey(str);
                         try {
-                            key.DeleteSubKeyTree(ClassIdLookup.afu(-1595333489));
+                            key.DeleteSubKeyTree(ClassIdLookup.Lookup(-1595333489));
                         }
                         catch (Exception exception2) {
                             ProjectData.SetProjectError(exception2);
                             ProjectData.ClearProjectError();
                         }
-                        key = key.CreateSubKey(ClassIdLookup.afu(-1595333179));
+                        key = key.CreateSubKey(ClassIdLookup.Lookup(-1595333179));
                         key.SetValue(string.Empty, str2);
                     }
                     else {
@@ -308,7 +308,7 @@ namespace PhotoStamper {
 
         private static bool AreImageEntriesRegistered(ImageType format) {
             // Both parent keys must carry the entry for the format to count as registered.
-            return (IsImageEntryRegistered(ClassIdLookup.afu(-1595341192), format) & IsImageEntryRegistered(ClassIdLookup.afu(-1595341197), format));
+            return (IsImageEntryRegistered(ClassIdLookup.Lookup(-1595341192), format) & IsImageEntryRegistered(ClassIdLookup.Lookup(-1595341197), format));
         }
 
         /// <summary>
@@ -327,8 +327,8 @@ namespace PhotoStamper {
                     }
                 }
                 if (key != null) {
-                    str = ClassIdLookup.afu(-1595333553) + extensionKeys[(int) format];
-                    key = key.OpenSubKey(str + ClassIdLookup.afu(-1595333440));
+                    str = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
+                    key = key.OpenSubKey(str + ClassIdLookup.Lookup(-1595333440));
                     if (key != null) {
                         object obj3 = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
                         if ((obj3 != null) && obj3.Equals(menuTexts[(int) format])) {

@@ -21,20 +21,20 @@ namespace PhotoStamper
         {
             components = new System.ComponentModel.Container();
             System.ComponentModel.ComponentResourceManager resources;
-            System.Windows.Forms.TreeNode treeNode1 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595334990));
-            System.Windows.Forms.TreeNode treeNode2 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595331582), 11, 11, new System.Windows.Forms.TreeNode[] {
+            System.Windows.Forms.TreeNode treeNode1 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595334990));
+            System.Windows.Forms.TreeNode treeNode2 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595331582), 11, 11, new System.Windows.Forms.TreeNode[] {
             treeNode1});
-            System.Windows.Forms.TreeNode treeNode3 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595334990));
-            System.Windows.Forms.TreeNode treeNode4 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595331531), 6, 6, new System.Windows.Forms.TreeNode[] {
+            System.Windows.Forms.TreeNode treeNode3 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595334990));
+            System.Windows.Forms.TreeNode treeNode4 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595331531), 6, 6, new System.Windows.Forms.TreeNode[] {
             treeNode3});
-            System.Windows.Forms.TreeNode treeNode5 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595334990));
-            System.Windows.Forms.TreeNode treeNode6 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595331545), 10, 10, new System.Windows.Forms.TreeNode[] {
+            System.Windows.Forms.TreeNode treeNode5 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595334990));
+            System.Windows.Forms.TreeNode treeNode6 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595331545), 10, 10, new System.Windows.Forms.TreeNode[] {
             treeNode5});
-            System.Windows.Forms.TreeNode treeNode7 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595331505), 23, 23);
-            System.Windows.Forms.TreeNode treeNode8 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595334990));
-            System.Windows.Forms.TreeNode treeNode9 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595331471), 24, 24, new System.Windows.Forms.TreeNode[] {
+            System.Windows.Forms.TreeNode treeNode7 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595331505), 23, 23);
+            System.Windows.Forms.TreeNode treeNode8 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595334990));
+            System.Windows.Forms.TreeNode treeNode9 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595331471), 24, 24, new System.Windows.Forms.TreeNode[] {
             treeNode8});
-            System.Windows.Forms.TreeNode treeNode10 = new System.Windows.Forms.TreeNode(ClassIdLookup.afu(-1595326721), 4, 4, new System.Windows.Forms.TreeNode[] {
+            System.Windows.Forms.TreeNode treeNode10 = new System.Windows.Forms.TreeNode(ClassIdLookup.Lookup(-1595326721), 4, 4, new System.Windows.Forms.TreeNode[] {
             treeNode2,
             treeNode4,
             treeNode6,
@@ -278,7 +278,7 @@ namespace PhotoStamper
             // 
             GetImageContextMenu().Items.AddRange(new System.Windows.Forms.ToolStripItem[] {
             GetRotateMenuItem()});
-            GetImageContextMenu().Name = ClassIdLookup.afu(-1595332670);
+            GetImageContextMenu().Name = ClassIdLookup.Lookup(-1595332670);
             GetImageContextMenu().Size = new System.Drawing.Size(152, 26);
             // 
             // RotateMenuItem
@@ -301,7 +301,7 @@ namespace PhotoStamper
             GetPhotoList().LabelEdit = true;
             GetPhotoList().LargeImageList = GetImageListThumbNails();
             GetPhotoList().Location = new System.Drawing.Point(203, 0);
-            GetPhotoList().Name = ClassIdLookup.afu(-1595331831);
+            GetPhotoList().Name = ClassIdLookup.Lookup(-1595331831);
             GetPhotoList().SelectedColor(System.Drawing.SystemColors.ActiveCaption);
             GetPhotoList().BorderWidth((short)3);
             GetPhotoList().ShowItemToolTips = true;
@@ -361,37 +361,37 @@ namespace PhotoStamper
             GetExpTree1().Location = new System.Drawing.Point(0, 0);
             GetExpTree1().Name = "userInputStampEditControl1";
             treeNode1.Name = "";
-            treeNode1.Text = ClassIdLookup.afu(-1595334990);
+            treeNode1.Text = ClassIdLookup.Lookup(-1595334990);
             treeNode2.ImageIndex = 11;
             treeNode2.Name = "";
             treeNode2.SelectedImageIndex = 11;
-            treeNode2.Text = ClassIdLookup.afu(-1595331582);
+            treeNode2.Text = ClassIdLookup.Lookup(-1595331582);
             treeNode3.Name = "";
-            treeNode3.Text = ClassIdLookup.afu(-1595334990);
+            treeNode3.Text = ClassIdLookup.Lookup(-1595334990);
             treeNode4.ImageIndex = 6;
             treeNode4.Name = "";
             treeNode4.SelectedImageIndex = 6;
-            treeNode4.Text = ClassIdLookup.afu(-1595331531);
+            treeNode4.Text = ClassIdLookup.Lookup(-1595331531);
             treeNode5.Name = "";
-            treeNode5.Text = ClassIdLookup.afu(-1595334990);
+            treeNode5.Text = ClassIdLookup.Lookup(-1595334990);
             treeNode6.ImageIndex = 10;
             treeNode6.Name = "";
             treeNode6.SelectedImageIndex = 10;
-            treeNode6.Text = ClassIdLookup.afu(-1595331545);
+            treeNode6.Text = ClassIdLookup.Lookup(-1595331545);
             treeNode7.ImageIndex = 23;
             treeNode7.Name = "";
             treeNode7.SelectedImageIndex = 23;
-            treeNode7.Text = ClassIdLookup.afu(-1595331505);
+            treeNode7.Text = ClassIdLookup.Lookup(-1595331505);
             treeNode8.Name = "";
-            treeNode8.Text = ClassIdLookup.afu(-1595334990);
+            treeNode8.Text = ClassIdLookup.Lookup(-1595334990);
             treeNode9.ImageIndex = 24;
             treeNode9.Name = "";
             treeNode9.SelectedImageIndex = 24;
-            treeNode9.Text = ClassIdLookup.afu(-1595331471);
+            treeNode9.Text = ClassIdLookup.Lookup(-1595331471);
             treeNode10.ImageIndex = 4;
             treeNode10.Name = "";
             treeNode10.SelectedImageIndex = 4;
-            treeNode10.Text = ClassIdLookup.afu(-1595326721);
+            treeNode10.Text = ClassIdLookup.Lookup(-1595326721);
             GetExpTree1().es(treeNode10);
             GetExpTree1().er(false);
             GetExpTree1().Size = new System.Drawing.Size(200, 194);
@@ -894,10 +894,10 @@ namespace PhotoStamper
             GetToolbarButton1().DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image;
             GetToolbarButton1().Image = IconResources.sl();
             GetToolbarButton1().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarButton1().Name = ClassIdLookup.afu(-1595320688);
+            GetToolbarButton1().Name = ClassIdLookup.Lookup(-1595320688);
             GetToolbarButton1().Size = new System.Drawing.Size(23, 22);
             GetToolbarButton1().Text = "ToolStripButton1";
-            GetToolbarButton1().ToolTipText = ClassIdLookup.afu(-1595320643);
+            GetToolbarButton1().ToolTipText = ClassIdLookup.Lookup(-1595320643);
             // 
             // CropSeparator
             // 
@@ -964,16 +964,16 @@ namespace PhotoStamper
             // DropDownMenuItem3
             // 
             GetDropDownMenuItem3().Enabled = false;
-            GetDropDownMenuItem3().Name = ClassIdLookup.afu(-1595321294);
+            GetDropDownMenuItem3().Name = ClassIdLookup.Lookup(-1595321294);
             GetDropDownMenuItem3().Size = new System.Drawing.Size(225, 22);
-            GetDropDownMenuItem3().Text = ClassIdLookup.afu(-1595321278);
+            GetDropDownMenuItem3().Text = ClassIdLookup.Lookup(-1595321278);
             // 
             // DropDownMenuItem4
             // 
             GetDropDownMenuItem4().Enabled = false;
-            GetDropDownMenuItem4().Name = ClassIdLookup.afu(-1595321243);
+            GetDropDownMenuItem4().Name = ClassIdLookup.Lookup(-1595321243);
             GetDropDownMenuItem4().Size = new System.Drawing.Size(225, 22);
-            GetDropDownMenuItem4().Text = ClassIdLookup.afu(-1595321165);
+            GetDropDownMenuItem4().Text = ClassIdLookup.Lookup(-1595321165);
             // 
             // ScaleSeparator
             // 
@@ -983,13 +983,13 @@ namespace PhotoStamper
             // FontMenuItem
             // 
             GetFontMenuItem().CheckOnClick = true;
-            GetFontMenuItem().Name = ClassIdLookup.afu(-1595321089);
+            GetFontMenuItem().Name = ClassIdLookup.Lookup(-1595321089);
             GetFontMenuItem().Size = new System.Drawing.Size(225, 22);
-            GetFontMenuItem().Text = ClassIdLookup.afu(-1595321581);
+            GetFontMenuItem().Text = ClassIdLookup.Lookup(-1595321581);
             // 
             // ToolbarSeparator3
             // 
-            GetToolbarSeparator3().Name = ClassIdLookup.afu(-1595321540);
+            GetToolbarSeparator3().Name = ClassIdLookup.Lookup(-1595321540);
             GetToolbarSeparator3().Size = new System.Drawing.Size(6, 25);
             // 
             // ToolbarButton2
@@ -998,10 +998,10 @@ namespace PhotoStamper
             GetToolbarButton2().Enabled = false;
             GetToolbarButton2().Image = IconResources.rh();
             GetToolbarButton2().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarButton2().Name = ClassIdLookup.afu(-1595321562);
+            GetToolbarButton2().Name = ClassIdLookup.Lookup(-1595321562);
             GetToolbarButton2().Size = new System.Drawing.Size(23, 22);
             GetToolbarButton2().Text = "ToolStripButton1";
-            GetToolbarButton2().ToolTipText = ClassIdLookup.afu(-1595321536);
+            GetToolbarButton2().ToolTipText = ClassIdLookup.Lookup(-1595321536);
             // 
             // ToolbarButton3
             // 
@@ -1009,10 +1009,10 @@ namespace PhotoStamper
             GetToolbarButton3().Enabled = false;
             GetToolbarButton3().Image = IconResources.rz();
             GetToolbarButton3().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarButton3().Name = ClassIdLookup.afu(-1595321491);
+            GetToolbarButton3().Name = ClassIdLookup.Lookup(-1595321491);
             GetToolbarButton3().Size = new System.Drawing.Size(23, 22);
             GetToolbarButton3().Text = "ToolStripButton1";
-            GetToolbarButton3().ToolTipText = ClassIdLookup.afu(-1595321464);
+            GetToolbarButton3().ToolTipText = ClassIdLookup.Lookup(-1595321464);
             // 
             // ToolbarButton4
             // 
@@ -1020,14 +1020,14 @@ namespace PhotoStamper
             GetToolbarButton4().Enabled = false;
             GetToolbarButton4().Image = IconResources.rj();
             GetToolbarButton4().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarButton4().Name = ClassIdLookup.afu(-1595321411);
+            GetToolbarButton4().Name = ClassIdLookup.Lookup(-1595321411);
             GetToolbarButton4().Size = new System.Drawing.Size(23, 22);
             GetToolbarButton4().Text = "ToolStripButton1";
-            GetToolbarButton4().ToolTipText = ClassIdLookup.afu(-1595321383);
+            GetToolbarButton4().ToolTipText = ClassIdLookup.Lookup(-1595321383);
             // 
             // ToolbarSeparator4
             // 
-            GetToolbarSeparator4().Name = ClassIdLookup.afu(-1595321352);
+            GetToolbarSeparator4().Name = ClassIdLookup.Lookup(-1595321352);
             GetToolbarSeparator4().Size = new System.Drawing.Size(6, 25);
             // 
             // ToolbarButton5
@@ -1036,10 +1036,10 @@ namespace PhotoStamper
             GetToolbarButton5().Enabled = false;
             GetToolbarButton5().Image = IconResources.st();
             GetToolbarButton5().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarButton5().Name = ClassIdLookup.afu(-1595321374);
+            GetToolbarButton5().Name = ClassIdLookup.Lookup(-1595321374);
             GetToolbarButton5().Size = new System.Drawing.Size(23, 22);
             GetToolbarButton5().Text = "ToolStripButton1";
-            GetToolbarButton5().ToolTipText = ClassIdLookup.afu(-1595321844);
+            GetToolbarButton5().ToolTipText = ClassIdLookup.Lookup(-1595321844);
             // 
             // ToolbarButton6
             // 
@@ -1047,32 +1047,32 @@ namespace PhotoStamper
             GetToolbarButton6().Enabled = false;
             GetToolbarButton6().Image = IconResources.sr();
             GetToolbarButton6().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarButton6().Name = ClassIdLookup.afu(-1595321795);
+            GetToolbarButton6().Name = ClassIdLookup.Lookup(-1595321795);
             GetToolbarButton6().Size = new System.Drawing.Size(23, 22);
             GetToolbarButton6().Text = "ToolStripButton1";
-            GetToolbarButton6().ToolTipText = ClassIdLookup.afu(-1595321768);
+            GetToolbarButton6().ToolTipText = ClassIdLookup.Lookup(-1595321768);
             // 
             // ToolbarButton7
             // 
             GetToolbarButton7().DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image;
             GetToolbarButton7().Enabled = false;
-            GetToolbarButton7().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.afu(-1595321782))));
+            GetToolbarButton7().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.Lookup(-1595321782))));
             GetToolbarButton7().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarButton7().Name = ClassIdLookup.afu(-1595321751);
+            GetToolbarButton7().Name = ClassIdLookup.Lookup(-1595321751);
             GetToolbarButton7().Size = new System.Drawing.Size(23, 22);
             GetToolbarButton7().Text = "ToolStripButton1";
-            GetToolbarButton7().ToolTipText = ClassIdLookup.afu(-1595321710);
+            GetToolbarButton7().ToolTipText = ClassIdLookup.Lookup(-1595321710);
             // 
             // ToolbarButton8
             // 
             GetToolbarButton8().DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image;
             GetToolbarButton8().Enabled = false;
-            GetToolbarButton8().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.afu(-1595321724))));
+            GetToolbarButton8().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.Lookup(-1595321724))));
             GetToolbarButton8().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarButton8().Name = ClassIdLookup.afu(-1595321633);
+            GetToolbarButton8().Name = ClassIdLookup.Lookup(-1595321633);
             GetToolbarButton8().Size = new System.Drawing.Size(23, 22);
             GetToolbarButton8().Text = "ToolStripButton1";
-            GetToolbarButton8().ToolTipText = ClassIdLookup.afu(-1595321612);
+            GetToolbarButton8().ToolTipText = ClassIdLookup.Lookup(-1595321612);
             // 
             // ToolbarOpenButton
             // 
@@ -1080,10 +1080,10 @@ namespace PhotoStamper
             GetToolbarOpenButton().Enabled = false;
             GetToolbarOpenButton().Image = IconResources.ri();
             GetToolbarOpenButton().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolbarOpenButton().Name = ClassIdLookup.afu(-1595336334);
+            GetToolbarOpenButton().Name = ClassIdLookup.Lookup(-1595336334);
             GetToolbarOpenButton().Size = new System.Drawing.Size(23, 22);
             GetToolbarOpenButton().Text = "ToolStripButton1";
-            GetToolbarOpenButton().ToolTipText = ClassIdLookup.afu(-1595336292);
+            GetToolbarOpenButton().ToolTipText = ClassIdLookup.Lookup(-1595336292);
             // 
             // RotateButton
             // 
@@ -1091,10 +1091,10 @@ namespace PhotoStamper
             GetRotateButton().Enabled = false;
             GetRotateButton().Image = IconResources.so();
             GetRotateButton().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetRotateButton().Name = ClassIdLookup.afu(-1595321632);
+            GetRotateButton().Name = ClassIdLookup.Lookup(-1595321632);
             GetRotateButton().Size = new System.Drawing.Size(23, 22);
             GetRotateButton().Text = "ToolStripButton1";
-            GetRotateButton().ToolTipText = ClassIdLookup.afu(-1595322100);
+            GetRotateButton().ToolTipText = ClassIdLookup.Lookup(-1595322100);
             // 
             // RedoButton
             // 
@@ -1102,10 +1102,10 @@ namespace PhotoStamper
             GetRedoButton().Enabled = false;
             GetRedoButton().Image = IconResources.bgc();
             GetRedoButton().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetRedoButton().Name = ClassIdLookup.afu(-1595322055);
+            GetRedoButton().Name = ClassIdLookup.Lookup(-1595322055);
             GetRedoButton().Size = new System.Drawing.Size(23, 22);
             GetRedoButton().Text = "ToolStripButton1";
-            GetRedoButton().ToolTipText = ClassIdLookup.afu(-1595338739);
+            GetRedoButton().ToolTipText = ClassIdLookup.Lookup(-1595338739);
             // 
             // UndoButton
             // 
@@ -1113,10 +1113,10 @@ namespace PhotoStamper
             GetUndoButton().Enabled = false;
             GetUndoButton().Image = IconResources.sk();
             GetUndoButton().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetUndoButton().Name = ClassIdLookup.afu(-1595322075);
+            GetUndoButton().Name = ClassIdLookup.Lookup(-1595322075);
             GetUndoButton().Size = new System.Drawing.Size(23, 22);
             GetUndoButton().Text = "ToolStripButton1";
-            GetUndoButton().ToolTipText = ClassIdLookup.afu(-1595322047);
+            GetUndoButton().ToolTipText = ClassIdLookup.Lookup(-1595322047);
             // 
             // PositionButton
             // 
@@ -1124,25 +1124,25 @@ namespace PhotoStamper
             GetPositionButton().Enabled = false;
             GetPositionButton().Image = IconResources.rp();
             GetPositionButton().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetPositionButton().Name = ClassIdLookup.afu(-1595321993);
+            GetPositionButton().Name = ClassIdLookup.Lookup(-1595321993);
             GetPositionButton().Size = new System.Drawing.Size(23, 22);
             GetPositionButton().Text = "ToolStripButton1";
-            GetPositionButton().ToolTipText = ClassIdLookup.afu(-1595321963);
+            GetPositionButton().ToolTipText = ClassIdLookup.Lookup(-1595321963);
             // 
             // ToolStripGoogleMap
             // 
             GetToolStripGoogleMap().DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image;
             GetToolStripGoogleMap().Enabled = false;
-            GetToolStripGoogleMap().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.afu(-1595321979))));
+            GetToolStripGoogleMap().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.Lookup(-1595321979))));
             GetToolStripGoogleMap().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetToolStripGoogleMap().Name = ClassIdLookup.afu(-1595321948);
+            GetToolStripGoogleMap().Name = ClassIdLookup.Lookup(-1595321948);
             GetToolStripGoogleMap().Size = new System.Drawing.Size(23, 22);
             GetToolStripGoogleMap().Text = "ToolStripButton1";
-            GetToolStripGoogleMap().ToolTipText = ClassIdLookup.afu(-1595321907);
+            GetToolStripGoogleMap().ToolTipText = ClassIdLookup.Lookup(-1595321907);
             // 
             // ToolbarSeparator5
             // 
-            GetToolbarSeparator5().Name = ClassIdLookup.afu(-1595321879);
+            GetToolbarSeparator5().Name = ClassIdLookup.Lookup(-1595321879);
             GetToolbarSeparator5().Size = new System.Drawing.Size(6, 25);
             // 
             // FlipButton
@@ -1151,10 +1151,10 @@ namespace PhotoStamper
             GetFlipButton().Enabled = false;
             GetFlipButton().Image = IconResources.se();
             GetFlipButton().ImageTransparentColor = System.Drawing.Color.Magenta;
-            GetFlipButton().Name = ClassIdLookup.afu(-1595322349);
+            GetFlipButton().Name = ClassIdLookup.Lookup(-1595322349);
             GetFlipButton().Size = new System.Drawing.Size(23, 22);
             GetFlipButton().Text = "ToolStripButton1";
-            GetFlipButton().ToolTipText = ClassIdLookup.afu(-1595322306);
+            GetFlipButton().ToolTipText = ClassIdLookup.Lookup(-1595322306);
             // 
             // ToolbarSeparator6
             // 
@@ -1233,9 +1233,9 @@ namespace PhotoStamper
             // WatermarkMenuItem
             // 
             GetWatermarkMenuItem().Enabled = false;
-            GetWatermarkMenuItem().Name = ClassIdLookup.afu(-1595318495);
+            GetWatermarkMenuItem().Name = ClassIdLookup.Lookup(-1595318495);
             GetWatermarkMenuItem().Size = new System.Drawing.Size(230, 22);
-            GetWatermarkMenuItem().Text = ClassIdLookup.afu(-1595318459);
+            GetWatermarkMenuItem().Text = ClassIdLookup.Lookup(-1595318459);
             // 
             // TextSeparator
             // 
@@ -1293,8 +1293,8 @@ namespace PhotoStamper
             // 
             GetTopMenu2Item3().Enabled = false;
             GetTopMenu2Item3().Image = IconResources.rj();
-            GetTopMenu2Item3().Name = ClassIdLookup.afu(-1595332630);
-            GetTopMenu2Item3().ShortcutKeyDisplayString = ClassIdLookup.afu(-1595318729);
+            GetTopMenu2Item3().Name = ClassIdLookup.Lookup(-1595332630);
+            GetTopMenu2Item3().ShortcutKeyDisplayString = ClassIdLookup.Lookup(-1595318729);
             GetTopMenu2Item3().Size = new System.Drawing.Size(192, 22);
             GetTopMenu2Item3().Text = "Save Image...";
             // 
@@ -1306,15 +1306,15 @@ namespace PhotoStamper
             // ZoomMenuItem
             // 
             GetZoomMenuItem().Enabled = false;
-            GetZoomMenuItem().Name = ClassIdLookup.afu(-1595318708);
+            GetZoomMenuItem().Name = ClassIdLookup.Lookup(-1595318708);
             GetZoomMenuItem().ShortcutKeyDisplayString = "";
             GetZoomMenuItem().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Control | System.Windows.Forms.Keys.A)));
             GetZoomMenuItem().Size = new System.Drawing.Size(192, 22);
-            GetZoomMenuItem().Text = ClassIdLookup.afu(-1595318675);
+            GetZoomMenuItem().Text = ClassIdLookup.Lookup(-1595318675);
             // 
             // TopMenu2Separator2
             // 
-            GetTopMenu2Separator2().Name = ClassIdLookup.afu(-1595318626);
+            GetTopMenu2Separator2().Name = ClassIdLookup.Lookup(-1595318626);
             GetTopMenu2Separator2().Size = new System.Drawing.Size(189, 6);
             // 
             // ToolsMenu
@@ -1324,35 +1324,35 @@ namespace PhotoStamper
             GetClearMenuItem(),
             GetResetMenuItem()});
             GetToolsMenu().Enabled = false;
-            GetToolsMenu().Name = ClassIdLookup.afu(-1595318599);
+            GetToolsMenu().Name = ClassIdLookup.Lookup(-1595318599);
             GetToolsMenu().Size = new System.Drawing.Size(192, 22);
-            GetToolsMenu().Text = ClassIdLookup.afu(-1595318617);
+            GetToolsMenu().Text = ClassIdLookup.Lookup(-1595318617);
             // 
             // StampMenuItem
             // 
             GetStampMenuItem().Image = IconResources.st();
-            GetStampMenuItem().Name = ClassIdLookup.afu(-1595318572);
+            GetStampMenuItem().Name = ClassIdLookup.Lookup(-1595318572);
             GetStampMenuItem().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Control | System.Windows.Forms.Keys.Right)));
             GetStampMenuItem().Size = new System.Drawing.Size(167, 22);
-            GetStampMenuItem().Text = ClassIdLookup.afu(-1595318531);
-            GetStampMenuItem().ToolTipText = ClassIdLookup.afu(-1595318537);
+            GetStampMenuItem().Text = ClassIdLookup.Lookup(-1595318531);
+            GetStampMenuItem().ToolTipText = ClassIdLookup.Lookup(-1595318537);
             // 
             // ClearMenuItem
             // 
             GetClearMenuItem().Image = IconResources.sr();
-            GetClearMenuItem().Name = ClassIdLookup.afu(-1595318553);
+            GetClearMenuItem().Name = ClassIdLookup.Lookup(-1595318553);
             GetClearMenuItem().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Control | System.Windows.Forms.Keys.Left)));
             GetClearMenuItem().Size = new System.Drawing.Size(167, 22);
-            GetClearMenuItem().Text = ClassIdLookup.afu(-1595319040);
-            GetClearMenuItem().ToolTipText = ClassIdLookup.afu(-1595318981);
+            GetClearMenuItem().Text = ClassIdLookup.Lookup(-1595319040);
+            GetClearMenuItem().ToolTipText = ClassIdLookup.Lookup(-1595318981);
             // 
             // ResetMenuItem
             // 
-            GetResetMenuItem().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.afu(-1595319005))));
-            GetResetMenuItem().Name = ClassIdLookup.afu(-1595318974);
+            GetResetMenuItem().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.Lookup(-1595319005))));
+            GetResetMenuItem().Name = ClassIdLookup.Lookup(-1595318974);
             GetResetMenuItem().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Control | System.Windows.Forms.Keys.Down)));
             GetResetMenuItem().Size = new System.Drawing.Size(167, 22);
-            GetResetMenuItem().Text = ClassIdLookup.afu(-1595318933);
+            GetResetMenuItem().Text = ClassIdLookup.Lookup(-1595318933);
             // 
             // ModeMenuItem
             // 
@@ -1360,80 +1360,80 @@ namespace PhotoStamper
             GetColorMenuItem(),
             GetOpacityMenuItem()});
             GetModeMenuItem().Enabled = false;
-            GetModeMenuItem().Name = ClassIdLookup.afu(-1595318938);
+            GetModeMenuItem().Name = ClassIdLookup.Lookup(-1595318938);
             GetModeMenuItem().Size = new System.Drawing.Size(192, 22);
-            GetModeMenuItem().Text = ClassIdLookup.afu(-1595318910);
+            GetModeMenuItem().Text = ClassIdLookup.Lookup(-1595318910);
             // 
             // ColorMenuItem
             // 
             GetColorMenuItem().Image = IconResources.rr();
-            GetColorMenuItem().Name = ClassIdLookup.afu(-1595318851);
+            GetColorMenuItem().Name = ClassIdLookup.Lookup(-1595318851);
             GetColorMenuItem().Size = new System.Drawing.Size(152, 22);
-            GetColorMenuItem().Text = ClassIdLookup.afu(-1595318817);
+            GetColorMenuItem().Text = ClassIdLookup.Lookup(-1595318817);
             // 
             // OpacityMenuItem
             // 
             GetOpacityMenuItem().Image = IconResources.rs();
-            GetOpacityMenuItem().Name = ClassIdLookup.afu(-1595318848);
+            GetOpacityMenuItem().Name = ClassIdLookup.Lookup(-1595318848);
             GetOpacityMenuItem().Size = new System.Drawing.Size(152, 22);
-            GetOpacityMenuItem().Text = ClassIdLookup.afu(-1595318816);
+            GetOpacityMenuItem().Text = ClassIdLookup.Lookup(-1595318816);
             // 
             // ScaleMenuItem
             // 
             GetScaleMenuItem().Enabled = false;
             GetScaleMenuItem().Image = IconResources.ro();
-            GetScaleMenuItem().Name = ClassIdLookup.afu(-1595319265);
+            GetScaleMenuItem().Name = ClassIdLookup.Lookup(-1595319265);
             GetScaleMenuItem().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Control | System.Windows.Forms.Keys.E)));
             GetScaleMenuItem().Size = new System.Drawing.Size(192, 22);
-            GetScaleMenuItem().Text = ClassIdLookup.afu(-1595321612);
+            GetScaleMenuItem().Text = ClassIdLookup.Lookup(-1595321612);
             // 
             // ViewMenuItem
             // 
             GetViewMenuItem().Enabled = false;
             GetViewMenuItem().Image = IconResources.ri();
-            GetViewMenuItem().Name = ClassIdLookup.afu(-1595319234);
+            GetViewMenuItem().Name = ClassIdLookup.Lookup(-1595319234);
             GetViewMenuItem().Size = new System.Drawing.Size(192, 22);
-            GetViewMenuItem().Text = ClassIdLookup.afu(-1595336292);
+            GetViewMenuItem().Text = ClassIdLookup.Lookup(-1595336292);
             // 
             // FlipMenuItem
             // 
             GetFlipMenuItem().Enabled = false;
             GetFlipMenuItem().Image = IconResources.so();
-            GetFlipMenuItem().Name = ClassIdLookup.afu(-1595319206);
+            GetFlipMenuItem().Name = ClassIdLookup.Lookup(-1595319206);
             GetFlipMenuItem().Size = new System.Drawing.Size(192, 22);
-            GetFlipMenuItem().Text = ClassIdLookup.afu(-1595322100);
+            GetFlipMenuItem().Text = ClassIdLookup.Lookup(-1595322100);
             // 
             // AboutMenuItem
             // 
             GetAboutMenuItem().Enabled = false;
             GetAboutMenuItem().Image = IconResources.bgc();
-            GetAboutMenuItem().Name = ClassIdLookup.afu(-1595319176);
+            GetAboutMenuItem().Name = ClassIdLookup.Lookup(-1595319176);
             GetAboutMenuItem().Size = new System.Drawing.Size(192, 22);
-            GetAboutMenuItem().Text = ClassIdLookup.afu(-1595338739);
+            GetAboutMenuItem().Text = ClassIdLookup.Lookup(-1595338739);
             // 
             // HelpMenuItem
             // 
             GetHelpMenuItem().Enabled = false;
             GetHelpMenuItem().Image = IconResources.sk();
-            GetHelpMenuItem().Name = ClassIdLookup.afu(-1595319194);
+            GetHelpMenuItem().Name = ClassIdLookup.Lookup(-1595319194);
             GetHelpMenuItem().Size = new System.Drawing.Size(192, 22);
-            GetHelpMenuItem().Text = ClassIdLookup.afu(-1595322047);
+            GetHelpMenuItem().Text = ClassIdLookup.Lookup(-1595322047);
             // 
             // TopMenu2Item4
             // 
             GetTopMenu2Item4().Enabled = false;
             GetTopMenu2Item4().Image = IconResources.rp();
-            GetTopMenu2Item4().Name = ClassIdLookup.afu(-1595319107);
+            GetTopMenu2Item4().Name = ClassIdLookup.Lookup(-1595319107);
             GetTopMenu2Item4().Size = new System.Drawing.Size(192, 22);
-            GetTopMenu2Item4().Text = ClassIdLookup.afu(-1595321963);
+            GetTopMenu2Item4().Text = ClassIdLookup.Lookup(-1595321963);
             // 
             // LocateInGoogleMapsMenuItem1
             // 
             GetLocateInGoogleMapsMenuItem1().Enabled = false;
-            GetLocateInGoogleMapsMenuItem1().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.afu(-1595319075))));
-            GetLocateInGoogleMapsMenuItem1().Name = ClassIdLookup.afu(-1595319058);
+            GetLocateInGoogleMapsMenuItem1().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.Lookup(-1595319075))));
+            GetLocateInGoogleMapsMenuItem1().Name = ClassIdLookup.Lookup(-1595319058);
             GetLocateInGoogleMapsMenuItem1().Size = new System.Drawing.Size(192, 22);
-            GetLocateInGoogleMapsMenuItem1().Text = ClassIdLookup.afu(-1595321907);
+            GetLocateInGoogleMapsMenuItem1().Text = ClassIdLookup.Lookup(-1595321907);
             // 
             // TopMenu3
             // 
@@ -1451,14 +1451,14 @@ namespace PhotoStamper
             MenuItemTwentyFive(),
             GetTopMenu3Separator4(),
             GetTopMenu3Item6()});
-            GetTopMenu3().Name = ClassIdLookup.afu(-1595319495);
+            GetTopMenu3().Name = ClassIdLookup.Lookup(-1595319495);
             GetTopMenu3().Size = new System.Drawing.Size(41, 20);
-            GetTopMenu3().Text = ClassIdLookup.afu(-1595319515);
+            GetTopMenu3().Text = ClassIdLookup.Lookup(-1595319515);
             // 
             // TopMenu3Item1
             // 
             GetTopMenu3Item1().Enabled = false;
-            GetTopMenu3Item1().Name = ClassIdLookup.afu(-1595319471);
+            GetTopMenu3Item1().Name = ClassIdLookup.Lookup(-1595319471);
             GetTopMenu3Item1().ShortcutKeyDisplayString = "";
             GetTopMenu3Item1().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Alt | System.Windows.Forms.Keys.Enter)));
             GetTopMenu3Item1().Size = new System.Drawing.Size(283, 22);
@@ -1467,60 +1467,60 @@ namespace PhotoStamper
             // TopMenu3Item2
             // 
             GetTopMenu3Item2().Enabled = false;
-            GetTopMenu3Item2().Name = ClassIdLookup.afu(-1595319445);
+            GetTopMenu3Item2().Name = ClassIdLookup.Lookup(-1595319445);
             GetTopMenu3Item2().Size = new System.Drawing.Size(283, 22);
             GetTopMenu3Item2().Text = "Reload for photos in the folder";
             // 
             // TopMenu3Separator1
             // 
-            GetTopMenu3Separator1().Name = ClassIdLookup.afu(-1595319421);
+            GetTopMenu3Separator1().Name = ClassIdLookup.Lookup(-1595319421);
             GetTopMenu3Separator1().Size = new System.Drawing.Size(280, 6);
             // 
             // TopMenu3Item3
             // 
             GetTopMenu3Item3().Enabled = false;
-            GetTopMenu3Item3().Name = ClassIdLookup.afu(-1595319379);
+            GetTopMenu3Item3().Name = ClassIdLookup.Lookup(-1595319379);
             GetTopMenu3Item3().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Control | System.Windows.Forms.Keys.Enter)));
             GetTopMenu3Item3().Size = new System.Drawing.Size(283, 22);
-            GetTopMenu3Item3().Text = ClassIdLookup.afu(-1595321278);
+            GetTopMenu3Item3().Text = ClassIdLookup.Lookup(-1595321278);
             // 
             // TopMenu3Item4
             // 
             GetTopMenu3Item4().Enabled = false;
-            GetTopMenu3Item4().Name = ClassIdLookup.afu(-1595319300);
+            GetTopMenu3Item4().Name = ClassIdLookup.Lookup(-1595319300);
             GetTopMenu3Item4().Size = new System.Drawing.Size(283, 22);
-            GetTopMenu3Item4().Text = ClassIdLookup.afu(-1595321165);
+            GetTopMenu3Item4().Text = ClassIdLookup.Lookup(-1595321165);
             // 
             // TopMenu3Separator2
             // 
-            GetTopMenu3Separator2().Name = ClassIdLookup.afu(-1595319799);
+            GetTopMenu3Separator2().Name = ClassIdLookup.Lookup(-1595319799);
             GetTopMenu3Separator2().Size = new System.Drawing.Size(280, 6);
             // 
             // TopMenu3Item5
             // 
             GetTopMenu3Item5().Enabled = false;
             GetTopMenu3Item5().Image = IconResources.sc();
-            GetTopMenu3Item5().Name = ClassIdLookup.afu(-1595319756);
-            GetTopMenu3Item5().ShortcutKeyDisplayString = ClassIdLookup.afu(-1595319725);
+            GetTopMenu3Item5().Name = ClassIdLookup.Lookup(-1595319756);
+            GetTopMenu3Item5().ShortcutKeyDisplayString = ClassIdLookup.Lookup(-1595319725);
             GetTopMenu3Item5().Size = new System.Drawing.Size(283, 22);
             GetTopMenu3Item5().Text = "Select Save Mode";
             // 
             // TopMenu3Separator3
             // 
-            GetTopMenu3Separator3().Name = ClassIdLookup.afu(-1595319729);
+            GetTopMenu3Separator3().Name = ClassIdLookup.Lookup(-1595319729);
             GetTopMenu3Separator3().Size = new System.Drawing.Size(280, 6);
             // 
             // MenuItemOne
             // 
             MenuItemOne().CheckOnClick = true;
-            MenuItemOne().Name = ClassIdLookup.afu(-1595319702);
+            MenuItemOne().Name = ClassIdLookup.Lookup(-1595319702);
             MenuItemOne().Size = new System.Drawing.Size(283, 22);
-            MenuItemOne().Text = ClassIdLookup.afu(-1595321581);
+            MenuItemOne().Text = ClassIdLookup.Lookup(-1595321581);
             // 
             // MenuItemTwo
             // 
             MenuItemTwo().CheckOnClick = true;
-            MenuItemTwo().Name = ClassIdLookup.afu(-1595319677);
+            MenuItemTwo().Name = ClassIdLookup.Lookup(-1595319677);
             MenuItemTwo().Size = new System.Drawing.Size(283, 22);
             MenuItemTwo().Text = "Keep Preset";
             // 
@@ -1529,35 +1529,35 @@ namespace PhotoStamper
             MenuItemTwentyFive().Checked = true;
             MenuItemTwentyFive().CheckOnClick = true;
             MenuItemTwentyFive().CheckState = System.Windows.Forms.CheckState.Checked;
-            MenuItemTwentyFive().Name = ClassIdLookup.afu(-1595319590);
+            MenuItemTwentyFive().Name = ClassIdLookup.Lookup(-1595319590);
             MenuItemTwentyFive().ShortcutKeys = System.Windows.Forms.Keys.F12;
             MenuItemTwentyFive().Size = new System.Drawing.Size(283, 22);
-            MenuItemTwentyFive().Text = ClassIdLookup.afu(-1595319555);
+            MenuItemTwentyFive().Text = ClassIdLookup.Lookup(-1595319555);
             // 
             // TopMenu3Separator4
             // 
-            GetTopMenu3Separator4().Name = ClassIdLookup.afu(-1595319584);
+            GetTopMenu3Separator4().Name = ClassIdLookup.Lookup(-1595319584);
             GetTopMenu3Separator4().Size = new System.Drawing.Size(280, 6);
             // 
             // TopMenu3Item6
             // 
             GetTopMenu3Item6().Image = IconResources.sl();
-            GetTopMenu3Item6().Name = ClassIdLookup.afu(-1595320053);
+            GetTopMenu3Item6().Name = ClassIdLookup.Lookup(-1595320053);
             GetTopMenu3Item6().ShortcutKeys = System.Windows.Forms.Keys.F5;
             GetTopMenu3Item6().Size = new System.Drawing.Size(283, 22);
-            GetTopMenu3Item6().Text = ClassIdLookup.afu(-1595320643);
+            GetTopMenu3Item6().Text = ClassIdLookup.Lookup(-1595320643);
             // 
             // TopMenu4
             // 
-            GetTopMenu4().Name = ClassIdLookup.afu(-1595320022);
+            GetTopMenu4().Name = ClassIdLookup.Lookup(-1595320022);
             GetTopMenu4().Size = new System.Drawing.Size(66, 20);
-            GetTopMenu4().Text = ClassIdLookup.afu(-1595319990);
+            GetTopMenu4().Text = ClassIdLookup.Lookup(-1595319990);
             // 
             // OpenMenuItem
             // 
-            GetOpenMenuItem().Name = ClassIdLookup.afu(-1595319942);
+            GetOpenMenuItem().Name = ClassIdLookup.Lookup(-1595319942);
             GetOpenMenuItem().Size = new System.Drawing.Size(56, 20);
-            GetOpenMenuItem().Text = ClassIdLookup.afu(-1595319911);
+            GetOpenMenuItem().Text = ClassIdLookup.Lookup(-1595319911);
             // 
             // FileMenu
             // 
@@ -1572,69 +1572,69 @@ namespace PhotoStamper
             MenuItemTwentySeven(),
             SeparatorFive(),
             GetFileMenuItem1()});
-            GetFileMenu().Name = ClassIdLookup.afu(-1595319928);
+            GetFileMenu().Name = ClassIdLookup.Lookup(-1595319928);
             GetFileMenu().Size = new System.Drawing.Size(40, 20);
-            GetFileMenu().Text = ClassIdLookup.afu(-1595319884);
+            GetFileMenu().Text = ClassIdLookup.Lookup(-1595319884);
             // 
             // MenuItemTwentyEight
             // 
-            MenuItemTwentyEight().Name = ClassIdLookup.afu(-1595319904);
+            MenuItemTwentyEight().Name = ClassIdLookup.Lookup(-1595319904);
             MenuItemTwentyEight().ShortcutKeys = System.Windows.Forms.Keys.F1;
             MenuItemTwentyEight().Size = new System.Drawing.Size(191, 22);
-            MenuItemTwentyEight().Text = ClassIdLookup.afu(-1595319868);
+            MenuItemTwentyEight().Text = ClassIdLookup.Lookup(-1595319868);
             // 
             // MenuItemTwentyNine
             // 
-            MenuItemTwentyNine().Name = ClassIdLookup.afu(-1595319831);
+            MenuItemTwentyNine().Name = ClassIdLookup.Lookup(-1595319831);
             MenuItemTwentyNine().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Shift | System.Windows.Forms.Keys.F1)));
             MenuItemTwentyNine().Size = new System.Drawing.Size(191, 22);
-            MenuItemTwentyNine().Text = ClassIdLookup.afu(-1595320309);
+            MenuItemTwentyNine().Text = ClassIdLookup.Lookup(-1595320309);
             // 
             // MenuItemThirty
             // 
-            MenuItemThirty().Name = ClassIdLookup.afu(-1595320258);
+            MenuItemThirty().Name = ClassIdLookup.Lookup(-1595320258);
             MenuItemThirty().ShortcutKeys = ((System.Windows.Forms.Keys)((System.Windows.Forms.Keys.Control | System.Windows.Forms.Keys.F1)));
             MenuItemThirty().Size = new System.Drawing.Size(191, 22);
-            MenuItemThirty().Text = ClassIdLookup.afu(-1595320225);
+            MenuItemThirty().Text = ClassIdLookup.Lookup(-1595320225);
             // 
             // SeparatorSix
             // 
-            SeparatorSix().Name = ClassIdLookup.afu(-1595320256);
+            SeparatorSix().Name = ClassIdLookup.Lookup(-1595320256);
             SeparatorSix().Size = new System.Drawing.Size(188, 6);
             // 
             // SaveMenuItem
             // 
-            GetSaveMenuItem().Name = ClassIdLookup.afu(-1595320213);
+            GetSaveMenuItem().Name = ClassIdLookup.Lookup(-1595320213);
             GetSaveMenuItem().Size = new System.Drawing.Size(191, 22);
-            GetSaveMenuItem().Text = ClassIdLookup.afu(-1595320190);
+            GetSaveMenuItem().Text = ClassIdLookup.Lookup(-1595320190);
             // 
             // SaveAsMenuItem
             // 
-            GetSaveAsMenuItem().Name = ClassIdLookup.afu(-1595320149);
+            GetSaveAsMenuItem().Name = ClassIdLookup.Lookup(-1595320149);
             GetSaveAsMenuItem().Size = new System.Drawing.Size(191, 22);
-            GetSaveAsMenuItem().Text = ClassIdLookup.afu(-1595320128);
+            GetSaveAsMenuItem().Text = ClassIdLookup.Lookup(-1595320128);
             // 
             // FileSeparator
             // 
-            GetFileSeparator().Name = ClassIdLookup.afu(-1595320074);
+            GetFileSeparator().Name = ClassIdLookup.Lookup(-1595320074);
             GetFileSeparator().Size = new System.Drawing.Size(188, 6);
             // 
             // MenuItemTwentySeven
             // 
-            MenuItemTwentySeven().Name = ClassIdLookup.afu(-1595324655);
+            MenuItemTwentySeven().Name = ClassIdLookup.Lookup(-1595324655);
             MenuItemTwentySeven().Size = new System.Drawing.Size(191, 22);
-            MenuItemTwentySeven().Text = ClassIdLookup.afu(-1595324619);
+            MenuItemTwentySeven().Text = ClassIdLookup.Lookup(-1595324619);
             // 
             // SeparatorFive
             // 
-            SeparatorFive().Name = ClassIdLookup.afu(-1595324584);
+            SeparatorFive().Name = ClassIdLookup.Lookup(-1595324584);
             SeparatorFive().Size = new System.Drawing.Size(188, 6);
             // 
             // FileMenuItem1
             // 
-            GetFileMenuItem1().Name = ClassIdLookup.afu(-1595324605);
+            GetFileMenuItem1().Name = ClassIdLookup.Lookup(-1595324605);
             GetFileMenuItem1().Size = new System.Drawing.Size(191, 22);
-            GetFileMenuItem1().Text = ClassIdLookup.afu(-1595324516);
+            GetFileMenuItem1().Text = ClassIdLookup.Lookup(-1595324516);
             // 
             // StatusBar
             // 
@@ -1676,7 +1676,7 @@ namespace PhotoStamper
             // 
             // PrintDocument
             // 
-            GetPrintDocument().DocumentName = ClassIdLookup.afu(-1595324465);
+            GetPrintDocument().DocumentName = ClassIdLookup.Lookup(-1595324465);
             // 
             // PrintPreviewDialog
             // 
@@ -1740,102 +1740,102 @@ namespace PhotoStamper
             MenuItemSeven(),
             MenuItemEight(),
             MenuItemNine()});
-            MenuItemSix().Name = ClassIdLookup.afu(-1595324766);
+            MenuItemSix().Name = ClassIdLookup.Lookup(-1595324766);
             MenuItemSix().Size = new System.Drawing.Size(192, 22);
-            MenuItemSix().Text = ClassIdLookup.afu(-1595318617);
+            MenuItemSix().Text = ClassIdLookup.Lookup(-1595318617);
             // 
             // MenuItemSeven
             // 
             MenuItemSeven().Image = IconResources.st();
-            MenuItemSeven().Name = ClassIdLookup.afu(-1595324735);
+            MenuItemSeven().Name = ClassIdLookup.Lookup(-1595324735);
             MenuItemSeven().Size = new System.Drawing.Size(108, 22);
-            MenuItemSeven().Text = ClassIdLookup.afu(-1595318531);
+            MenuItemSeven().Text = ClassIdLookup.Lookup(-1595318531);
             // 
             // MenuItemEight
             // 
             MenuItemEight().Image = IconResources.sr();
-            MenuItemEight().Name = ClassIdLookup.afu(-1595324703);
+            MenuItemEight().Name = ClassIdLookup.Lookup(-1595324703);
             MenuItemEight().Size = new System.Drawing.Size(108, 22);
-            MenuItemEight().Text = ClassIdLookup.afu(-1595319040);
+            MenuItemEight().Text = ClassIdLookup.Lookup(-1595319040);
             // 
             // MenuItemNine
             // 
-            MenuItemNine().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.afu(-1595325182))));
-            MenuItemNine().Name = ClassIdLookup.afu(-1595325095);
+            MenuItemNine().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.Lookup(-1595325182))));
+            MenuItemNine().Name = ClassIdLookup.Lookup(-1595325095);
             MenuItemNine().Size = new System.Drawing.Size(108, 22);
-            MenuItemNine().Text = ClassIdLookup.afu(-1595318933);
+            MenuItemNine().Text = ClassIdLookup.Lookup(-1595318933);
             // 
             // MenuItemTen
             // 
             MenuItemTen().DropDownItems.AddRange(new System.Windows.Forms.ToolStripItem[] {
             MenuItemEleven(),
             MenuItemTwelve()});
-            MenuItemTen().Name = ClassIdLookup.afu(-1595325062);
+            MenuItemTen().Name = ClassIdLookup.Lookup(-1595325062);
             MenuItemTen().Size = new System.Drawing.Size(192, 22);
-            MenuItemTen().Text = ClassIdLookup.afu(-1595318910);
+            MenuItemTen().Text = ClassIdLookup.Lookup(-1595318910);
             // 
             // MenuItemEleven
             // 
             MenuItemEleven().Image = IconResources.rr();
-            MenuItemEleven().Name = ClassIdLookup.afu(-1595325081);
+            MenuItemEleven().Name = ClassIdLookup.Lookup(-1595325081);
             MenuItemEleven().Size = new System.Drawing.Size(133, 22);
-            MenuItemEleven().Text = ClassIdLookup.afu(-1595318817);
+            MenuItemEleven().Text = ClassIdLookup.Lookup(-1595318817);
             // 
             // MenuItemTwelve
             // 
             MenuItemTwelve().Image = IconResources.rs();
-            MenuItemTwelve().Name = ClassIdLookup.afu(-1595325052);
+            MenuItemTwelve().Name = ClassIdLookup.Lookup(-1595325052);
             MenuItemTwelve().Size = new System.Drawing.Size(133, 22);
-            MenuItemTwelve().Text = ClassIdLookup.afu(-1595318816);
+            MenuItemTwelve().Text = ClassIdLookup.Lookup(-1595318816);
             // 
             // MenuItemThirteen
             // 
             MenuItemThirteen().Image = IconResources.ro();
-            MenuItemThirteen().Name = ClassIdLookup.afu(-1595325023);
+            MenuItemThirteen().Name = ClassIdLookup.Lookup(-1595325023);
             MenuItemThirteen().Size = new System.Drawing.Size(192, 22);
-            MenuItemThirteen().Text = ClassIdLookup.afu(-1595321612);
+            MenuItemThirteen().Text = ClassIdLookup.Lookup(-1595321612);
             // 
             // MenuItemFourteen
             // 
             MenuItemFourteen().Image = IconResources.ri();
-            MenuItemFourteen().Name = ClassIdLookup.afu(-1595324991);
+            MenuItemFourteen().Name = ClassIdLookup.Lookup(-1595324991);
             MenuItemFourteen().Size = new System.Drawing.Size(192, 22);
-            MenuItemFourteen().Text = ClassIdLookup.afu(-1595336292);
+            MenuItemFourteen().Text = ClassIdLookup.Lookup(-1595336292);
             // 
             // MenuItemFifteen
             // 
             MenuItemFifteen().Image = IconResources.so();
-            MenuItemFifteen().Name = ClassIdLookup.afu(-1595324946);
+            MenuItemFifteen().Name = ClassIdLookup.Lookup(-1595324946);
             MenuItemFifteen().Size = new System.Drawing.Size(192, 22);
-            MenuItemFifteen().Text = ClassIdLookup.afu(-1595322100);
+            MenuItemFifteen().Text = ClassIdLookup.Lookup(-1595322100);
             // 
             // MenuItemSixteen
             // 
             MenuItemSixteen().Image = IconResources.bgc();
-            MenuItemSixteen().Name = ClassIdLookup.afu(-1595325427);
+            MenuItemSixteen().Name = ClassIdLookup.Lookup(-1595325427);
             MenuItemSixteen().Size = new System.Drawing.Size(192, 22);
-            MenuItemSixteen().Text = ClassIdLookup.afu(-1595338739);
+            MenuItemSixteen().Text = ClassIdLookup.Lookup(-1595338739);
             // 
             // MenuItemSeventeen
             // 
             MenuItemSeventeen().Image = IconResources.sk();
-            MenuItemSeventeen().Name = ClassIdLookup.afu(-1595325396);
+            MenuItemSeventeen().Name = ClassIdLookup.Lookup(-1595325396);
             MenuItemSeventeen().Size = new System.Drawing.Size(192, 22);
-            MenuItemSeventeen().Text = ClassIdLookup.afu(-1595322047);
+            MenuItemSeventeen().Text = ClassIdLookup.Lookup(-1595322047);
             // 
             // MenuItemEighteen
             // 
             MenuItemEighteen().Image = IconResources.rp();
-            MenuItemEighteen().Name = ClassIdLookup.afu(-1595325363);
+            MenuItemEighteen().Name = ClassIdLookup.Lookup(-1595325363);
             MenuItemEighteen().Size = new System.Drawing.Size(192, 22);
-            MenuItemEighteen().Text = ClassIdLookup.afu(-1595321963);
+            MenuItemEighteen().Text = ClassIdLookup.Lookup(-1595321963);
             // 
             // LocateInGoogleMapsMenuItem
             // 
-            GetLocateInGoogleMapsMenuItem().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.afu(-1595325334))));
-            GetLocateInGoogleMapsMenuItem().Name = ClassIdLookup.afu(-1595325254);
+            GetLocateInGoogleMapsMenuItem().Image = ((System.Drawing.Image)(resources.GetObject(ClassIdLookup.Lookup(-1595325334))));
+            GetLocateInGoogleMapsMenuItem().Name = ClassIdLookup.Lookup(-1595325254);
             GetLocateInGoogleMapsMenuItem().Size = new System.Drawing.Size(192, 22);
-            GetLocateInGoogleMapsMenuItem().Text = ClassIdLookup.afu(-1595321907);
+            GetLocateInGoogleMapsMenuItem().Text = ClassIdLookup.Lookup(-1595321907);
             // 
             // ContextMenuTwo
             // 
@@ -1873,32 +1873,32 @@ namespace PhotoStamper
             // 
             // MenuItemNineteen
             // 
-            MenuItemNineteen().Name = ClassIdLookup.afu(-1595325628);
+            MenuItemNineteen().Name = ClassIdLookup.Lookup(-1595325628);
             MenuItemNineteen().Size = new System.Drawing.Size(114, 22);
-            MenuItemNineteen().Text = ClassIdLookup.afu(-1595325597);
+            MenuItemNineteen().Text = ClassIdLookup.Lookup(-1595325597);
             // 
             // MenuItemTwentyFour
             // 
-            MenuItemTwentyFour().Name = ClassIdLookup.afu(-1595325551);
+            MenuItemTwentyFour().Name = ClassIdLookup.Lookup(-1595325551);
             MenuItemTwentyFour().Size = new System.Drawing.Size(114, 22);
             MenuItemTwentyFour().Text = "Save Image...";
             // 
             // MenuItemTwentyThree
             // 
-            MenuItemTwentyThree().Name = ClassIdLookup.afu(-1595325520);
+            MenuItemTwentyThree().Name = ClassIdLookup.Lookup(-1595325520);
             MenuItemTwentyThree().Size = new System.Drawing.Size(114, 22);
             MenuItemTwentyThree().Text = "Paste Image";
             // 
             // SeparatorFour
             // 
-            SeparatorFour().Name = ClassIdLookup.afu(-1595325473);
+            SeparatorFour().Name = ClassIdLookup.Lookup(-1595325473);
             SeparatorFour().Size = new System.Drawing.Size(111, 6);
             // 
             // MenuItemTwentyTwo
             // 
-            MenuItemTwentyTwo().Name = ClassIdLookup.afu(-1595325446);
+            MenuItemTwentyTwo().Name = ClassIdLookup.Lookup(-1595325446);
             MenuItemTwentyTwo().Size = new System.Drawing.Size(114, 22);
-            MenuItemTwentyTwo().Text = ClassIdLookup.afu(-1595325925);
+            MenuItemTwentyTwo().Text = ClassIdLookup.Lookup(-1595325925);
             // 
             // PhotoStamper
             // 

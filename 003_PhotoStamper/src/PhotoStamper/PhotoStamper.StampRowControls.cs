@@ -419,7 +419,7 @@ protected override void Dispose(bool disposing)
     // The log call runs after base.Dispose, so by then the form's components and controls may
     // already be disposed. The logger must not touch them. It also runs when disposing is false,
     // so both the explicit and the finalizer paths write the entry.
-    this.logger(ClassIdLookup.GetString(-1595331556));
+    this.logger(ClassIdLookup.Lookup(-1595331556));
 }
 
 /// <summary>
