@@ -18,10 +18,10 @@ Public NotInheritable Class PhotoEditorForm
 
     Sub New(ByVal filename As String)
 
-        ' Ce&nbsp;constructeur est&nbsp;appelé par le Concepteur Windows Form.
+        ' This call is required by the designer.
         InitializeComponent()
 
-        ' Ajoutez une initialisation quelconque après l&apos;appel InitializeComponent().
+        ' Add any initialization after the InitializeComponent() call.
         Me.filename = filename
         Me.Text += " - " + Path.GetFileName(filename)
         ' Border and title bar sizes, plus the toolbar height, are added to the image size when

@@ -14,13 +14,13 @@ Public Class ExifWindow
     End Sub
     Private fileName As String
     Sub New(ByVal fileName As String)
-        ' Dieser Aufruf ist für den Designer erforderlich.
+        ' This call is required by the designer.
         InitializeComponent()
         Me.fileName = fileName
         ' Appends to the designer caption, e.g. "Exif Data of a.jpg".
         Text = Text & " " & Path.GetFileName(fileName)
 
-        ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
+        ' Add any initialization after the InitializeComponent() call.
         Using myImage As Bitmap = Image.FromFile(fileName)
             ' Disposing the bitmap at End Using releases the lock Image.FromFile keeps on the
             ' file, so updateExifData can later overwrite that same file.

@@ -27,7 +27,7 @@ namespace PhotoStamper {
         }
 
         private void LoadSettingsIntoControls(object a, System.EventArgs b) {
-            //控件赋值
+            // Fill the controls
             OptionsTabs.SelectTab(PhotoStamper.OptionsTab);
             lastThumbnailSize = PhotoStamper.thumbnailSize;
             lastUseExifThumbnails = PhotoStamper.useExifThumbnails;
@@ -38,7 +38,7 @@ namespace PhotoStamper {
             cmbTextStyle.SelectedIndex = PhotoStamper.outlineMethod;
             System.DateTime objNow = System.DateTime.Now;
 
-            //时间格式
+            // Date formats
             short intIndex = 0;
             for (intIndex = 0;
                 intIndex <= DateFormats.Length - 1;
@@ -47,7 +47,7 @@ namespace PhotoStamper {
 
             cmbDateFormat.SelectedItem = FormatDateLabel(objNow, PhotoStamper.dateFormat);
 
-            //此循环用于给时间系统默认时间格式添加条目
+            // This loop adds the time formats to their list
             for (intIndex = 0; intIndex <= TimeFormats.Length - 1; intIndex = unchecked((short)(intIndex + 1)))
                 cmbTimeFormat.Items.Add(FormatDateLabel(objNow, TimeFormats[intIndex]));
 
@@ -167,7 +167,7 @@ namespace PhotoStamper {
             }
 
             PhotoStamper.downloadToCurrentFolder = radDownloadLocation0.Checked;
-            //缩略图大小改变
+            // The thumbnail size changed
             if (lastThumbnailSize != PhotoStamper.thumbnailSize) {
                 lastThumbnailSize = PhotoStamper.thumbnailSize;
                 ReloadImages();
@@ -216,7 +216,7 @@ namespace PhotoStamper {
         }
 
         private void OnResetDefaultsClick(object a, System.EventArgs b) {
-            //对所有控件进行还原
+            // Restore every control
             numThumbnailSize.Value = PhotoStamper.defaultThumbnailSize;
             SnapThumbnailSize(null, null);
             ColorTextButton.BackColor = PhotoStamper.defaultTextColor;
@@ -278,7 +278,7 @@ namespace PhotoStamper {
         private void OnGridMouseDown(object a, System.Windows.Forms.MouseEventArgs b) {
             System.Windows.Forms.DataGrid.HitTestInfo hitTest = dataViewer.HitTest(b.X, b.Y);
             try {
-                //鼠标左键按下，并且 TypeType类型是 CELL
+                // The left button pressed on a cell
                 if (b.Button == System.Windows.Forms.MouseButtons.Left && hitTest.Type == System.Windows.Forms.DataGrid.HitTestType.Cell) {
                     if (hitTest.Column == 1 || hitTest.Column == 2) {
                         if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(
@@ -301,11 +301,11 @@ namespace PhotoStamper {
                     }
 
                     dataViewer.CurrentCell = new System.Windows.Forms.DataGridCell(hitTest.Row, 0);
-                    //非空判断
+                    // A row that is not empty
                     if (dataViewer[hitTest.Row, 0].ToString().Trim().Length > 0) {
                         dataViewer.Select(hitTest.Row);
                         selectedCameraRow = unchecked((short)hitTest.Row);
-                        //右击鼠标触发，执行下面的，否则就是左击鼠标触发，就简单的上面两个语句
+                        // A right click also opens the row's menu; a left click only selects the row
                         if (b.Button == System.Windows.Forms.MouseButtons.Right) {
                             UpItem.Visible = selectedCameraRow > 0;
                             DownItem.Visible = selectedCameraRow < unchecked(tabelData.Rows.Count - 1);
@@ -331,7 +331,7 @@ namespace PhotoStamper {
                 dataViewer.CurrentCell = new System.Windows.Forms.DataGridCell(cell.RowNumber, 0);
             }
 
-            //判断当前单元格是否是选中的按钮单元格，如果是就右对齐显示在单元格的右边
+            // On the folder cell, the browse button shows at the cell's right edge
             cell = dataViewer.CurrentCell;
             if (cell.ColumnNumber == 3) {
                 btnOpenFolder.Left = unchecked(dataViewer.GetCurrentCellBounds().Right - btnOpenFolder.Width);
@@ -362,7 +362,7 @@ namespace PhotoStamper {
         }
 
         private void OnBrowseDownloadPathClick(object a, System.EventArgs b) {
-            //选择源像片文件夹
+            // Choose the download folder
             txtDownloadLocation.Focus();
             FolderBrowserDialog1.SelectedPath = txtDownloadLocation.Text;
             FolderBrowserDialog1.Description = "请选择下载像片存储文件夹";
@@ -371,7 +371,7 @@ namespace PhotoStamper {
         }
 
         private void OnBrowseOutputPathClick(object a, System.EventArgs b) {
-            //选择目标像片文件夹
+            // Choose the photo folder
             txtPictureFolder.Focus();
             FolderBrowserDialog1.SelectedPath = txtPictureFolder.Text;
             FolderBrowserDialog1.Description = "请选择像片浏览器文件夹";
@@ -398,7 +398,7 @@ namespace PhotoStamper {
         }
 
         private void OnShowInfoSelectionChanged(object a, System.EventArgs b) {
-            //控制两个方向按钮
+            // Enable the two arrow buttons
             if (ShowInfoList.SelectedIndex == 0) {
                 btnShowInfoUp.Enabled = false;
             }
@@ -507,7 +507,7 @@ namespace PhotoStamper {
         }
 
         private void OnDeleteCameraClick(object a, System.EventArgs b) {
-            //删除行
+            // Delete the row
             tabelData.Rows[selectedCameraRow].Delete();
         }
 
