@@ -35,13 +35,13 @@ Public Class OptionsTests
         Dim interval As NumericUpDown = Control(Of NumericUpDown)("numInterval")
         interval.Value = interval.Maximum
         ' A camera as the grid adds it: a name and a folder, its two check boxes untouched.
-        Dim cameras As Data.DataTable = Control(Of Data.DataTable)("tabelData")
+        Dim cameras As Data.DataTable = Control(Of Data.DataTable)("cameraTable")
         Dim camera As Data.DataRow = cameras.NewRow()
         camera("Camera") = "Cam"
         camera("Path") = "/media/cam"
         cameras.Rows.Add(camera)
-        Control(Of CheckBox)("btnExecApply").Checked = True
-        Control(Of Button)("_Button80").PerformClick()
+        Control(Of CheckBox)("chkShellMenu").Checked = True
+        Control(Of Button)("ButtonOK").PerformClick()
         Try
             Assert.Equal("HH:mm:ss", PhotoStamper.PhotoStamper.timeFormat)
             Assert.False(PhotoStamper.PhotoStamper.useRecycleBin)
@@ -54,7 +54,7 @@ Public Class OptionsTests
         Finally
             Using again As Form = Activator.CreateInstance(options.GetType(), False, False)
                 again.Show()
-                CType(Member(again, "_Button83"), Button).PerformClick()
+                CType(Member(again, "ButtonRestoreDefaults"), Button).PerformClick()
             End Using
         End Try
         ' Restore Defaults puts every option back.
@@ -77,7 +77,7 @@ Public Class OptionsTests
         Assert.Equal(1, info.Items.IndexOf(second))
 
         ' The cameras' menu, opened with the right button on the second row.
-        Dim cameras As Data.DataTable = Control(Of Data.DataTable)("tabelData")
+        Dim cameras As Data.DataTable = Control(Of Data.DataTable)("cameraTable")
         cameras.Clear()
         cameras.Rows.Add("A", False, False, "/media/a")
         cameras.Rows.Add("B", False, False, "/media/b")

@@ -32,20 +32,20 @@ namespace PhotoStamper {
 
         private short selectedCameraRow;
         private short lastThumbnailSize;
-        private bool lastUseExifThumbnails, lastFlagOne, lastFlagTwo, lastToggleZero, lastToggleOne;
+        private bool lastUseExifThumbnails, lastShellMenu, lastFileMenus, lastJpegEntries, lastTiffEntries;
 
         private ComboBox cmbTextStyle, cmbFileNameFormat, cmbUpdatePeriod, cmbQualityPower, cmbGpsInfoFormat;
         private NumericUpDown numThumbnailSize, numInterval, numFontSize;
         private Label lblThumbnailSize;
         private CheckBox chkUseRecycleBin, chkCreateSubfolder, chkEngraveDownloadTime, chkEngraveCreationDate, chkRotateVerticalPics,
-            chkOpenDownloadFolder, chkUseExifThumbnails, btnExecApply, btnExecAutoRunStartup, btnExecMenuAboutInPhotoStamper,
-            btnExecMenuOptionsInPhotoStamper;
+            chkOpenDownloadFolder, chkUseExifThumbnails, chkShellMenu, chkFileMenus, chkJpegEntries,
+            chkTiffEntries;
         private TextBox txtDownloadLocation, txtPictureFolder;
         private RadioButton radDownloadLocation0, radDownloadLocation1;
         private CheckedListBox ShowInfoList;
         private Button btnShowInfoUp, btnShowInfoDown, btnOpenFolder, btnMirror, BrowseButton1;
         private DataGrid dataViewer;
-        private System.Data.DataTable tabelData;
+        private System.Data.DataTable cameraTable;
         private ContextMenuStrip ContextMenuStrip_DataGrid;
         private ToolStripMenuItem UpItem, DownItem;
 
@@ -56,10 +56,10 @@ namespace PhotoStamper {
             InitializeComponent();
             InitializePhotoStamperControls();
             Load += LoadSettingsIntoControls;
-            _Button80.Click += OnSaveAndCloseClick;
-            _cancelButton_81.Click += OnOkClick;
-            _Button82.Click += SaveSettingsFromControls;
-            _Button83.Click += OnResetDefaultsClick;
+            ButtonOK.Click += OnSaveAndCloseClick;
+            ButtonCancel.Click += OnCloseClick;
+            ButtonApply.Click += SaveSettingsFromControls;
+            ButtonRestoreDefaults.Click += OnResetDefaultsClick;
             ColorTextButton.Click += OnTextColorClick;
             ColorOutlineButton.Click += OnOutlineColorClick;
             cmbDateFormat.SelectedIndexChanged += OnFormatChanged;
@@ -140,13 +140,13 @@ namespace PhotoStamper {
             chkOpenDownloadFolder = Place(download, new CheckBox(), 8, 204, 0, "Open the folder downloaded into");
 
             TabPage cameras = AddTab("Cameras");
-            tabelData = new System.Data.DataTable("Cameras");
-            tabelData.Columns.Add(CAMERA, typeof(string));
-            tabelData.Columns.Add(SUBDIR, typeof(bool)).DefaultValue = false;
-            tabelData.Columns.Add(DELETE, typeof(bool)).DefaultValue = false;
-            tabelData.Columns.Add(PATH, typeof(string));
-            tabelData.ColumnChanging += OnCameraNameChanging;
-            dataViewer = Place(cameras, new DataGrid { DataSource = tabelData, Height = 200, CaptionVisible = false }, 8, 8, 350, null);
+            cameraTable = new System.Data.DataTable("Cameras");
+            cameraTable.Columns.Add(CAMERA, typeof(string));
+            cameraTable.Columns.Add(SUBDIR, typeof(bool)).DefaultValue = false;
+            cameraTable.Columns.Add(DELETE, typeof(bool)).DefaultValue = false;
+            cameraTable.Columns.Add(PATH, typeof(string));
+            cameraTable.ColumnChanging += OnCameraNameChanging;
+            dataViewer = Place(cameras, new DataGrid { DataSource = cameraTable, Height = 200, CaptionVisible = false }, 8, 8, 350, null);
             dataViewer.MouseDown += OnGridMouseDown;
             dataViewer.CurrentCellChanged += OnGridCurrentCellChanged;
             btnOpenFolder = Place(dataViewer, new Button { Visible = false }, 0, 0, 24, "...");
@@ -158,10 +158,10 @@ namespace PhotoStamper {
             ContextMenuStrip_DataGrid.Items.AddRange(new ToolStripItem[] { UpItem, DownItem, new ToolStripMenuItem("Delete", null, OnDeleteCameraClick) });
 
             TabPage shell = AddTab("Explorer");
-            btnExecApply = Place(shell, new CheckBox(), 8, 8, 0, "Add 'Browse with Photo Stamper' for folders");
-            btnExecAutoRunStartup = Place(shell, new CheckBox(), 8, 32, 0, "Add 'View with Photo Stamper' for JPEG images");
-            btnExecMenuAboutInPhotoStamper = Place(shell, new CheckBox(), 8, 56, 0, "Edit JPEG images with Photo Stamper");
-            btnExecMenuOptionsInPhotoStamper = Place(shell, new CheckBox(), 8, 80, 0, "Open JPEG images with the Photo Stamper viewer");
+            chkShellMenu = Place(shell, new CheckBox(), 8, 8, 0, "Add 'Browse with Photo Stamper' for folders");
+            chkFileMenus = Place(shell, new CheckBox(), 8, 32, 0, "Add 'View with Photo Stamper' for JPEG images");
+            chkJpegEntries = Place(shell, new CheckBox(), 8, 56, 0, "Edit JPEG images with Photo Stamper");
+            chkTiffEntries = Place(shell, new CheckBox(), 8, 80, 0, "Open JPEG images with the Photo Stamper viewer");
         }
     }
 }

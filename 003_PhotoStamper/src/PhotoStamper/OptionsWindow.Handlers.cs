@@ -9,7 +9,7 @@ namespace PhotoStamper {
             }
         }
 
-        private void OnOkClick(object a, System.EventArgs b) {
+        private void OnCloseClick(object a, System.EventArgs b) {
             PhotoStamper.OptionsTab = OptionsTabs.SelectedIndex;
             this.Close();
         }
@@ -59,12 +59,12 @@ namespace PhotoStamper {
             for (intIndex = 0;
                 intIndex <= PhotoStamper.cameraNames.Count - 1;
                 intIndex = unchecked((short)(intIndex + 1))) {
-                System.Data.DataRow NewRow = tabelData.NewRow();
+                System.Data.DataRow NewRow = cameraTable.NewRow();
                 NewRow[CAMERA] = PhotoStamper.cameraNames[intIndex];
                 NewRow[PATH] = PhotoStamper.cameraPaths[intIndex];
                 NewRow[SUBDIR] = PhotoStamper.cameraSubdirs[intIndex];
                 NewRow[DELETE] = PhotoStamper.cameraDelete[intIndex];
-                tabelData.Rows.Add(NewRow);
+                cameraTable.Rows.Add(NewRow);
             }
 
             for (intIndex = 0; intIndex <= FileNameFormats.Length - 1; intIndex = unchecked((short)(intIndex + 1))) {
@@ -104,20 +104,20 @@ namespace PhotoStamper {
                 radDownloadLocation0.Checked = true;
             else
                 radDownloadLocation1.Checked = true;
-            lastFlagOne = IsShellMenuRegistered();
-            btnExecApply.Checked = lastFlagOne;
-            lastFlagTwo = AreFileMenusRegistered();
-            btnExecAutoRunStartup.Checked = lastFlagTwo;
-            lastToggleZero = AreImageEntriesRegistered(ImageType.Jpeg);
-            btnExecMenuAboutInPhotoStamper.Checked = lastToggleZero;
-            lastToggleOne = AreImageEntriesRegistered(ImageType.Tiff);
-            btnExecMenuOptionsInPhotoStamper.Checked = lastToggleOne;
+            lastShellMenu = IsShellMenuRegistered();
+            chkShellMenu.Checked = lastShellMenu;
+            lastFileMenus = AreFileMenusRegistered();
+            chkFileMenus.Checked = lastFileMenus;
+            lastJpegEntries = AreImageEntriesRegistered(ImageType.Jpeg);
+            chkJpegEntries.Checked = lastJpegEntries;
+            lastTiffEntries = AreImageEntriesRegistered(ImageType.Tiff);
+            chkTiffEntries.Checked = lastTiffEntries;
             RefreshPreview();
         }
 
         private void OnSaveAndCloseClick(object a, System.EventArgs b) {
             SaveSettingsFromControls(null, null);
-            this.OnOkClick(null, null);
+            this.OnCloseClick(null, null);
         }
 
         private void SaveSettingsFromControls(object a, System.EventArgs b) {
@@ -132,8 +132,8 @@ namespace PhotoStamper {
             PhotoStamper.cameraSubdirs.Clear();
             PhotoStamper.cameraDelete.Clear();
             int intIndex = 0;
-            for (intIndex = 0; intIndex <= tabelData.Rows.Count - 1; intIndex = unchecked((short)(intIndex + 1))) {
-                System.Data.DataRow aNewRow = tabelData.Rows[intIndex];
+            for (intIndex = 0; intIndex <= cameraTable.Rows.Count - 1; intIndex = unchecked((short)(intIndex + 1))) {
+                System.Data.DataRow aNewRow = cameraTable.Rows[intIndex];
                 if (aNewRow[CAMERA].ToString().Trim().Length > 0) {
                     PhotoStamper.cameraNames.Add(aNewRow[CAMERA].ToString().Trim());
                     PhotoStamper.cameraPaths.Add(aNewRow[PATH].ToString().Trim());
@@ -178,33 +178,33 @@ namespace PhotoStamper {
                 PhotoStamper.objPhotoStamper.LoadImages();
             }
 
-            if (lastFlagOne != btnExecApply.Checked) {
-                lastFlagOne = btnExecApply.Checked;
-                if (lastFlagOne)
+            if (lastShellMenu != chkShellMenu.Checked) {
+                lastShellMenu = chkShellMenu.Checked;
+                if (lastShellMenu)
                     RegisterShellMenu();
                 else
                     UnregisterShellMenu();
             }
 
-            if (lastFlagTwo != btnExecAutoRunStartup.Checked) {
-                lastFlagTwo = btnExecAutoRunStartup.Checked;
-                if (lastFlagTwo)
+            if (lastFileMenus != chkFileMenus.Checked) {
+                lastFileMenus = chkFileMenus.Checked;
+                if (lastFileMenus)
                     RegisterFileMenus();
                 else
                     UnregisterFileMenus();
             }
 
-            if (lastToggleZero != btnExecMenuAboutInPhotoStamper.Checked) {
-                lastToggleZero = btnExecMenuAboutInPhotoStamper.Checked;
-                if (lastToggleZero)
+            if (lastJpegEntries != chkJpegEntries.Checked) {
+                lastJpegEntries = chkJpegEntries.Checked;
+                if (lastJpegEntries)
                     RegisterImageEntries(ImageType.Jpeg);
                 else
                     UnregisterImageEntries(ImageType.Jpeg);
             }
 
-            if (lastToggleOne != btnExecMenuOptionsInPhotoStamper.Checked) {
-                lastToggleOne = btnExecMenuOptionsInPhotoStamper.Checked;
-                if (lastToggleOne)
+            if (lastTiffEntries != chkTiffEntries.Checked) {
+                lastTiffEntries = chkTiffEntries.Checked;
+                if (lastTiffEntries)
                     RegisterImageEntries(ImageType.Tiff);
                 else
                     UnregisterImageEntries(ImageType.Tiff);
@@ -251,10 +251,10 @@ namespace PhotoStamper {
             btnShowInfoDown.Enabled = false;
             RegisterShellMenu();
             RegisterFileMenus();
-            btnExecApply.Checked = true;
-            btnExecAutoRunStartup.Checked = true;
-            btnExecMenuAboutInPhotoStamper.Checked = true;
-            btnExecMenuOptionsInPhotoStamper.Checked = true;
+            chkShellMenu.Checked = true;
+            chkFileMenus.Checked = true;
+            chkJpegEntries.Checked = true;
+            chkTiffEntries.Checked = true;
             SaveSettingsFromControls(null, null);
         }
 
@@ -295,7 +295,7 @@ namespace PhotoStamper {
                     btnOpenFolder.Hide();
                     int intIndex = 0;
                     for (intIndex = 0;
-                        intIndex <= tabelData.Rows.Count - 1;
+                        intIndex <= cameraTable.Rows.Count - 1;
                         intIndex = unchecked((short)(intIndex + 1))) {
                         dataViewer.UnSelect(intIndex);
                     }
@@ -308,7 +308,7 @@ namespace PhotoStamper {
                         // A right click also opens the row's menu; a left click only selects the row
                         if (b.Button == System.Windows.Forms.MouseButtons.Right) {
                             UpItem.Visible = selectedCameraRow > 0;
-                            DownItem.Visible = selectedCameraRow < unchecked(tabelData.Rows.Count - 1);
+                            DownItem.Visible = selectedCameraRow < unchecked(cameraTable.Rows.Count - 1);
                             ContextMenuStrip_DataGrid.Show(dataViewer, new System.Drawing.Point(b.X, b.Y));
                         }
                     }
@@ -493,8 +493,8 @@ namespace PhotoStamper {
 
         private void MoveCameraRow(short direction) {
             short iNewIndex = unchecked((short)(selectedCameraRow + direction));
-            System.Data.DataRow aNewRow = tabelData.Rows[selectedCameraRow];
-            System.Data.DataRow bNewRow = tabelData.Rows[iNewIndex];
+            System.Data.DataRow aNewRow = cameraTable.Rows[selectedCameraRow];
+            System.Data.DataRow bNewRow = cameraTable.Rows[iNewIndex];
             object[] objItemArray = aNewRow.ItemArray;
             aNewRow.ItemArray = bNewRow.ItemArray;
             bNewRow.ItemArray = objItemArray;
@@ -508,7 +508,7 @@ namespace PhotoStamper {
 
         private void OnDeleteCameraClick(object a, System.EventArgs b) {
             // Delete the row
-            tabelData.Rows[selectedCameraRow].Delete();
+            cameraTable.Rows[selectedCameraRow].Delete();
         }
 
         private void OnMoveCameraUpClick(object a, System.EventArgs b) {
