@@ -1,7 +1,7 @@
 namespace PhotoStamper {
     public partial class OptionsWindow : System.Windows.Forms.Form {
 
-        private void OnTextColorClick(object a, System.EventArgs b) {
+        private void OnTextColorClick(object sender, System.EventArgs e) {
             ColorDialog1.Color = ColorTextButton.BackColor;
             if (ColorDialog1.ShowDialog() == System.Windows.Forms.DialogResult.OK) {
                 ColorTextButton.BackColor = ColorDialog1.Color;
@@ -9,12 +9,12 @@ namespace PhotoStamper {
             }
         }
 
-        private void OnCloseClick(object a, System.EventArgs b) {
+        private void OnCloseClick(object sender, System.EventArgs e) {
             PhotoStamper.OptionsTab = OptionsTabs.SelectedIndex;
             this.Close();
         }
 
-        private void OnOutlineColorClick(object a, System.EventArgs b) {
+        private void OnOutlineColorClick(object sender, System.EventArgs e) {
             ColorDialog1.Color = ColorOutlineButton.BackColor;
             if (ColorDialog1.ShowDialog() == System.Windows.Forms.DialogResult.OK) {
                 ColorOutlineButton.BackColor = ColorDialog1.Color;
@@ -22,11 +22,11 @@ namespace PhotoStamper {
             }
         }
 
-        private string FormatDateLabel(System.DateTime a, string b) {
-            return a.ToString(b) + " (" + b + ")";
+        private string FormatDateLabel(System.DateTime date, string format) {
+            return date.ToString(format) + " (" + format + ")";
         }
 
-        private void LoadSettingsIntoControls(object a, System.EventArgs b) {
+        private void LoadSettingsIntoControls(object sender, System.EventArgs e) {
             // Fill the controls
             OptionsTabs.SelectTab(PhotoStamper.OptionsTab);
             lastThumbnailSize = PhotoStamper.thumbnailSize;
@@ -42,23 +42,23 @@ namespace PhotoStamper {
             short intIndex = 0;
             for (intIndex = 0;
                 intIndex <= DateFormats.Length - 1;
-                intIndex = unchecked((short)(intIndex + 1)))
+                intIndex++)
                 cmbDateFormat.Items.Add(FormatDateLabel(objNow, DateFormats[intIndex]));
 
             cmbDateFormat.SelectedItem = FormatDateLabel(objNow, PhotoStamper.dateFormat);
 
             // This loop adds the time formats to their list
-            for (intIndex = 0; intIndex <= TimeFormats.Length - 1; intIndex = unchecked((short)(intIndex + 1)))
+            for (intIndex = 0; intIndex <= TimeFormats.Length - 1; intIndex++)
                 cmbTimeFormat.Items.Add(FormatDateLabel(objNow, TimeFormats[intIndex]));
 
             cmbTimeFormat.SelectedItem = FormatDateLabel(objNow, PhotoStamper.timeFormat);
             chkUseRecycleBin.Checked = PhotoStamper.useRecycleBin;
             numInterval.Value = new decimal(
-                PhotoStamper.slideShowInterval / Microsoft.VisualBasic.Conversion.Val("1000.0"));
+                PhotoStamper.slideShowInterval / 1000.0);
 
             for (intIndex = 0;
                 intIndex <= PhotoStamper.cameraNames.Count - 1;
-                intIndex = unchecked((short)(intIndex + 1))) {
+                intIndex++) {
                 System.Data.DataRow NewRow = cameraTable.NewRow();
                 NewRow[CAMERA] = PhotoStamper.cameraNames[intIndex];
                 NewRow[PATH] = PhotoStamper.cameraPaths[intIndex];
@@ -67,7 +67,7 @@ namespace PhotoStamper {
                 cameraTable.Rows.Add(NewRow);
             }
 
-            for (intIndex = 0; intIndex <= FileNameFormats.Length - 1; intIndex = unchecked((short)(intIndex + 1))) {
+            for (intIndex = 0; intIndex <= FileNameFormats.Length - 1; intIndex++) {
                 if (FileNameFormats[intIndex].StartsWith("#"))
                     cmbFileNameFormat.Items.Add(FileNameFormats[intIndex]);
                 else cmbFileNameFormat.Items.Add(
@@ -95,7 +95,7 @@ namespace PhotoStamper {
             ShowInfoList.Items.Clear();
 
             for (int iNewRow = 0; iNewRow <= System.Math.Round(
-                PhotoStamper.showInfo.Length / Microsoft.VisualBasic.Conversion.Val("2") - 1); iNewRow++) {
+                PhotoStamper.showInfo.Length / 2.0 - 1); iNewRow++) {
                 bool Checked = Microsoft.VisualBasic.CompilerServices.Conversions.ToBoolean(PhotoStamper.showInfo[iNewRow, 1]);
                 ShowInfoList.Items.Add(PhotoStamper.showInfo[iNewRow, 0], Checked);
             }
@@ -115,16 +115,16 @@ namespace PhotoStamper {
             RefreshPreview();
         }
 
-        private void OnSaveAndCloseClick(object a, System.EventArgs b) {
+        private void OnSaveAndCloseClick(object sender, System.EventArgs e) {
             SaveSettingsFromControls(null, null);
             this.OnCloseClick(null, null);
         }
 
-        private void SaveSettingsFromControls(object a, System.EventArgs b) {
+        private void SaveSettingsFromControls(object sender, System.EventArgs e) {
             PhotoStamper.textColor = ColorTextButton.BackColor;
             PhotoStamper.outlineColor = ColorOutlineButton.BackColor;
-            PhotoStamper.outlineMethod = unchecked((short)cmbTextStyle.SelectedIndex);
-            PhotoStamper.thumbnailSize = unchecked((short)System.Math.Min(numThumbnailSize.Value, 256));
+            PhotoStamper.outlineMethod = cmbTextStyle.SelectedIndex;
+            PhotoStamper.thumbnailSize = (short)System.Math.Min(numThumbnailSize.Value, 256);
             PhotoStamper.dateFormat = DateFormats[cmbDateFormat.SelectedIndex];
             PhotoStamper.timeFormat = TimeFormats[cmbTimeFormat.SelectedIndex];
             PhotoStamper.cameraNames.Clear();
@@ -132,7 +132,7 @@ namespace PhotoStamper {
             PhotoStamper.cameraSubdirs.Clear();
             PhotoStamper.cameraDelete.Clear();
             int intIndex = 0;
-            for (intIndex = 0; intIndex <= cameraTable.Rows.Count - 1; intIndex = unchecked((short)(intIndex + 1))) {
+            for (intIndex = 0; intIndex <= cameraTable.Rows.Count - 1; intIndex++) {
                 System.Data.DataRow aNewRow = cameraTable.Rows[intIndex];
                 if (aNewRow[CAMERA].ToString().Trim().Length > 0) {
                     PhotoStamper.cameraNames.Add(aNewRow[CAMERA].ToString().Trim());
@@ -152,16 +152,16 @@ namespace PhotoStamper {
             PhotoStamper.outputPath = txtPictureFolder.Text;
             PhotoStamper.rotatePortraitPictures = chkRotateVerticalPics.Checked;
             PhotoStamper.openDownloadedFolder = chkOpenDownloadFolder.Checked;
-            PhotoStamper.updatePeriod = unchecked((short)cmbUpdatePeriod.SelectedIndex);
+            PhotoStamper.updatePeriod = cmbUpdatePeriod.SelectedIndex;
             PhotoStamper.stampLocation = (PhotoStamper.StampLocations)cmbStampLocation.SelectedIndex;
-            PhotoStamper.qualitySize = unchecked((short)cmbQualityPower.SelectedIndex);
-            PhotoStamper.gpsInfoFormat = unchecked((short)cmbGpsInfoFormat.SelectedIndex);
+            PhotoStamper.qualitySize = cmbQualityPower.SelectedIndex;
+            PhotoStamper.gpsInfoFormat = cmbGpsInfoFormat.SelectedIndex;
             PhotoStamper.stampFontSize = System.Convert.ToInt16(numFontSize.Value);
             PhotoStamper.useExifThumbnails = chkUseExifThumbnails.Checked;
 
             for (intIndex = 0;
-                intIndex <= System.Math.Round(PhotoStamper.showInfo.Length / Microsoft.VisualBasic.Conversion.Val("2") - 1);
-                intIndex = unchecked((short)(intIndex + 1))) {
+                intIndex <= System.Math.Round(PhotoStamper.showInfo.Length / 2.0 - 1);
+                intIndex++) {
                 PhotoStamper.showInfo[intIndex, 0] = System.Convert.ToString(ShowInfoList.Items[intIndex]);
                 PhotoStamper.showInfo[intIndex, 1] = System.Convert.ToString(ShowInfoList.GetItemChecked(intIndex));
             }
@@ -215,7 +215,7 @@ namespace PhotoStamper {
             PhotoStamper.objPhotoStamper.LoadImages();
         }
 
-        private void OnResetDefaultsClick(object a, System.EventArgs b) {
+        private void OnResetDefaultsClick(object sender, System.EventArgs e) {
             // Restore every control
             numThumbnailSize.Value = PhotoStamper.defaultThumbnailSize;
             SnapThumbnailSize(null, null);
@@ -225,7 +225,7 @@ namespace PhotoStamper {
             cmbDateFormat.SelectedIndex = 0;
             cmbTimeFormat.SelectedIndex = 0;
             chkUseRecycleBin.Checked = PhotoStamper.defaultUseRecycleBin;
-            numInterval.Value = new decimal(PhotoStamper.defaultSlideShowInterval / Microsoft.VisualBasic.Conversion.Val("1000.0"));
+            numInterval.Value = new decimal(PhotoStamper.defaultSlideShowInterval / 1000.0);
             cmbFileNameFormat.SelectedIndex = 0;
             chkCreateSubfolder.Checked = PhotoStamper.defaultCreateSubfolder;
             chkEngraveDownloadTime.Checked = PhotoStamper.defaultEngraveDownloading;
@@ -242,7 +242,7 @@ namespace PhotoStamper {
 
             int iNewRow = 0;
             for (iNewRow = 0; iNewRow <= System.Math.Round(
-                PhotoStamper.defaultShowInfo.Length / Microsoft.VisualBasic.Conversion.Val("2") - 1); iNewRow++) {
+                PhotoStamper.defaultShowInfo.Length / 2.0 - 1); iNewRow++) {
                 bool Checked = Microsoft.VisualBasic.CompilerServices.Conversions.ToBoolean(PhotoStamper.defaultShowInfo[iNewRow, 1]);
                 ShowInfoList.Items.Add(PhotoStamper.defaultShowInfo[iNewRow, 0], Checked);
             }
@@ -258,15 +258,15 @@ namespace PhotoStamper {
             SaveSettingsFromControls(null, null);
         }
 
-        private void SnapThumbnailSize(object a, System.EventArgs b) {
+        private void SnapThumbnailSize(object sender, System.EventArgs e) {
             int intLeftOvers;
             int intQuotient = System.Math.DivRem(System.Convert.ToInt32(numThumbnailSize.Value), 20, out intLeftOvers);
 
             if (intLeftOvers < 10) {
-                numThumbnailSize.Value = unchecked(intQuotient * 20);
+                numThumbnailSize.Value = intQuotient * 20;
             }
             else {
-                numThumbnailSize.Value = unchecked((intQuotient + 1) * 20);
+                numThumbnailSize.Value = (intQuotient + 1) * 20;
             }
 
             lblThumbnailSize.Text = Microsoft.VisualBasic.CompilerServices.Conversions.ToString(
@@ -275,20 +275,19 @@ namespace PhotoStamper {
                                             numThumbnailSize.Value)));
         }
 
-        private void OnGridMouseDown(object a, System.Windows.Forms.MouseEventArgs b) {
-            System.Windows.Forms.DataGrid.HitTestInfo hitTest = dataViewer.HitTest(b.X, b.Y);
+        private void OnGridMouseDown(object sender, System.Windows.Forms.MouseEventArgs e) {
+            System.Windows.Forms.DataGrid.HitTestInfo hitTest = dataViewer.HitTest(e.X, e.Y);
             try {
                 // The left button pressed on a cell
-                if (b.Button == System.Windows.Forms.MouseButtons.Left && hitTest.Type == System.Windows.Forms.DataGrid.HitTestType.Cell) {
+                if (e.Button == System.Windows.Forms.MouseButtons.Left && hitTest.Type == System.Windows.Forms.DataGrid.HitTestType.Cell) {
                     if (hitTest.Column == 1 || hitTest.Column == 2) {
-                        if (Microsoft.VisualBasic.CompilerServices.Operators.CompareString(
-                                dataViewer[hitTest.Row, 0].ToString().Trim(), "", false) == 0)
+                        if (dataViewer[hitTest.Row, 0].ToString().Trim().Length == 0)
                             dataViewer[hitTest.Row, hitTest.Column] = false;
                         return;
                     }
                 }
 
-                if (b.Button == System.Windows.Forms.MouseButtons.Right || b.Button == System.Windows.Forms.MouseButtons.Left &&
+                if (e.Button == System.Windows.Forms.MouseButtons.Right || e.Button == System.Windows.Forms.MouseButtons.Left &&
                     hitTest.Type == System.Windows.Forms.DataGrid.HitTestType.RowHeader) {
                     btnMirror.Focus();
                     dataViewer.Focus();
@@ -296,7 +295,7 @@ namespace PhotoStamper {
                     int intIndex = 0;
                     for (intIndex = 0;
                         intIndex <= cameraTable.Rows.Count - 1;
-                        intIndex = unchecked((short)(intIndex + 1))) {
+                        intIndex++) {
                         dataViewer.UnSelect(intIndex);
                     }
 
@@ -304,28 +303,25 @@ namespace PhotoStamper {
                     // A row that is not empty
                     if (dataViewer[hitTest.Row, 0].ToString().Trim().Length > 0) {
                         dataViewer.Select(hitTest.Row);
-                        selectedCameraRow = unchecked((short)hitTest.Row);
+                        selectedCameraRow = (short)hitTest.Row;
                         // A right click also opens the row's menu; a left click only selects the row
-                        if (b.Button == System.Windows.Forms.MouseButtons.Right) {
+                        if (e.Button == System.Windows.Forms.MouseButtons.Right) {
                             UpItem.Visible = selectedCameraRow > 0;
-                            DownItem.Visible = selectedCameraRow < unchecked(cameraTable.Rows.Count - 1);
-                            ContextMenuStrip_DataGrid.Show(dataViewer, new System.Drawing.Point(b.X, b.Y));
+                            DownItem.Visible = selectedCameraRow < cameraTable.Rows.Count - 1;
+                            ContextMenuStrip_DataGrid.Show(dataViewer, new System.Drawing.Point(e.X, e.Y));
                         }
                     }
                 }
             }
-            catch (System.Exception ex) {
-                Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
-                Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
+            catch (System.Exception) {
             }
         }
 
-        private void OnGridCurrentCellChanged(object a, System.EventArgs b) {
+        private void OnGridCurrentCellChanged(object sender, System.EventArgs e) {
             System.Windows.Forms.DataGridCell cell = dataViewer.CurrentCell;
             if (cell.ColumnNumber == 0 && cell.RowNumber > 0 &&
-                Microsoft.VisualBasic.CompilerServices.Operators.CompareString(
-                    dataViewer[unchecked(cell.RowNumber - 1), 0].ToString().Trim(), "", false) == 0) {
-                dataViewer.CurrentCell = new System.Windows.Forms.DataGridCell(unchecked(cell.RowNumber - 1), 0);
+                dataViewer[cell.RowNumber - 1, 0].ToString().Trim().Length == 0) {
+                dataViewer.CurrentCell = new System.Windows.Forms.DataGridCell(cell.RowNumber - 1, 0);
             }
             else if (cell.ColumnNumber > 0 && dataViewer[cell.RowNumber, 0].ToString().Trim().Length == 0) {
                 dataViewer.CurrentCell = new System.Windows.Forms.DataGridCell(cell.RowNumber, 0);
@@ -334,7 +330,7 @@ namespace PhotoStamper {
             // On the folder cell, the browse button shows at the cell's right edge
             cell = dataViewer.CurrentCell;
             if (cell.ColumnNumber == 3) {
-                btnOpenFolder.Left = unchecked(dataViewer.GetCurrentCellBounds().Right - btnOpenFolder.Width);
+                btnOpenFolder.Left = dataViewer.GetCurrentCellBounds().Right - btnOpenFolder.Width;
                 btnOpenFolder.Top = dataViewer.GetCurrentCellBounds().Top;
                 btnOpenFolder.Height = dataViewer.GetCurrentCellBounds().Height;
                 btnOpenFolder.Visible = true;
@@ -345,7 +341,7 @@ namespace PhotoStamper {
 
         }
 
-        private void OnBrowseCameraFolderClick(object a, System.EventArgs b) {
+        private void OnBrowseCameraFolderClick(object sender, System.EventArgs e) {
             dataViewer.Focus();
             FolderBrowserDialog1.SelectedPath = Microsoft.VisualBasic.CompilerServices.Conversions.ToString(
                 Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet(dataViewer[dataViewer.CurrentCell], null,
@@ -357,11 +353,11 @@ namespace PhotoStamper {
             dataViewer.CurrentCell = new System.Windows.Forms.DataGridCell(dataViewer.CurrentCell.RowNumber, 3);
         }
 
-        private void OnCameraNameChanging(object a, System.Data.DataColumnChangeEventArgs b) {
-            if (b.Column.ColumnName.Equals(CAMERA) && b.ProposedValue.ToString().Trim().Length == 0) b.ProposedValue = b.Row[b.Column];
+        private void OnCameraNameChanging(object sender, System.Data.DataColumnChangeEventArgs e) {
+            if (e.Column.ColumnName.Equals(CAMERA) && e.ProposedValue.ToString().Trim().Length == 0) e.ProposedValue = e.Row[e.Column];
         }
 
-        private void OnBrowseDownloadPathClick(object a, System.EventArgs b) {
+        private void OnBrowseDownloadPathClick(object sender, System.EventArgs e) {
             // Choose the download folder
             txtDownloadLocation.Focus();
             FolderBrowserDialog1.SelectedPath = txtDownloadLocation.Text;
@@ -370,7 +366,7 @@ namespace PhotoStamper {
             txtDownloadLocation.Text = FolderBrowserDialog1.SelectedPath;
         }
 
-        private void OnBrowseOutputPathClick(object a, System.EventArgs b) {
+        private void OnBrowseOutputPathClick(object sender, System.EventArgs e) {
             // Choose the photo folder
             txtPictureFolder.Focus();
             FolderBrowserDialog1.SelectedPath = txtPictureFolder.Text;
@@ -379,25 +375,25 @@ namespace PhotoStamper {
             txtPictureFolder.Text = FolderBrowserDialog1.SelectedPath;
         }
 
-        private void OnCheckAllClick(object a, System.EventArgs b) {
+        private void OnCheckAllClick(object sender, System.EventArgs e) {
             int intIndex = 0;
             for (intIndex = 0;
                 intIndex <= ShowInfoList.Items.Count - 1;
-                intIndex = unchecked((byte)(intIndex + 1))) {
+                intIndex++) {
                 ShowInfoList.SetItemChecked(intIndex, true);
             }
         }
 
-        private void OnUncheckAllClick(object a, System.EventArgs b) {
+        private void OnUncheckAllClick(object sender, System.EventArgs e) {
             int intIndex = 0;
             for (intIndex = 0;
                 intIndex <= ShowInfoList.Items.Count - 1;
-                intIndex = unchecked((byte)(intIndex + 1))) {
+                intIndex++) {
                 ShowInfoList.SetItemChecked(intIndex, false);
             }
         }
 
-        private void OnShowInfoSelectionChanged(object a, System.EventArgs b) {
+        private void OnShowInfoSelectionChanged(object sender, System.EventArgs e) {
             // Enable the two arrow buttons
             if (ShowInfoList.SelectedIndex == 0) {
                 btnShowInfoUp.Enabled = false;
@@ -414,42 +410,42 @@ namespace PhotoStamper {
             }
         }
 
-        private void OnMoveUpClick(object a, System.EventArgs b) {
+        private void OnMoveUpClick(object sender, System.EventArgs e) {
             MoveShowInfoItem(-1);
         }
 
-        private void OnMoveDownClick(object a, System.EventArgs b) {
+        private void OnMoveDownClick(object sender, System.EventArgs e) {
             MoveShowInfoItem(1);
         }
 
-        private void MoveShowInfoItem(short a) {
-            byte intCurrentIndex = unchecked((byte)ShowInfoList.SelectedIndex);
+        private void MoveShowInfoItem(short direction) {
+            byte intCurrentIndex = (byte)ShowInfoList.SelectedIndex;
             string strCurrent = Microsoft.VisualBasic.CompilerServices.Conversions.ToString(
                 ShowInfoList.Items[intCurrentIndex]);
             bool booCurrentChecked;
 
             booCurrentChecked = ShowInfoList.GetItemChecked(intCurrentIndex);
             ShowInfoList.Items.RemoveAt(intCurrentIndex);
-            intCurrentIndex = unchecked((byte)(short)(intCurrentIndex + a));
+            intCurrentIndex = (byte)(intCurrentIndex + direction);
             ShowInfoList.Items.Insert(intCurrentIndex, strCurrent);
             ShowInfoList.SetItemChecked(intCurrentIndex, booCurrentChecked);
             ShowInfoList.SelectedIndex = intCurrentIndex;
         }
 
-        private void OnDownloadPathOptionChanged(object a, System.EventArgs b) {
+        private void OnDownloadPathOptionChanged(object sender, System.EventArgs e) {
             txtDownloadLocation.Enabled = radDownloadLocation1.Checked;
             BrowseButton1.Enabled = radDownloadLocation1.Checked;
         }
 
-        private void OnSelectCurrentFolderClick(object a, System.EventArgs b) {
+        private void OnSelectCurrentFolderClick(object sender, System.EventArgs e) {
             radDownloadLocation1.Checked = true;
         }
 
-        private void OnInvertCheckClick(object a, System.EventArgs b) {
+        private void OnInvertCheckClick(object sender, System.EventArgs e) {
             int intInnerIndex = 0;
             for (intInnerIndex = 0;
                 intInnerIndex <= ShowInfoList.Items.Count - 1;
-                intInnerIndex = unchecked((byte)(intInnerIndex + 1))) {
+                intInnerIndex++) {
                 ShowInfoList.SetItemChecked(intInnerIndex, !ShowInfoList.GetItemChecked(intInnerIndex));
             }
         }
@@ -468,31 +464,29 @@ namespace PhotoStamper {
                     objNow.ToString(DateFormats[cmbDateFormat.SelectedIndex]) + " " +
                     objNow.ToString(TimeFormats[cmbTimeFormat.SelectedIndex]);
                 objBitmap = PhotoStamper.objPhotoStamper.stampImage(true, objBitmap, strSamplePrompt,
-                    unchecked((short)cmbTextStyle.SelectedIndex), ColorTextButton.BackColor, ColorOutlineButton.BackColor);
+                    (short)cmbTextStyle.SelectedIndex, ColorTextButton.BackColor, ColorOutlineButton.BackColor);
                 // The preview shown before is let go.
                 Panel1.Image?.Dispose();
                 Panel1.Image = objBitmap;
             }
-            catch (System.Exception ex) {
-                Microsoft.VisualBasic.CompilerServices.ProjectData.SetProjectError(ex);
-                Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
+            catch (System.Exception) {
             }
         }
 
-        private void OnFormatChanged(object a, System.EventArgs b) {
+        private void OnFormatChanged(object sender, System.EventArgs e) {
             RefreshPreview();
         }
 
-        private void OnStampOptionChanged(object a, System.EventArgs b) {
+        private void OnStampOptionChanged(object sender, System.EventArgs e) {
             RefreshPreview();
         }
 
-        private void OnPreviewOptionChanged(object a, System.EventArgs b) {
+        private void OnPreviewOptionChanged(object sender, System.EventArgs e) {
             RefreshPreview();
         }
 
         private void MoveCameraRow(short direction) {
-            short iNewIndex = unchecked((short)(selectedCameraRow + direction));
+            short iNewIndex = (short)(selectedCameraRow + direction);
             System.Data.DataRow aNewRow = cameraTable.Rows[selectedCameraRow];
             System.Data.DataRow bNewRow = cameraTable.Rows[iNewIndex];
             object[] objItemArray = aNewRow.ItemArray;
@@ -506,17 +500,17 @@ namespace PhotoStamper {
             selectedCameraRow = iNewIndex;
         }
 
-        private void OnDeleteCameraClick(object a, System.EventArgs b) {
+        private void OnDeleteCameraClick(object sender, System.EventArgs e) {
             // Delete the row
             cameraTable.Rows[selectedCameraRow].Delete();
         }
 
-        private void OnMoveCameraUpClick(object a, System.EventArgs b) {
-            MoveCameraRow(unchecked((short)(-1)));
+        private void OnMoveCameraUpClick(object sender, System.EventArgs e) {
+            MoveCameraRow(-1);
         }
 
-        private void OnMoveCameraDownClick(object a, System.EventArgs b) {
-            MoveCameraRow(unchecked((short)1));
+        private void OnMoveCameraDownClick(object sender, System.EventArgs e) {
+            MoveCameraRow(1);
         }
     }
 }
