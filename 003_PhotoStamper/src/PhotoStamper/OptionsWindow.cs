@@ -2,7 +2,6 @@ using System;
 using System.Data;
 using System.IO;
 using System.Management;
-using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 using Microsoft.VisualBasic.CompilerServices;
 using Microsoft.Win32;
@@ -16,17 +15,14 @@ namespace PhotoStamper {
             try {
                 // CreateSubKey opens the key when it already exists, so registering twice
                 // overwrites the same values.
-                using (RegistryKey key2 = Registry.ClassesRoot.CreateSubKey(ClassIdLookup.Lookup(-1595333247)), command = key2.CreateSubKey(ClassIdLookup.Lookup(-1595333179))) {
-                    key2.SetValue(string.Empty, ClassIdLookup.Lookup(-1595333211));
+                using (RegistryKey entry = Registry.ClassesRoot.CreateSubKey(ClassIdLookup.Lookup(-1595333247)), command = entry.CreateSubKey(ClassIdLookup.Lookup(-1595333179))) {
+                    entry.SetValue(string.Empty, ClassIdLookup.Lookup(-1595333211));
                     command.SetValue(string.Empty, ClassIdLookup.Lookup(-1595334722) + Application.ExecutablePath + ClassIdLookup.Lookup(-1595340719));
                 }
-            } catch (Exception exception1) {
-                ProjectData.SetProjectError(exception1);
-                Exception exception = exception1;
+            } catch (Exception exception) {
                 // Registration errors are shown to the user, while unregister errors are
                 // swallowed.
                 MessageBox.Show(this, exception.ToString(), ClassIdLookup.Lookup(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
-                ProjectData.ClearProjectError();
             }
         }
 
@@ -35,9 +31,7 @@ namespace PhotoStamper {
                 // Deletes the whole menu tree in one call; a key that is already gone throws,
                 // which is ignored.
                 Registry.ClassesRoot.DeleteSubKeyTree(ClassIdLookup.Lookup(-1595333247));
-            } catch (Exception exception1) {
-                ProjectData.SetProjectError(exception1);
-                ProjectData.ClearProjectError();
+            } catch (Exception) {
             }
         }
 
@@ -56,9 +50,7 @@ namespace PhotoStamper {
                         }
                     }
                 }
-            } catch(Exception ex) {
-                ProjectData.SetProjectError(ex);
-                ProjectData.ClearProjectError();
+            } catch (Exception) {
             }
             return false;
         }
@@ -79,24 +71,21 @@ namespace PhotoStamper {
                 // without error.
                 RegistryKey key = Registry.ClassesRoot.OpenSubKey(parent, true);
                 if (key != null) {
-                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
+                    object fileClass = key.GetValue(string.Empty);
+                    if ((fileClass != null) && (fileClass.ToString().Length > 0)) {
                         key.Close();
-                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(fileClass), true);
                     }
                 }
                 if (key != null) {
-                    using (RegistryKey key2 = key.CreateSubKey(ClassIdLookup.Lookup(-1595333137)), command = key2.CreateSubKey(ClassIdLookup.Lookup(-1595333179))) {
-                        key2.SetValue(string.Empty, ClassIdLookup.Lookup(-1595333620));
+                    using (RegistryKey entry = key.CreateSubKey(ClassIdLookup.Lookup(-1595333137)), command = entry.CreateSubKey(ClassIdLookup.Lookup(-1595333179))) {
+                        entry.SetValue(string.Empty, ClassIdLookup.Lookup(-1595333620));
                         command.SetValue(string.Empty, ClassIdLookup.Lookup(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.Lookup(-1595340746)) + ClassIdLookup.Lookup(-1595340719));
                     }
                     key.Close();
                 }
-            } catch (Exception exception1) {
-                ProjectData.SetProjectError(exception1);
-                Exception exception = exception1;
+            } catch (Exception exception) {
                 MessageBox.Show(this, exception.ToString(), ClassIdLookup.Lookup(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
-                ProjectData.ClearProjectError();
             }
         }
 
@@ -114,17 +103,15 @@ namespace PhotoStamper {
                 RegistryKey key;
                 key = Registry.ClassesRoot.OpenSubKey(parent, true);
                 if (key != null) {
-                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
-                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
+                    object fileClass = key.GetValue(string.Empty);
+                    if ((fileClass != null) && (fileClass.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(fileClass), true);
                     }
                 }
                 if (key != null) {
                     key.DeleteSubKeyTree(ClassIdLookup.Lookup(-1595333137));
                 }
-            } catch (Exception exception1) {
-                ProjectData.SetProjectError(exception1);
-                ProjectData.ClearProjectError();
+            } catch (Exception) {
             }
         }
 
@@ -144,25 +131,23 @@ namespace PhotoStamper {
                 RegistryKey key;
                 key = Registry.ClassesRoot.OpenSubKey(parent);
                 if (key != null) {
-                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
-                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue));
+                    object fileClass = key.GetValue(string.Empty);
+                    if ((fileClass != null) && (fileClass.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(fileClass));
                     }
                 }
                 if (key != null) {
                     key = key.OpenSubKey(ClassIdLookup.Lookup(-1595333590));
                     if (key != null) {
-                        object obj3 = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                        if ((obj3 != null) && obj3.Equals(ClassIdLookup.Lookup(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.Lookup(-1595340746)) + ClassIdLookup.Lookup(-1595340719))) {
+                        object command = key.GetValue(string.Empty);
+                        if ((command != null) && command.Equals(ClassIdLookup.Lookup(-1595334722) + Path.Combine(Application.StartupPath, ClassIdLookup.Lookup(-1595340746)) + ClassIdLookup.Lookup(-1595340719))) {
                             return true;
                         }
                     }
                 }
             }
-            catch(Exception ex)
+            catch (Exception)
             {
-                ProjectData.SetProjectError(ex);
-                ProjectData.ClearProjectError();
             }
             return false;
         }
@@ -183,36 +168,36 @@ namespace PhotoStamper {
         private static void RegisterImageEntry(string parent, ImageType format) {
             try {
                 RegistryKey key;
-                String str;
+                String entryName;
                 key = Registry.ClassesRoot.OpenSubKey(parent, true);
                 if (key != null) {
-                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
-                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
+                    object fileClass = key.GetValue(string.Empty);
+                    if ((fileClass != null) && (fileClass.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(fileClass), true);
                     }
                 }
                 if (key != null) {
-                    RegistryKey key2 = key;
-                    RegistryKey key3;
+                    RegistryKey classKey = key;
+                    RegistryKey commandKey;
                     // format is cast to an index, so every ImageType value needs a matching slot
                     // in extensionKeys and menuTexts.
-                    str = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
-                    key = key.CreateSubKey(str);
-                    key3 = key.OpenSubKey(ClassIdLookup.Lookup(-1595333179));
-                    if (key3 != null) {
-                        string str2 = Conversions.ToString(key3.GetValue(string.Empty));
+                    entryName = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
+                    key = key.CreateSubKey(entryName);
+                    commandKey = key.OpenSubKey(ClassIdLookup.Lookup(-1595333179));
+                    if (commandKey != null) {
+                        string previousCommand = Conversions.ToString(commandKey.GetValue(string.Empty));
                         // The existing open command is backed up only when its lowercased text
                         // lacks this marker, so a command already written by this tool is never
                         // saved as the backup to restore.
-                        if ((str2 != null) && (str2.ToLower().IndexOf(ClassIdLookup.Lookup(-1595333508), 0) == -1)) {
+                        if ((previousCommand != null) && (previousCommand.ToLower().IndexOf(ClassIdLookup.Lookup(-1595333508), 0) == -1)) {
                             // The backup key name comes from the entry path with one substring
                             // replaced, so it sits next to the entry under the same parent key;
                             // UnregisterImageEntry derives the same name the same way.
-                            string str3 = str.Replace(ClassIdLookup.Lookup(-1595333523), ClassIdLookup.Lookup(-1595333531));
+                            string backupName = entryName.Replace(ClassIdLookup.Lookup(-1595333523), ClassIdLookup.Lookup(-1595333531));
                             // The backup is taken before the delete and overwrite below; reversing
                             // the order would save this tool's command instead of the previous
                             // one.
-                            CopyRegistryKey(key, key2.CreateSubKey(str3));
+                            CopyRegistryKey(key, classKey.CreateSubKey(backupName));
                         }
                     }
                     // The subkey may not exist, so a failed delete is ignored and the new command
@@ -220,18 +205,13 @@ namespace PhotoStamper {
                     try {
                         key.DeleteSubKeyTree(ClassIdLookup.Lookup(-1595333489));
                     }
-                    catch (Exception exception1){
-                        ProjectData.SetProjectError(exception1);
-                        ProjectData.ClearProjectError();
+                    catch (Exception) {
                     }
                     key = key.CreateSubKey(ClassIdLookup.Lookup(-1595333179));
                     key.SetValue(string.Empty, menuTexts[(int) format]);
                 }
-            } catch (Exception exception3) {
-                ProjectData.SetProjectError(exception3);
-                Exception exception2 = exception3;
-                MessageBox.Show(exception2.ToString(), ClassIdLookup.Lookup(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
-                ProjectData.ClearProjectError();
+            } catch (Exception exception) {
+                MessageBox.Show(exception.ToString(), ClassIdLookup.Lookup(-1595333133), MessageBoxButtons.OK, MessageBoxIcon.Hand);
             }
         }
 
@@ -247,62 +227,56 @@ namespace PhotoStamper {
         private static void UnregisterImageEntry(string parent, ImageType format) {
             try {
                 RegistryKey key;
-                String str;
-                RegistryKey key2;
-                String str2;
-                string str3;
+                String entryName;
+                RegistryKey backupKey;
+                String fallbackCommand;
+                string backupName;
                 key = Registry.ClassesRoot.OpenSubKey(parent, true);
                 if (key != null) {
-                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
-                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue), true);
+                    object fileClass = key.GetValue(string.Empty);
+                    if ((fileClass != null) && (fileClass.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(fileClass), true);
                     }
                 }
                 if (key != null){
-                    // str2 stays null when a backup exists or the fallback lookup fails; null
-                    // decides below whether the entry is overwritten or deleted.
-                    str2 = null;
-                    str = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
-                    str3 = str.Replace(ClassIdLookup.Lookup(-1595333523), ClassIdLookup.Lookup(-1595333531));
-                    key2 = key.OpenSubKey(str3);
+                    // fallbackCommand stays null when a backup exists or the fallback lookup
+                    // fails; null decides below whether the entry is overwritten or deleted.
+                    fallbackCommand = null;
+                    entryName = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
+                    backupName = entryName.Replace(ClassIdLookup.Lookup(-1595333523), ClassIdLookup.Lookup(-1595333531));
+                    backupKey = key.OpenSubKey(backupName);
                     // With no backup, a default value from another class key is used as the
                     // command to put back.
-                    if (key2 == null) {
+                    if (backupKey == null) {
                         try {
-                            RegistryKey key3 = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.Lookup(-1595333443));
-                            str2 = Conversions.ToString(key3.GetValue(string.Empty));
+                            RegistryKey fallbackKey = Registry.ClassesRoot.OpenSubKey(ClassIdLookup.Lookup(-1595333443));
+                            fallbackCommand = Conversions.ToString(fallbackKey.GetValue(string.Empty));
                         }
-                        catch (Exception exception1) {
-                            ProjectData.SetProjectError(exception1);
-                            ProjectData.ClearProjectError();
+                        catch (Exception) {
                         }
                     }
                     // A fallback value rewrites the command in place; with neither backup nor
                     // fallback, the whole entry tree is removed.
-                    if (str2 != null) {
-                        key = key.CreateSubKey(str);
+                    if (fallbackCommand != null) {
+                        key = key.CreateSubKey(entryName);
                         try {
                             key.DeleteSubKeyTree(ClassIdLookup.Lookup(-1595333489));
                         }
-                        catch (Exception exception2) {
-                            ProjectData.SetProjectError(exception2);
-                            ProjectData.ClearProjectError();
+                        catch (Exception) {
                         }
                         key = key.CreateSubKey(ClassIdLookup.Lookup(-1595333179));
-                        key.SetValue(string.Empty, str2);
+                        key.SetValue(string.Empty, fallbackCommand);
                     }
                     else {
-                        key.DeleteSubKeyTree(str);
+                        key.DeleteSubKeyTree(entryName);
                     }
                     // The backup is copied back over the entry last, so it overrides the fallback
                     // command written above. The backup key itself is left in place.
-                    if (key2 != null) {
-                        CopyRegistryKey(key2, key.CreateSubKey(str));
+                    if (backupKey != null) {
+                        CopyRegistryKey(backupKey, key.CreateSubKey(entryName));
                     }
                 }
-            } catch (Exception exception4) {
-                ProjectData.SetProjectError(exception4);
-                ProjectData.ClearProjectError();
+            } catch (Exception) {
             }
         }
 
@@ -318,28 +292,26 @@ namespace PhotoStamper {
         private static bool IsImageEntryRegistered(string parent, ImageType format) {
             try {
                 RegistryKey key;
-                string str;
+                string entryName;
                 key = Registry.ClassesRoot.OpenSubKey(parent);
                 if (key != null) {
-                    object objectValue = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                    if ((objectValue != null) && (objectValue.ToString().Length > 0)) {
-                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(objectValue));
+                    object fileClass = key.GetValue(string.Empty);
+                    if ((fileClass != null) && (fileClass.ToString().Length > 0)) {
+                        key = Registry.ClassesRoot.OpenSubKey(Conversions.ToString(fileClass));
                     }
                 }
                 if (key != null) {
-                    str = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
-                    key = key.OpenSubKey(str + ClassIdLookup.Lookup(-1595333440));
+                    entryName = ClassIdLookup.Lookup(-1595333553) + extensionKeys[(int) format];
+                    key = key.OpenSubKey(entryName + ClassIdLookup.Lookup(-1595333440));
                     if (key != null) {
-                        object obj3 = RuntimeHelpers.GetObjectValue(key.GetValue(string.Empty));
-                        if ((obj3 != null) && obj3.Equals(menuTexts[(int) format])) {
+                        object command = key.GetValue(string.Empty);
+                        if ((command != null) && command.Equals(menuTexts[(int) format])) {
                             return true;
                         }
                     }
                 }
             }
-            catch(Exception ex) {
-                ProjectData.SetProjectError(ex);
-                ProjectData.ClearProjectError();
+            catch (Exception) {
             }
             return false;
         }
