@@ -50,13 +50,13 @@ public sealed partial class MessageDialog : Form
 	/// Builds the dialog from the message, caption, icon choice, button flags and a 1-based default
 	/// button index; result starts as Cancel so closing by any other route reports Cancel.
 	/// </summary>
-	public MessageDialog(string a, string b, MessageDialog.MessageIcon g, MessageDialog.DialogChoice x, byte y)
+	public MessageDialog(string message, string caption, MessageDialog.MessageIcon icon, MessageDialog.DialogChoice buttonFlags, byte defaultButton)
 	{
 		base.KeyDown += new KeyEventHandler(this.MessageDialog_KeyDown);
 		this.result = MessageDialog.DialogChoice.Cancel;
 		this.InitializeComponent();
-		this.Text = b;
-		switch (g)
+		this.Text = caption;
+		switch (icon)
 		{
 			case MessageDialog.MessageIcon.Application:
 				this.IconBox().Image = System.Drawing.SystemIcons.Application.ToBitmap();
@@ -91,7 +91,7 @@ public sealed partial class MessageDialog : Form
 		}
 		checked
 		{
-			this.MessageLabel().Text = a;
+			this.MessageLabel().Text = message;
 			string text = this.MessageLabel().Text;
 			Font font = this.MessageLabel().Font;
 			// Text is wrapped at two thirds of the working-area width and clipped at 500 pixels
@@ -119,27 +119,27 @@ public sealed partial class MessageDialog : Form
 			// which differs from the flag bit order because Cancel (8) is tested last.
 			byte firstIndex = 0;
 			ArrayList buttons = new ArrayList();
-			if (((int)x & 1) > 0)
+			if ((buttonFlags & MessageDialog.DialogChoice.OK) != 0)
 			{
 				buttons.Add(this.OkButton());
 			}
-			if (((int)x & 2) > 0)
+			if ((buttonFlags & MessageDialog.DialogChoice.Yes) != 0)
 			{
 				buttons.Add(this.YesButton());
 			}
-			if (((int)x & 4) > 0)
+			if ((buttonFlags & MessageDialog.DialogChoice.YesToAll) != 0)
 			{
 				buttons.Add(this.YesAllButton());
 			}
-			if (((int)x & 16) > 0)
+			if ((buttonFlags & MessageDialog.DialogChoice.No) != 0)
 			{
 				buttons.Add(this.NoButton());
 			}
-			if (((int)x & 32) > 0)
+			if ((buttonFlags & MessageDialog.DialogChoice.NoToAll) != 0)
 			{
 				buttons.Add(this.NoAllButton());
 			}
-			if (((int)x & 8) > 0)
+			if ((buttonFlags & MessageDialog.DialogChoice.Cancel) != 0)
 			{
 				buttons.Add(this.CancelButton());
 			}
@@ -160,8 +160,8 @@ public sealed partial class MessageDialog : Form
 				button.Visible = true;
 				// Step of 72 is the 66 button width plus the 6 gap used in the width sum.
 				button.Left = (int)(buttonsLeft + index * 72);
-				// y counts from 1; 0 or a value above the button count leaves no button selected.
-				if (index + 1 == (int)y)
+				// defaultButton counts from 1; 0 or a value above the button count leaves no button selected.
+				if (index + 1 == (int)defaultButton)
 				{
 					button.Select();
 				}
@@ -170,13 +170,13 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[DebuggerNonUserCode]
-	protected override void Dispose(bool a)
+	protected override void Dispose(bool disposing)
 	{
-		if (a && this.components != null)
+		if (disposing && this.components != null)
 		{
 			this.components.Dispose();
 		}
-		base.Dispose(a);
+		base.Dispose(disposing);
 	}
 
 	[DebuggerStepThrough]
@@ -314,13 +314,13 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void OkButton(Button a)
+	internal void OkButton(Button value)
 	{
 		if (this.okButton != null)
 		{
 			this.okButton.Click -= new EventHandler(this.OkButton_Click);
 		}
-		this.okButton = a;
+		this.okButton = value;
 		if (this.okButton != null)
 		{
 			this.okButton.Click += new EventHandler(this.OkButton_Click);
@@ -334,13 +334,13 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal new void CancelButton(Button a)
+	internal new void CancelButton(Button value)
 	{
 		if (this.cancelButton != null)
 		{
 			this.cancelButton.Click -= new EventHandler(this.CancelButton_Click);
 		}
-		this.cancelButton = a;
+		this.cancelButton = value;
 		if (this.cancelButton != null)
 		{
 			this.cancelButton.Click += new EventHandler(this.CancelButton_Click);
@@ -354,13 +354,13 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void NoAllButton(Button a)
+	internal void NoAllButton(Button value)
 	{
 		if (this.noAllButton != null)
 		{
 			this.noAllButton.Click -= new EventHandler(this.NoAllButton_Click);
 		}
-		this.noAllButton = a;
+		this.noAllButton = value;
 		if (this.noAllButton != null)
 		{
 			this.noAllButton.Click += new EventHandler(this.NoAllButton_Click);
@@ -374,13 +374,13 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void YesAllButton(Button a)
+	internal void YesAllButton(Button value)
 	{
 		if (this.yesAllButton != null)
 		{
 			this.yesAllButton.Click -= new EventHandler(this.YesAllButton_Click);
 		}
-		this.yesAllButton = a;
+		this.yesAllButton = value;
 		if (this.yesAllButton != null)
 		{
 			this.yesAllButton.Click += new EventHandler(this.YesAllButton_Click);
@@ -394,13 +394,13 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void YesButton(Button a)
+	internal void YesButton(Button value)
 	{
 		if (this.yesButton != null)
 		{
 			this.yesButton.Click -= new EventHandler(this.YesButton_Click);
 		}
-		this.yesButton = a;
+		this.yesButton = value;
 		if (this.yesButton != null)
 		{
 			this.yesButton.Click += new EventHandler(this.YesButton_Click);
@@ -414,13 +414,13 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void NoButton(Button a)
+	internal void NoButton(Button value)
 	{
 		if (this.noButton != null)
 		{
 			this.noButton.Click -= new EventHandler(this.NoButton_Click);
 		}
-		this.noButton = a;
+		this.noButton = value;
 		if (this.noButton != null)
 		{
 			this.noButton.Click += new EventHandler(this.NoButton_Click);
@@ -434,9 +434,9 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void IconBox(PictureBox a)
+	internal void IconBox(PictureBox value)
 	{
-		this.iconBox = a;
+		this.iconBox = value;
 	}
 
 	[DebuggerNonUserCode]
@@ -446,9 +446,9 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void ButtonPanel(Panel a)
+	internal void ButtonPanel(Panel value)
 	{
-		this.buttonPanel = a;
+		this.buttonPanel = value;
 	}
 
 	[DebuggerNonUserCode]
@@ -458,9 +458,9 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void IconPanel(Panel a)
+	internal void IconPanel(Panel value)
 	{
-		this.iconPanel = a;
+		this.iconPanel = value;
 	}
 
 	[DebuggerNonUserCode]
@@ -470,9 +470,9 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void MessagePanel(Panel a)
+	internal void MessagePanel(Panel value)
 	{
-		this.messagePanel = a;
+		this.messagePanel = value;
 	}
 
 	[DebuggerNonUserCode]
@@ -482,37 +482,37 @@ public sealed partial class MessageDialog : Form
 	}
 
 	[MethodImpl(MethodImplOptions.Synchronized), DebuggerNonUserCode]
-	internal void MessageLabel(Label a)
+	internal void MessageLabel(Label value)
 	{
-		this.messageLabel = a;
+		this.messageLabel = value;
 	}
 
 	/// <summary>
 	/// Shows the dialog modally and reads the result before disposing, since the form's fields are
 	/// not usable afterwards.
 	/// </summary>
-	public static MessageDialog.DialogChoice ShowMessage(string a, string b, MessageDialog.MessageIcon g, MessageDialog.DialogChoice x, byte y)
+	public static MessageDialog.DialogChoice ShowMessage(string message, string caption, MessageDialog.MessageIcon icon, MessageDialog.DialogChoice buttonFlags, byte defaultButton)
 	{
-		MessageDialog dialog = new MessageDialog(a, b, g, x, y);
+		MessageDialog dialog = new MessageDialog(message, caption, icon, buttonFlags, defaultButton);
 		dialog.ShowDialog();
 		MessageDialog.DialogChoice choice = dialog.result;
 		dialog.Dispose();
 		return choice;
 	}
 
-	private void OkButton_Click(object a, EventArgs b)
+	private void OkButton_Click(object sender, EventArgs e)
 	{
 		this.result = MessageDialog.DialogChoice.OK;
 		base.Close();
 	}
 
-	private void CancelButton_Click(object a, EventArgs b)
+	private void CancelButton_Click(object sender, EventArgs e)
 	{
 		this.result = MessageDialog.DialogChoice.Cancel;
 		base.Close();
 	}
 
-	private void YesButton_Click(object a, EventArgs b)
+	private void YesButton_Click(object sender, EventArgs e)
 	{
 		this.result = MessageDialog.DialogChoice.Yes;
 		base.Close();
@@ -522,19 +522,19 @@ public sealed partial class MessageDialog : Form
 	/// Each handler stores its choice and closes; the mapping to DialogChoice values is fixed here
 	/// and callers must read these exact members.
 	/// </summary>
-	private void YesAllButton_Click(object a, EventArgs b)
+	private void YesAllButton_Click(object sender, EventArgs e)
 	{
 		this.result = MessageDialog.DialogChoice.YesToAll;
 		base.Close();
 	}
 
-	private void NoButton_Click(object a, EventArgs b)
+	private void NoButton_Click(object sender, EventArgs e)
 	{
 		this.result = MessageDialog.DialogChoice.No;
 		base.Close();
 	}
 
-	private void NoAllButton_Click(object a, EventArgs b)
+	private void NoAllButton_Click(object sender, EventArgs e)
 	{
 		this.result = MessageDialog.DialogChoice.NoToAll;
 		base.Close();
@@ -544,17 +544,17 @@ public sealed partial class MessageDialog : Form
 	/// KeyPreview is on, so Escape reaches the form even when a button has focus and reports
 	/// Cancel.
 	/// </summary>
-	private void MessageDialog_KeyDown(object a, KeyEventArgs b)
+	private void MessageDialog_KeyDown(object sender, KeyEventArgs e)
 	{
-		if (b.KeyCode == Keys.Escape)
+		if (e.KeyCode == Keys.Escape)
 		{
 			this.result = MessageDialog.DialogChoice.Cancel;
 			base.Close();
 		}
 	}
 
-	public static string WrapText(string a)
+	public static string WrapText(string value)
 	{
-		return "'DialogResult': Unknown Enumeration '" + a + "'. Returning 'Cancel' instead...";
+		return "'DialogResult': Unknown Enumeration '" + value + "'. Returning 'Cancel' instead...";
 	}
 }

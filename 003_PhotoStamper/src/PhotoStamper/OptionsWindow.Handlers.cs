@@ -59,12 +59,12 @@ namespace PhotoStamper {
             for (intIndex = 0;
                 intIndex <= PhotoStamper.cameraNames.Count - 1;
                 intIndex++) {
-                System.Data.DataRow NewRow = cameraTable.NewRow();
-                NewRow[CAMERA] = PhotoStamper.cameraNames[intIndex];
-                NewRow[PATH] = PhotoStamper.cameraPaths[intIndex];
-                NewRow[SUBDIR] = PhotoStamper.cameraSubdirs[intIndex];
-                NewRow[DELETE] = PhotoStamper.cameraDelete[intIndex];
-                cameraTable.Rows.Add(NewRow);
+                System.Data.DataRow newRow = cameraTable.NewRow();
+                newRow[CAMERA] = PhotoStamper.cameraNames[intIndex];
+                newRow[PATH] = PhotoStamper.cameraPaths[intIndex];
+                newRow[SUBDIR] = PhotoStamper.cameraSubdirs[intIndex];
+                newRow[DELETE] = PhotoStamper.cameraDelete[intIndex];
+                cameraTable.Rows.Add(newRow);
             }
 
             for (intIndex = 0; intIndex <= FileNameFormats.Length - 1; intIndex++) {
@@ -94,10 +94,10 @@ namespace PhotoStamper {
             numFontSize.Value = new decimal(PhotoStamper.stampFontSize);
             ShowInfoList.Items.Clear();
 
-            for (int iNewRow = 0; iNewRow <= System.Math.Round(
-                PhotoStamper.showInfo.Length / 2.0 - 1); iNewRow++) {
-                bool Checked = Microsoft.VisualBasic.CompilerServices.Conversions.ToBoolean(PhotoStamper.showInfo[iNewRow, 1]);
-                ShowInfoList.Items.Add(PhotoStamper.showInfo[iNewRow, 0], Checked);
+            for (int infoRow = 0; infoRow <= System.Math.Round(
+                PhotoStamper.showInfo.Length / 2.0 - 1); infoRow++) {
+                bool isChecked = Microsoft.VisualBasic.CompilerServices.Conversions.ToBoolean(PhotoStamper.showInfo[infoRow, 1]);
+                ShowInfoList.Items.Add(PhotoStamper.showInfo[infoRow, 0], isChecked);
             }
 
             if (PhotoStamper.downloadToCurrentFolder)
@@ -133,12 +133,12 @@ namespace PhotoStamper {
             PhotoStamper.cameraDelete.Clear();
             int intIndex = 0;
             for (intIndex = 0; intIndex <= cameraTable.Rows.Count - 1; intIndex++) {
-                System.Data.DataRow aNewRow = cameraTable.Rows[intIndex];
-                if (aNewRow[CAMERA].ToString().Trim().Length > 0) {
-                    PhotoStamper.cameraNames.Add(aNewRow[CAMERA].ToString().Trim());
-                    PhotoStamper.cameraPaths.Add(aNewRow[PATH].ToString().Trim());
-                    PhotoStamper.cameraSubdirs.Add(aNewRow[SUBDIR]);
-                    PhotoStamper.cameraDelete.Add(aNewRow[DELETE]);
+                System.Data.DataRow row = cameraTable.Rows[intIndex];
+                if (row[CAMERA].ToString().Trim().Length > 0) {
+                    PhotoStamper.cameraNames.Add(row[CAMERA].ToString().Trim());
+                    PhotoStamper.cameraPaths.Add(row[PATH].ToString().Trim());
+                    PhotoStamper.cameraSubdirs.Add(row[SUBDIR]);
+                    PhotoStamper.cameraDelete.Add(row[DELETE]);
                 }
             }
 
@@ -240,11 +240,11 @@ namespace PhotoStamper {
             numFontSize.Value = new decimal(PhotoStamper.defaultStampFontSize);
             ShowInfoList.Items.Clear();
 
-            int iNewRow = 0;
-            for (iNewRow = 0; iNewRow <= System.Math.Round(
-                PhotoStamper.defaultShowInfo.Length / 2.0 - 1); iNewRow++) {
-                bool Checked = Microsoft.VisualBasic.CompilerServices.Conversions.ToBoolean(PhotoStamper.defaultShowInfo[iNewRow, 1]);
-                ShowInfoList.Items.Add(PhotoStamper.defaultShowInfo[iNewRow, 0], Checked);
+            int infoRow = 0;
+            for (infoRow = 0; infoRow <= System.Math.Round(
+                PhotoStamper.defaultShowInfo.Length / 2.0 - 1); infoRow++) {
+                bool isChecked = Microsoft.VisualBasic.CompilerServices.Conversions.ToBoolean(PhotoStamper.defaultShowInfo[infoRow, 1]);
+                ShowInfoList.Items.Add(PhotoStamper.defaultShowInfo[infoRow, 0], isChecked);
             }
 
             btnShowInfoUp.Enabled = false;
@@ -487,11 +487,11 @@ namespace PhotoStamper {
 
         private void MoveCameraRow(short direction) {
             short iNewIndex = (short)(selectedCameraRow + direction);
-            System.Data.DataRow aNewRow = cameraTable.Rows[selectedCameraRow];
-            System.Data.DataRow bNewRow = cameraTable.Rows[iNewIndex];
-            object[] objItemArray = aNewRow.ItemArray;
-            aNewRow.ItemArray = bNewRow.ItemArray;
-            bNewRow.ItemArray = objItemArray;
+            System.Data.DataRow row = cameraTable.Rows[selectedCameraRow];
+            System.Data.DataRow otherRow = cameraTable.Rows[iNewIndex];
+            object[] items = row.ItemArray;
+            row.ItemArray = otherRow.ItemArray;
+            otherRow.ItemArray = items;
 
             dataViewer.UnSelect(selectedCameraRow);
 
