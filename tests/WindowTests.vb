@@ -19,7 +19,7 @@ Public Class WindowTests
                 g.FillEllipse(Brushes.Red, 90, 65, 20, 20)
             End Using
             Dim exifData As New ExifLib.Exif(image)
-            PhotoStamper.PhotoStamper.SaveJPEG(image, photo & ".new", exifData.GetPropertyItems().Q)
+            PhotoStamper.PhotoStamper.SaveJPEG(image, photo & ".new", exifData.GetPropertyItems().Quality)
         End Using
         File.Copy(photo & ".new", photo, True)
     End Sub

@@ -140,7 +140,7 @@ public sealed partial class ColorAdjustForm
 			{
 				Draw(photo, adjusted, Adjustment());
 				items.SetPropertyItems(adjusted);
-				PhotoStamper.PhotoStamper.SaveJPEG(adjusted, m_file, items.Q);
+				PhotoStamper.PhotoStamper.SaveJPEG(adjusted, m_file, items.Quality);
 			}
 		}
 		DialogResult = DialogResult.Yes;

@@ -96,22 +96,22 @@ Public NotInheritable Class MessageBoxForm
         ' Each bit of aButtons adds one button, placed left to right in this order. Cancel (bit 8)
         ' always comes last.
         colButtons = New ArrayList
-        If (aButtons And 1) > 0 Then
+        If (aButtons And PhotoStamper.MessageBoxPro.Buttons.OK) > 0 Then
             colButtons.Add(Me.OK_Button)
         End If
-        If (aButtons And 2) > 0 Then
+        If (aButtons And PhotoStamper.MessageBoxPro.Buttons.Yes) > 0 Then
             colButtons.Add(Me.Yes_Button)
         End If
-        If (aButtons And 4) > 0 Then
+        If (aButtons And PhotoStamper.MessageBoxPro.Buttons.YesToAll) > 0 Then
             colButtons.Add(Me.YesAll_Button)
         End If
-        If (aButtons And 16) > 0 Then
+        If (aButtons And PhotoStamper.MessageBoxPro.Buttons.No) > 0 Then
             colButtons.Add(Me.No_Button)
         End If
-        If (aButtons And 32) > 0 Then
+        If (aButtons And PhotoStamper.MessageBoxPro.Buttons.NoToAll) > 0 Then
             colButtons.Add(Me.NoAll_Button)
         End If
-        If (aButtons And 8) > 0 Then
+        If (aButtons And PhotoStamper.MessageBoxPro.Buttons.Cancel) > 0 Then
             colButtons.Add(Me.Cancel_Button)
         End If
 

@@ -79,7 +79,7 @@ Public NotInheritable Class PhotoEditorForm
         exifProperties.SetPropertyItems(targetImage)
         Dim myExif As Exif = New Exif(targetImage)
         myExif.SetSizeAndThumbnail()
-        SaveJPEG(targetImage, filename, exifProperties.Q)
+        SaveJPEG(targetImage, filename, exifProperties.Quality)
         ' Yes tells the caller the file was written; ToolStripButtonCancel and Escape close
         ' without setting it.
         Me.DialogResult = System.Windows.Forms.DialogResult.Yes
@@ -89,16 +89,16 @@ Public NotInheritable Class PhotoEditorForm
         Update_PictureBoxFrame()
     End Sub
     Private Sub Update_PictureBoxFrame()
-        ' Millisecond runs 0-999, and smart is true for 251-500 and 751-999, so the colours swap
+        ' Millisecond runs 0-999, and invert is true for 251-500 and 751-999, so the colours swap
         ' every quarter second. For example, 300 gives black under white dashes and 600 gives
         ' white under black. With the 250 ms timer, the outline appears to march.
-        Dim select_by_line_width As Long = Date.Now.Millisecond
-        Dim smart As Boolean = Not ((select_by_line_width <= 250 OrElse select_by_line_width > 500) AndAlso _
-                                      select_by_line_width <= 750)
-        If smart <> _intelligent_autocrop Then
-            _intelligent_autocrop = smart
+        Dim millisecond As Long = Date.Now.Millisecond
+        Dim invert As Boolean = Not ((millisecond <= 250 OrElse millisecond > 500) AndAlso _
+                                      millisecond <= 750)
+        If invert <> invertOutline Then
+            invertOutline = invert
         End If
-        If _intelligent_autocrop Then
+        If invertOutline Then
             penblack.Color = Color.Black
             penwhite.Color = Color.White
         Else
@@ -117,7 +117,7 @@ Public NotInheritable Class PhotoEditorForm
     End Sub
 #End Region
     Dim myPath As New GraphicsPath()
-    Private _intelligent_autocrop As Boolean = True
+    Private invertOutline As Boolean = True
     Dim g As Graphics
     Dim penblack As New Pen(Color.Black)
     Dim penwhite As New Pen(Color.White)

@@ -31,7 +31,7 @@ Public NotInheritable Class PhotoInfoForm
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Using stream As IO.MemoryStream = PhotoStamper.PhotoStamper.loadImageInMemory(m_FileName), photo As New Bitmap(stream)
             Dim objExifData As New ExifLib.Exif(photo)
-            Dim quality As Long = objExifData.GetPropertyItems().Q
+            Dim quality As Long = objExifData.GetPropertyItems().Quality
             objExifData.Title = Me.TextBoxTitle.Text
             objExifData.Copyright = Me.TextBoxCopyright.Text
             objExifData.Description = Me.TextBoxDescription.Text

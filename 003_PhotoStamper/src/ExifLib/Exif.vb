@@ -31,7 +31,7 @@ Namespace ExifLib
             ''' <summary>
             ''' The JPEG quality the photo is saved back with.
             ''' </summary>
-            Public ReadOnly Q As Long = 90
+            Public ReadOnly Quality As Long = 90
 
             Friend Sub New(ByVal items As PropertyItem())
                 Me.items = items

@@ -86,7 +86,7 @@ Public Class DownloadWindow
                 If PhotoStamper.engraveDownloading OrElse PhotoStamper.engraveMastering Then
                     PhotoStamper.objPhotoStamper.stampImage(image, photo)
                 End If
-                PhotoStamper.SaveJPEG(image, target, exifData.GetPropertyItems().Q)
+                PhotoStamper.SaveJPEG(image, target, exifData.GetPropertyItems().Quality)
             Else
                 File.Copy(photo, target)
             End If

@@ -39,7 +39,7 @@ Public Class ExifWindow
         exifData.Title = TextBoxTitle.Text
         exifData.Copyright = TextBoxCopyright.Text
         exifData.Description = TextBoxDescription.Text
-        SaveJPEG(myImage, fileName, exifItems.Q)
+        SaveJPEG(myImage, fileName, exifItems.Quality)
         myImage.Dispose()
         ' Bitmap.FromStream needs its stream open for the bitmap's lifetime, so the stream is
         ' closed only after SaveJPEG.

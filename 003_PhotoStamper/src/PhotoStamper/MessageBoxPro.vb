@@ -117,15 +117,15 @@ Public Class MessageBoxPro
         Size = New Size(Math.Max(Panel2.Width + Label1.Right + PictureBox1.Left, buttonsWidth + 2 * PictureBox1.Left) + Width - ClientSize.Width, Math.Max(Label1.Bottom, PictureBox1.Bottom) + 15 + Panel1.Height + Height - ClientSize.Height)
 
         Dim buttonsLeft As Short = (ClientSize.Width - buttonsWidth) / 2
-        For continueLoop As Integer = 0 To buttonsArray.Count - 1
-            Dim tmpButton As Button = buttonsArray(continueLoop)
+        For buttonIndex As Integer = 0 To buttonsArray.Count - 1
+            Dim tmpButton As Button = buttonsArray(buttonIndex)
             tmpButton.Visible = True
             ' The step of 72 is one button width (66) plus one gap (6), matching the row width
             ' computed above.
-            tmpButton.Left = buttonsLeft + continueLoop * 72
+            tmpButton.Left = buttonsLeft + buttonIndex * 72
             ' selectedButton is the 1-based position among the shown buttons, not a Buttons value.
             ' A value of 0 or past the last button selects none.
-            If continueLoop + 1 = selectedButton Then
+            If buttonIndex + 1 = selectedButton Then
                 tmpButton.Select()
             End If
         Next

@@ -302,7 +302,7 @@ Partial Public Class PhotoStamper
                 exifData.ResetOrientation()
                 photo.RotateFlip(fType)
                 exifData.SetSizeAndThumbnail()
-                SaveJPEG(photo, fileName, exifData.GetPropertyItems().Q)
+                SaveJPEG(photo, fileName, exifData.GetPropertyItems().Quality)
                 rememberChange(fileName, original)
             End Using
             Return 0
@@ -501,7 +501,7 @@ Partial Public Class PhotoStamper
                     exifData.ResetOrientation()
                     exifData.SetSizeAndThumbnail()
                     stampImage(photo, item.FileName)
-                    SaveJPEG(photo, item.FileName, exifData.GetPropertyItems().Q)
+                    SaveJPEG(photo, item.FileName, exifData.GetPropertyItems().Quality)
                     rememberChange(item.FileName, stream.ToArray())
                 End Using
                 invalidateSingleThumbnail(item.FileName)

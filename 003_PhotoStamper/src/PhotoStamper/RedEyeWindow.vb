@@ -18,7 +18,7 @@ Public Class RedEyeWindow
     Private fileName As String
     Private bwImage As Bitmap
     Private undoImage, processedImage As Bitmap
-    Private origPropItems As Exif.propertyItems
+    Private origPropItems As Exif.PropertyItems
 
     Private selectPath As New Drawing2D.GraphicsPath
     Private grph As Graphics
@@ -395,7 +395,7 @@ Public Class RedEyeWindow
         exifData.SetSizeAndThumbnail()
         ' Overwrites the file the image was loaded from; the buttons are already disabled, so this
         ' cannot start twice.
-        saveJPEG(processedImage, fileName, origPropItems.Q)
+        SaveJPEG(processedImage, fileName, origPropItems.Quality)
 
 
         'Return the image

@@ -40,7 +40,7 @@ Public Class ResizeWindow
         Dim newExif As Exif = New Exif(Image)
         newExif.SetSizeAndThumbnail()
 
-        SaveJPEG(Image, fileName, read.Q)
+        SaveJPEG(Image, fileName, read.Quality)
         g.Dispose()
         Image.Dispose()
         bmp.Dispose()
