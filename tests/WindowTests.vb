@@ -123,8 +123,8 @@ Public Class WindowTests
     Public Sub ShiftStartsTheSelectionAtTheCursorOnThePicture()
         ' A photo larger than the screen, scrolled on.
         MakeJpeg(photo, 2000, 1500)
-        For Each window As Tuple(Of Form, String, String) In {Tuple.Create(Of Form, String, String)(New RedEyeWindow(photo), "CropWindow_KeyDown", "lastMousePos"),
-                                                              Tuple.Create(Of Form, String, String)(New PhotoEditorForm(photo), "AnnotationForm_KeyDown", "lastmouselocation")}
+        For Each window As Tuple(Of Form, String, String) In {Tuple.Create(Of Form, String, String)(New RedEyeWindow(photo), "RedEyeWindow_KeyDown", "lastMousePos"),
+                                                              Tuple.Create(Of Form, String, String)(New PhotoEditorForm(photo), "PhotoEditorForm_KeyDown", "lastmouselocation")}
             Using editor As Form = window.Item1
                 editor.Show()
                 Dim picture As Control = editor.Controls.Find("PictureBox1", True)(0)

@@ -134,7 +134,7 @@ Public NotInheritable Class PhotoEditorForm
     ''' and while it is set, mouse up can't end the selection.
     ''' </summary>
     Dim reverted As Boolean = False ' used for single shift press
-    Private Sub AnnotationForm_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub PhotoEditorForm_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' With Shift the pointer moves 10 pixels per key press, otherwise 1.
         Dim stepl As Int16 = IIf(e.Shift, 10, 1)
         Select Case e.KeyCode
@@ -187,7 +187,7 @@ Public NotInheritable Class PhotoEditorForm
                 End If
         End Select
     End Sub
-    Private Sub AnnotationForm_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub PhotoEditorForm_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyUp
         If e.KeyCode = Keys.ShiftKey Then
             ' reverted must be cleared before the call below, otherwise PictureBoxFrame_Mouseup
             ' ignores it and the selection never ends.

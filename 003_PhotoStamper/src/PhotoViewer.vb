@@ -14,7 +14,7 @@ Public NotInheritable Class PhotoViewer
     Dim bForward As Boolean = True
     Dim thumbnailCollection As ArrayList
 
-    Public Sub New(ByVal i As Short, ByVal slideShow As Boolean, ByVal tn As ArrayList)
+    Public Sub New(ByVal startIndex As Short, ByVal slideShow As Boolean, ByVal thumbnails As ArrayList)
         MyBase.New()
 
         'This call is required by the Windows Form Designer.
@@ -24,8 +24,8 @@ Public NotInheritable Class PhotoViewer
         ToggleMouse(False)
         MainContextMenu.Opacity = 0.8
         RotateContextMenu.Opacity = 0.8
-        thumbnailCollection = tn
-        CurrentImageIndex = i
+        thumbnailCollection = thumbnails
+        CurrentImageIndex = startIndex
         bSlideShow = slideShow
         SlideTimer.Interval = PhotoStamper.PhotoStamper.slideShowInterval
     End Sub
@@ -35,21 +35,21 @@ Public NotInheritable Class PhotoViewer
 
     End Sub
 
-    Private Function loadPicture(ByVal tn As Short) As Bitmap
-        Dim newExif As Bitmap
+    Private Function loadPicture(ByVal index As Short) As Bitmap
+        Dim photo As Bitmap
         Dim exifData As Exif
 
-        Dim objMemoryStream As MemoryStream = PhotoStamper.PhotoStamper.loadImageInMemory(thumbnailCollection(tn).imageData)
-        newExif = Bitmap.FromStream(objMemoryStream)
-        exifData = New Exif(newExif)
-        PhotoStamper.PhotoStamper.fixOrientation(newExif, exifData.Orientation)
-        Dim items As Imaging.PropertyItem() = newExif.PropertyItems
+        Dim objMemoryStream As MemoryStream = PhotoStamper.PhotoStamper.loadImageInMemory(thumbnailCollection(index).imageData)
+        photo = Bitmap.FromStream(objMemoryStream)
+        exifData = New Exif(photo)
+        PhotoStamper.PhotoStamper.fixOrientation(photo, exifData.Orientation)
+        Dim items As Imaging.PropertyItem() = photo.PropertyItems
         objMemoryStream.Close()
         'loop through each property item and add to the image
         For i As Short = 0 To items.Length - 1
-            newExif.SetPropertyItem(items(i))
+            photo.SetPropertyItem(items(i))
         Next
-        Return newExif
+        Return photo
 
     End Function
 
@@ -162,11 +162,11 @@ Public NotInheritable Class PhotoViewer
         ' The bitmap in memory is turned first so the screen updates before the file is rewritten.
         currentImage.RotateFlip(fType)
         updatePictureBox()
-        Dim strTemp As Object
+        Dim result As Object
         Dim strFileName As String
-        strTemp = PhotoStamper.PhotoStamper.objPhotoStamper.rotateSingleFile(thumbnailCollection.Item(CurrentImageIndex).imageData, fType)
+        result = PhotoStamper.PhotoStamper.objPhotoStamper.rotateSingleFile(thumbnailCollection.Item(CurrentImageIndex).imageData, fType)
         strFileName = IO.Path.GetFileName(thumbnailCollection.Item(CurrentImageIndex).imageData)
-        If strTemp = 0 Then ' success
+        If result = 0 Then ' success
             thumbnailCollection.Item(CurrentImageIndex).Refresh()
             ' The main window's picture box is reloaded only when it shows this same file.
             If thumbnailCollection.Item(CurrentImageIndex).imageData.Equals(PhotoStamper.PhotoStamper.objPhotoStamper.pictureBox1fileName) Then

@@ -136,7 +136,7 @@ Public Class RedEyeWindow
         End With
     End Sub
 
-    Private Sub CropWindow_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub RedEyeWindow_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Shift moves the cursor 10 pixels per key press instead of 1.
         Dim moveByPixels As Short = IIf(e.Shift, 10, 1)
         Dim objPoint As Point
