@@ -27,7 +27,7 @@ Partial Public Class PhotoStamper
         Dim filesCopied As Boolean = False
         Dim doImageCopy As Boolean = False
         Dim fastDownload As MessageBoxPro.Buttons = MessageBoxPro.Buttons.Yes
-        Dim selectedIndicies As New ArrayList()
+        Dim selectedIndices As New ArrayList()
         ' This is a Short, so the list is taken to hold at most 32767 items.
         Dim newFileIndex As Short
 
@@ -35,7 +35,7 @@ Partial Public Class PhotoStamper
         ' below.
         ImageListView1.SuspendLayout()
         For Each file As String In files
-            Dim extn As Object
+            Dim lowerFile As String
             Dim fileName As String
             Dim copyPath As String
             Dim fileExists As Boolean
@@ -43,8 +43,8 @@ Partial Public Class PhotoStamper
 
             ' Any path containing .jpg or .jpeg, in any case, passes. Everything else is skipped
             ' without a message.
-            extn = file.ToLower()
-            If Not (extn.Contains(".jpg") OrElse extn.Contains(".jpeg")) _
+            lowerFile = file.ToLower()
+            If Not (lowerFile.Contains(".jpg") OrElse lowerFile.Contains(".jpeg")) _
                         Then
                 Continue For
             End If
@@ -95,7 +95,7 @@ Partial Public Class PhotoStamper
                     Else
                         ImageListView1.Items(newFileIndex).Update()
                     End If
-                    selectedIndicies.Add(newFileIndex)
+                    selectedIndices.Add(newFileIndex)
                 ElseIf fastDownload = MessageBoxPro.Buttons.Cancel Then
                     Exit For
                 End If
@@ -123,11 +123,11 @@ Partial Public Class PhotoStamper
         ' leaves the user's selection alone.
         If filesCopied Then
             ImageListView1.ClearSelection()
-            For newFileIndex = 0 To selectedIndicies.Count - 1
-                ImageListView1.Items(CInt(selectedIndicies.Item(newFileIndex))).Selected = True
-                ImageListView1.EnsureVisible(CInt(selectedIndicies.Item(newFileIndex)))
+            For newFileIndex = 0 To selectedIndices.Count - 1
+                ImageListView1.Items(CInt(selectedIndices.Item(newFileIndex))).Selected = True
+                ImageListView1.EnsureVisible(CInt(selectedIndices.Item(newFileIndex)))
             Next
-            If selectedIndicies.Count > 0 Then
+            If selectedIndices.Count > 0 Then
                 ImageListView1.Select()
             End If
             SelectedInfoChanged()
@@ -148,10 +148,10 @@ Partial Public Class PhotoStamper
                 If ImageListView1.SelectedItems.Count > 0 Then
                     dlgIndex = FindIndexInList(selectedImages, ImageListView1.SelectedItems(0).FileName)
                 End If
-                Dim dlgDownload As New PhotoViewer(CShort(dlgIndex), stampTest, selectedImages)
+                Dim viewer As New PhotoViewer(CShort(dlgIndex), stampTest, selectedImages)
                 ' A form shown with ShowDialog is not disposed on close, so it is disposed here.
-                dlgDownload.ShowDialog()
-                dlgDownload.Dispose()
+                viewer.ShowDialog()
+                viewer.Dispose()
                 UpdateMenuState()
             Catch ex As Exception
                 MessageBox.Show(Me, ex.Message, My.Resources.PhotoStamper_StampError, _
@@ -166,9 +166,9 @@ Partial Public Class PhotoStamper
         Dim selectedImages As ArrayList = imageInfoLoop(ImageListView1.SelectedItems.GetEnumerator, False)
         If selectedImages.Count > 0 Then
             Try
-                Dim dlgDownload As New PhotoViewer(0, stampTest, selectedImages)
-                dlgDownload.ShowDialog()
-                dlgDownload.Dispose()
+                Dim viewer As New PhotoViewer(0, stampTest, selectedImages)
+                viewer.ShowDialog()
+                viewer.Dispose()
                 UpdateMenuState()
             Catch ex As Exception
                 MessageBox.Show(Me, ex.Message, My.Resources.PhotoStamper_StampError, _
@@ -232,7 +232,7 @@ Partial Public Class PhotoStamper
         If index > -1 Then
             Dim useSubdirs As Boolean = False
             Dim useEject As Boolean = False
-            Dim CppLabel As String = Nothing
+            Dim cameraLabel As String = Nothing
             Dim useFilesFrom As String
             ' These positions follow the layout built in BuildRecentMenu: the title is at 0 and
             ' cameras start at 1, followed by an optional separator. The browse entry is at Count
@@ -253,7 +253,7 @@ Partial Public Class PhotoStamper
                 useFilesFrom = cameraPaths(index)
                 useSubdirs = cameraSubdirs(index)
                 useEject = cameraDelete(index)
-                CppLabel = cameraNames(index)
+                cameraLabel = cameraNames(index)
             End If
             ' The My Computer entry is a label, not a directory path, so the desktop directory is
             ' used instead.
@@ -268,7 +268,7 @@ Partial Public Class PhotoStamper
                 useDownloadTo = ExpTreeLib.CShItem.DesktopDirectoryPath
             End If
 
-            Dim downloadDlg As New DownloadWindow(CppLabel, useFilesFrom, useDownloadTo, useSubdirs, useEject)
+            Dim downloadDlg As New DownloadWindow(cameraLabel, useFilesFrom, useDownloadTo, useSubdirs, useEject)
             ' The preview setting round-trips through the shared field so the next download starts
             ' with the same choice.
             downloadDlg.RibbonCheckBox1.Checked = previewDownload
@@ -394,20 +394,20 @@ Partial Public Class PhotoStamper
             imgFocused = 0
         End If
         Dim enabledStatus As Boolean
-        Dim dspFocused As Boolean
+        Dim hasItems As Boolean
         Dim imgFocusedBool As Boolean = (Not imgFocused.Equals(0))
         Dim selectedImages As ArrayList
 
-        dspFocused = (imageInfoLoop(ImageListView1.Items.GetEnumerator, False).Count > 0)
-        If _hasItems <> dspFocused Then
-            _hasItems = dspFocused
-            PrintMenuItem.Enabled = dspFocused
-            RibbonButton23.Enabled = dspFocused
-            RibbonButton22.Enabled = dspFocused
-            RibbonButton6.Enabled = dspFocused
-            RibbonButton20.Enabled = dspFocused
-            ToolsMenuItem.Enabled = dspFocused
-            RibbonButton26.Enabled = dspFocused
+        hasItems = (imageInfoLoop(ImageListView1.Items.GetEnumerator, False).Count > 0)
+        If _hasItems <> hasItems Then
+            _hasItems = hasItems
+            PrintMenuItem.Enabled = hasItems
+            RibbonButton23.Enabled = hasItems
+            RibbonButton22.Enabled = hasItems
+            RibbonButton6.Enabled = hasItems
+            RibbonButton20.Enabled = hasItems
+            ToolsMenuItem.Enabled = hasItems
+            RibbonButton26.Enabled = hasItems
         End If
 
         selectedImages = imageInfoLoop(ImageListView1.SelectedItems.GetEnumerator, False)

@@ -178,25 +178,25 @@ Partial Public Class PhotoStamper
                     Next
                 Next
             End If
-            Dim sPath As String
+            Dim sValue As String
             ' A pending tree node takes precedence over the saved PathUsed.
             If _pendingTreeNode IsNot Nothing Then
                 ExpTree1.ExpandANode(_pendingTreeNode, True)
             Else
-                sPath = readXmlTagValue(mainNode, "PathUsed", Nothing)
-                If (sPath IsNot Nothing) AndAlso (sPath.Length > 0) Then
-                    ExpTree1.ExpandANode(sPath, True)
+                sValue = readXmlTagValue(mainNode, "PathUsed", Nothing)
+                If (sValue IsNot Nothing) AndAlso (sValue.Length > 0) Then
+                    ExpTree1.ExpandANode(sValue, True)
                 End If
             End If
             outputPath = readXmlTagValue(mainNode, "OutputPath", outputPath)
             downloadPath = readXmlTagValue(mainNode, "DownloadPath", downloadPath)
-            sPath = readXmlTagValue(mainNode, "TextColor", Nothing)
-            If (sPath IsNot Nothing) AndAlso (sPath.Length > 0) Then
-                textColor = Color.FromArgb(sPath)
+            sValue = readXmlTagValue(mainNode, "TextColor", Nothing)
+            If (sValue IsNot Nothing) AndAlso (sValue.Length > 0) Then
+                textColor = Color.FromArgb(sValue)
             End If
-            sPath = readXmlTagValue(mainNode, "OutlineColor", Nothing)
-            If (sPath IsNot Nothing) AndAlso (sPath.Length > 0) Then
-                outlineColor = Color.FromArgb(sPath)
+            sValue = readXmlTagValue(mainNode, "OutlineColor", Nothing)
+            If (sValue IsNot Nothing) AndAlso (sValue.Length > 0) Then
+                outlineColor = Color.FromArgb(sValue)
             End If
             outlineMethod = readXmlTagValue(mainNode, "OutlineMethod", outlineMethod)
             ' Only the width is saved, so the thumbnail is restored as a square.
@@ -228,13 +228,13 @@ Partial Public Class PhotoStamper
             openDownloadedFolder = readXmlTagValue(mainNode, "OpenDownloadedFolder", openDownloadedFolder)
             mergeRibbons = readXmlTagValue(mainNode, "MergeRibbons", mergeRibbons)
             updatePeriod = readXmlTagValue(mainNode, "UpdatePeriod", updatePeriod)
-            sPath = readXmlTagValue(mainNode, "LastBackup", Nothing)
-            If (sPath IsNot Nothing) AndAlso (sPath.Length > 0) Then
-                _lastUpdateCheck = DateTime.ParseExact(sPath, "s", Nothing)
+            sValue = readXmlTagValue(mainNode, "LastBackup", Nothing)
+            If (sValue IsNot Nothing) AndAlso (sValue.Length > 0) Then
+                _lastUpdateCheck = DateTime.ParseExact(sValue, "s", Nothing)
             End If
-            sPath = readXmlTagValue(mainNode, "StampLocation", Nothing)
-            If (sPath IsNot Nothing) AndAlso (sPath.Length > 0) Then
-                stampLocation = [Enum].Parse(GetType(StampLocations), sPath)
+            sValue = readXmlTagValue(mainNode, "StampLocation", Nothing)
+            If (sValue IsNot Nothing) AndAlso (sValue.Length > 0) Then
+                stampLocation = [Enum].Parse(GetType(StampLocations), sValue)
             End If
             qualitySize = readXmlTagValue(mainNode, "QualitySize", qualitySize)
             ImageListView1.UseEmbeddedThumbnails = If(readXmlTagValue(mainNode, "UseEmbeddedThumb", ImageListView1.UseEmbeddedThumbnails = UseEmbeddedThumbnails.Always), Manina.Windows.Forms.UseEmbeddedThumbnails.Always, UseEmbeddedThumbnails.Never)
@@ -320,15 +320,15 @@ Partial Public Class PhotoStamper
         End Select
     End Sub
 
-    ' Seach images inside of the selected Directory
+    ' Search images inside of the selected Directory
     Protected Friend Sub LoadImages()
         UpdatePictureBox1(String.Empty, False)
-        Dim seletedFolder As String
+        Dim selectedFolder As String
         ' A missing selection or the Desktop item is mapped to the real desktop directory.
         If (ExpTree1.SelectedItem Is Nothing) OrElse ExpTree1.SelectedItem.DisplayName.Equals("Desktop") Then
-            seletedFolder = CShItem.DesktopDirectoryPath
+            selectedFolder = CShItem.DesktopDirectoryPath
         Else
-            seletedFolder = ExpTree1.SelectedItem.Path
+            selectedFolder = ExpTree1.SelectedItem.Path
         End If
         ' Paired with ResumeLayout below. The exceptions in between are caught, so layout always
         ' resumes.
@@ -336,10 +336,10 @@ Partial Public Class PhotoStamper
         ImageListView1.Items.Clear()
         Try
             ' Set before listing, so pathUsed holds the folder even if listing fails.
-            pathUsed = seletedFolder
+            pathUsed = selectedFolder
             ' GetFiles returns full paths. Path.Combine returns its second argument unchanged when
             ' that argument is rooted, so each added item keeps its full path.
-            Dim files() As String = IO.Directory.GetFiles(seletedFolder, "*.*")
+            Dim files() As String = IO.Directory.GetFiles(selectedFolder, "*.*")
             Dim f As String
             ' With more than 32,767 files the Short counter overflows, and the OverflowException
             ' reaches the general handler below.
@@ -348,7 +348,7 @@ Partial Public Class PhotoStamper
                 ' listed, not .jpeg.
                 f = files(i).ToLower()
                 If f.EndsWith(".jpg") OrElse f.EndsWith(".png") Then
-                    ImageListView1.Items.Add(IO.Path.Combine(seletedFolder, files(i)))
+                    ImageListView1.Items.Add(IO.Path.Combine(selectedFolder, files(i)))
                 End If
             Next
             Dim itemCountString As String = " image"
