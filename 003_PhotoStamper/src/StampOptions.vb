@@ -13,9 +13,9 @@ Public NotInheritable Class StampOptions
 
     Private m_isDeleted As Boolean = False
 
-    Sub New(ByVal aFilePath As String, ByVal afileName As String)
+    Sub New(ByVal aFilePath As String, ByVal aFileName As String)
         m_filePath = aFilePath
-        m_fileName = afileName
+        m_fileName = aFileName
     End Sub
 
 End Class

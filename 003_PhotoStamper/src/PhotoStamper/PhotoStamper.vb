@@ -1,11 +1,10 @@
 Imports WinAPI
-Imports ImageListView
-Imports ImageListView.ImageListView
+Imports Manina.Windows.Forms
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports System.Drawing.Drawing2D
 Imports ExifLib
 Imports System.Globalization
-Imports PhotoStamper.ExpTreeLib
+Imports ExpTreeLib
 Imports System.Drawing.Printing
 
 Namespace PhotoStamper
